@@ -1,0 +1,4 @@
+Partial Class Attendance_EmployeeOtherDetails
+    Inherits System.Web.UI.Page
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class Attendance_EmployeePhoto
+    Inherits System.Web.UI.Page
+
+End Class

@@ -1,0 +1,18 @@
+Imports eBioServerLibrary.Manage
+
+Public Class vms_SideMenu
+    Inherits System.Web.UI.UserControl
+
+    Protected ReadOnly Property Profile() As System.Web.Profile.DefaultProfile
+        Get
+            Return CType(Context.Profile, System.Web.Profile.DefaultProfile)
+        End Get
+    End Property
+
+    Protected ReadOnly Property ApplicationInstance() As ASP.global_asax
+        Get
+            Return CType(Context.ApplicationInstance, ASP.global_asax)
+        End Get
+    End Property
+
+End Class

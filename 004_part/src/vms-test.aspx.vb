@@ -1,0 +1,17 @@
+Public Class vms_test
+    Inherits System.Web.UI.Page
+    Implements System.Web.SessionState.IRequiresSessionState
+
+    Protected ReadOnly Property Profile() As System.Web.Profile.DefaultProfile
+        Get
+            Return CType(Context.Profile, System.Web.Profile.DefaultProfile)
+        End Get
+    End Property
+
+    Protected ReadOnly Property ApplicationInstance() As ASP.global_asax
+        Get
+            Return CType(Context.ApplicationInstance, ASP.global_asax)
+        End Get
+    End Property
+
+End Class

@@ -1,0 +1,2 @@
+Partial Class fdata
+End Class

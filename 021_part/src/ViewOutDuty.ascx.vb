@@ -1,0 +1,61 @@
+Imports System.Data
+Imports eBioServerLibrary.Data.Common
+Imports eBioServerLibrary.Manage
+Imports eBioServerLibrary.Utilities
+
+Partial Class ess_ViewOutDuty
+    Inherits System.Web.UI.UserControl
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Not IsPostBack Then
+            Dim sid As String = URLEncodeDecode.GetQueryString(URLEncodeDecode.Decode(Request.QueryString("Id")), "sessionid")
+            If sid <> Session.SessionID Then
+                Response.Redirect("Default.aspx")
+            End If
+            Dim outDutyId As String = URLEncodeDecode.GetQueryString(URLEncodeDecode.Decode(Request.QueryString("Id")), "id")
+            Dim dt As New DataTable
+            Dim Err As New ErrorObj
+            OutDutyManagement.GetOutDutyById(outDutyId, dt, Err)
+            ltlFromDate.Text = CDate(dt.Rows(0)("Date")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
+            ltlAppliedDate.Text = CDate(dt.Rows(0)("AppliedDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
+            ltlStatus.Text = dt.Rows(0)("Status")
+            ltlRemarks.Text = dt.Rows(0)("Remarks")
+            ltlDuration.Text = dt.Rows(0)("Duration")
+            If ltlStatus.Text = "Pending" Then
+                ltlApprovedBy.Text = ""
+                ltlApprovedDate.Text = ""
+                btnDelete.Visible = True
+            Else
+                ltlApprovedBy.Text = IIf(IsDBNull(dt.Rows(0)("ApprovedBy")), "", dt.Rows(0)("ApprovedBy"))
+                ltlApprovedDate.Text = CDate(dt.Rows(0)("ApprovedDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
+                btnDelete.Visible = False
+            End If
+
+        End If
+
+    End Sub
+
+    Protected Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
+        Dim ErrObj As New ErrorObj
+        Dim id As Integer
+        Dim sid As String = URLEncodeDecode.GetQueryString(URLEncodeDecode.Decode(Request.QueryString("Id")), "sessionid")
+        If sid <> Session.SessionID Then
+            Response.Redirect("Default.aspx")
+        End If
+        id = URLEncodeDecode.GetQueryString(URLEncodeDecode.Decode(Request.QueryString("Id")), "id")
+        lblError.Text = ""
+        lblSuccess.Text = ""
+        OutDutyManagement.DeleteOutDuty(id, ErrObj)
+        If ErrObj.Message <> "" Then
+            lblError.Text = ErrObj.Message
+        Else
+            lblSuccess.Text = "Out Duty Deleted Successfully. "
+            btnDelete.Visible = False
+        End If
+    End Sub
+
+    Protected Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click
+        Response.Redirect("Main.aspx?Page=OutDuties&Status=" & Request.QueryString("Status") & "&Year=" & Request.QueryString("Year"))
+    End Sub
+
+
+End Class

@@ -1,0 +1,29 @@
+Partial Public Class ess_LeaveSummary
+
+    '''<summary>
+    '''ddlYears control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents ddlYears As Global.System.Web.UI.WebControls.DropDownList
+
+    '''<summary>
+    '''BtnGo control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents BtnGo As Global.System.Web.UI.WebControls.Button
+
+    '''<summary>
+    '''ltlRows control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents ltlRows As Global.System.Web.UI.WebControls.Literal
+End Class

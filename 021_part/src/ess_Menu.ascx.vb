@@ -1,0 +1,4 @@
+Partial Class ess_Menu
+    Inherits System.Web.UI.UserControl
+
+End Class

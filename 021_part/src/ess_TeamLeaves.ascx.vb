@@ -1,0 +1,74 @@
+Imports System.Data
+
+Partial Class ess_TeamLeaves
+    Inherits System.Web.UI.UserControl
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Not IsPostBack Then
+            Dim currentYear As Integer = Now.Year
+            Dim currentMonth As String = Now.Month
+            Dim currentDay As String = Now.Day
+            If Now.Month < 10 Then
+                currentMonth = ("0" & currentMonth)
+            End If
+            If Now.Day < 10 Then
+                currentDay = ("0" & currentDay)
+            End If
+
+
+            ddlYears.Items.Add(New Web.UI.WebControls.ListItem(currentYear - 1, currentYear - 1))
+            ddlYears.Items.Add(New Web.UI.WebControls.ListItem(currentYear, currentYear))
+            ddlYears.Items.Add(New Web.UI.WebControls.ListItem(currentYear + 1, currentYear + 1))
+            ddlYears.SelectedValue = currentYear
+
+            If Not Request.QueryString("Status") Is Nothing Then
+                ddlStatus.SelectedValue = Request.QueryString("Status").ToString
+            End If
+
+            If Not Request.QueryString("Year") Is Nothing Then
+                ddlYears.SelectedValue = Request.QueryString("Year").ToString
+            End If
+
+            DisplayLogs()
+
+        End If
+    End Sub
+    Sub DisplayLogs()
+        ltlRows.Text = ""
+        Dim sErrorObj As New eBioServerLibrary.Data.Common.ErrorObj
+        Dim dt As New Data.DataTable
+        eBioServerLibrary.Manage.LeaveManagement.GetManagerLeaves(dt, Session("EmployeeId"), ddlYears.SelectedValue, ddlStatus.SelectedValue, sErrorObj, " asc")
+        Dim sApprovedIcon As String = "<span class='badge bg-primary'>Approved</span>"
+        Dim sRejectedIcon As String = "<span class='badge bg-danger'>Rejected</span>"
+        Dim sPendingIcon As String = "<span class='badge bg-secondary'>Pending</span>"
+        For Each drEmp In dt.Rows
+            Dim sHalfOrFull As String = ""
+
+            If drEmp("Duration").ToString.Contains("Half") Then
+                sHalfOrFull = "½" & " "
+            End If
+            Dim urlparams As String = "Id=" & eBioServerLibrary.Utilities.URLEncodeDecode.Encode("id=" & drEmp("Id") & "&sessionid=" & Session.SessionID)
+
+            Dim sRow As String = "<tr>"
+            sRow &= "<td style='text-align:left;'>" & CDate(drEmp("FromDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture).Replace(" ", "&nbsp;") & "</td>"
+
+            sRow &= "<td >" & drEmp("EmployeeCode").ToString.Replace(" ", "&nbsp;") & "</td>"
+            sRow &= "<td >" & drEmp("EmployeeName") & "</td>"
+
+            sRow &= ("<td>" & (CDate(drEmp("ToDate")) - CDate(drEmp("FromDate"))).Days + 1 & "</td>").Replace(" ", "&nbsp;")
+            sRow &= "<td>" & (sHalfOrFull & drEmp("LeaveType").ToString.Replace(" ", "&nbsp;") & "</td>").Replace(" ", "&nbsp;")
+            sRow &= "<td>" & drEmp("Status").ToString.Replace("Approved", sApprovedIcon).Replace("Rejected", sRejectedIcon).Replace("Pending", sPendingIcon) & "</td>"
+            sRow &= "<td><a  class='card-link' href='?Page=EditLeave&Status=" & ddlStatus.SelectedValue & "&Year=" & ddlYears.SelectedValue & "&" & urlparams & "' style='display:inline-block;'>View</a></td>"
+
+            sRow &= "</tr>"
+
+            ltlRows.Text &= sRow
+        Next
+
+
+
+    End Sub
+    Protected Sub BtnGo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnGo.Click
+        DisplayLogs()
+    End Sub
+End Class
