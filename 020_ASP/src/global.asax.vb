@@ -170,7 +170,7 @@ Public Class global_asax
             Dim err As New Data.Common.ErrorObj
 
 
-            Dim dt As New Data.DataTable
+            Dim dt As New System.Data.DataTable
             Manage.DeviceManagement.GetDeviceLogsForParalellSync(dt, err, 1000)
 
             Dim row As Object
@@ -308,7 +308,7 @@ Public Class global_asax
                     qry = qry.Replace(",GPS", "")
                 End If
 
-                Dim dt2 As New Data.DataTable
+                Dim dt2 As New System.Data.DataTable
                 ' My Sql goes through ODBC, while Oracle and both SQL Server types go through OLE
                 ' DB.
                 If settings(1) = "My Sql" Then
@@ -396,7 +396,7 @@ Public Class global_asax
             Dim err As New Data.Common.ErrorObj
 
 
-            Dim dt As New Data.DataTable
+            Dim dt As New System.Data.DataTable
             Manage.DeviceManagement.GetDeviceLogsForWebhookSync(dt, err, objWebhook.WebhookBatchsize)
 
             Dim Webhooklist As New List(Of WebhookPost)
@@ -565,7 +565,7 @@ Public Class global_asax
                     Dim ToDate As String = LoopDate.AddDays(1).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InstalledUICulture)
 
                     Dim err As New Data.Common.ErrorObj
-                    Dim dt As New Data.DataTable
+                    Dim dt As New System.Data.DataTable
                     Manage.DeviceManagement.GetDeviceLogs(dt, "0", "", "", FromDate, ToDate, err)
 
                     sb.AppendLine("LogDate,DownloadDate,EmployeeCode,DeviceName,SerialNumber,Direction,DeviceDirection,VerificationTypeName,WorkCode,GPS")

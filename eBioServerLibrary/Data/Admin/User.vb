@@ -1,0 +1,17 @@
+Namespace Data.Admin
+    ''' <summary>A system user as the login and the pages keep it in Session("LoginUser").</summary>
+    Public Class User
+        Public Property UserId As Integer
+        Public Property Login As String = ""
+        Public Property Password As String = ""
+        Public Property PermissionList As String = ""
+        ''' <summary>Comma list of location codes the user is limited to; "" = all.</summary>
+        Public Property Location As String = ""
+        Public Property LocationIds As String = ""
+        Public Property RoleName As String = ""
+        Public Property StrongPassword As String = "0"
+        Public Property BlockInvalidLogin As String = "0"
+        ''' <summary>"{period in days}|{date the password was set}", or "" for none.</summary>
+        Public Property Expiry As String = ""
+    End Class
+End Namespace
