@@ -85,4 +85,8 @@ http {
 NGINX
 stop_pid "$RUN/nginx.pid"
 nginx -c "$RUN/nginx/nginx.conf" -p "$RUN/nginx" 2>>"$RUN/nginx/error.log"
+for _ in $(seq 120); do
+    [ "$(curl -s -o /dev/null -w '%{http_code}' "http://127.0.0.1:$WEB_PORT/Default.aspx")" = 200 ] && break
+    sleep 0.5
+done
 echo "eBioServer is running at http://127.0.0.1:$WEB_PORT/Default.aspx"

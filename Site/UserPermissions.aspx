@@ -1,4 +1,5 @@
 <%@ Page Language="C#" AutoEventWireup="false" Inherits="UserPermissions" %>
+<%@ Register Src="~/header.ascx" TagName="header" TagPrefix="uc" %>
 <!DOCTYPE html>
 <html>
 <head runat="server"><title>Permission</title><link rel="stylesheet" href="Styles/site.css" /></head>

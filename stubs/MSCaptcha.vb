@@ -1,6 +1,6 @@
 ' Stand-in for MSCaptcha's CaptchaControl (a third-party captcha image control that no package
-' registry serves). It is a plain sign-in helper: it makes a random code once per session, shows
-' it as text instead of a distorted image, and checks what the user typed against it.
+' registry serves). It is a plain sign-in helper: it makes a random code, shows it as text instead
+' of a distorted image, and checks what the user typed against it.
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 
@@ -12,32 +12,37 @@ Namespace MSCaptcha
 
         Public Property CaptchaLength As Integer = 5
 
-        ''' <summary>True after ValidateCaptcha was given the session's code.</summary>
+        ''' <summary>True after ValidateCaptcha was given the code shown.</summary>
         Public ReadOnly Property UserValidated As Boolean
             Get
                 Return CBool(If(ViewState("UserValidated"), False))
             End Get
         End Property
 
-        Private ReadOnly Property SessionKey As String
+        ''' <summary>The code shown with the form, kept in view state: the login page abandons the session before it posts.</summary>
+        Private Property Code As String
             Get
-                Return "MSCaptcha_" & UniqueID
+                Return CStr(ViewState("Code"))
             End Get
+            Set(value As String)
+                ViewState("Code") = value
+            End Set
         End Property
 
-        ''' <summary>The session's code, made on first use.</summary>
-        Private Function Code() As String
-            Dim current As String = TryCast(Page.Session(SessionKey), String)
-            If current Is Nothing Then
-                Dim rnd As New Random(Guid.NewGuid().GetHashCode())
-                current = New String(Enumerable.Range(0, CaptchaLength).Select(Function(i) Letters(rnd.Next(Letters.Length))).ToArray())
-                Page.Session(SessionKey) = current
-            End If
-            Return current
+        Private Function NewCode() As String
+            Dim rnd As New Random(Guid.NewGuid().GetHashCode())
+            Return New String(Enumerable.Range(0, CaptchaLength).Select(Function(i) Letters(rnd.Next(Letters.Length))).ToArray())
         End Function
 
+        ''' <summary>Compares the input with the code shown; every try gets a new code.</summary>
         Public Sub ValidateCaptcha(UserInput As String)
-            ViewState("UserValidated") = String.Equals(UserInput, Code(), StringComparison.OrdinalIgnoreCase)
+            ViewState("UserValidated") = Code IsNot Nothing AndAlso String.Equals(UserInput, Code, StringComparison.OrdinalIgnoreCase)
+            Code = NewCode()
+        End Sub
+
+        Protected Overrides Sub OnPreRender(e As EventArgs)
+            MyBase.OnPreRender(e)
+            If Code Is Nothing Then Code = NewCode()
         End Sub
 
         Protected Overrides ReadOnly Property TagKey As HtmlTextWriterTag
@@ -52,7 +57,7 @@ Namespace MSCaptcha
         End Sub
 
         Protected Overrides Sub RenderContents(writer As HtmlTextWriter)
-            writer.WriteEncodedText(Code())
+            writer.WriteEncodedText(Code)
         End Sub
     End Class
 End Namespace
