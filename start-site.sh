@@ -46,11 +46,13 @@ GRANT ALL ON ebioserver.* TO 'ebio'@'localhost';
 SQL
 mariadb --socket="$SOCK" -u root ebioserver <"$ROOT/eBioServerLibrary/Database/eBioServer.sql"
 
-# Build, then copy the site (web.config only once: the site writes its settings into it)
+# Build, then copy the site (web.config keeps the IsAttendanceEnabled setting the site wrote)
 dotnet build "$ROOT/Site/eBioServerSite.vbproj" -nologo -v q >"$RUN/build.log" 2>&1 || { cat "$RUN/build.log"; exit 1; }
 mkdir -p "$RUN/site/FileUpload"
 (cd "$ROOT/Site" && tar cf - --exclude=./obj --exclude=./web.config --exclude='*.vbproj' --exclude='*.vb' .) | (cd "$RUN/site" && tar xf -)
-[ -f "$RUN/site/web.config" ] || cp "$ROOT/Site/web.config" "$RUN/site/web.config"
+KEEP="$(grep -o '<add key="IsAttendanceEnabled" value="[^"]*" />' "$RUN/site/web.config" 2>/dev/null || true)"
+cp "$ROOT/Site/web.config" "$RUN/site/web.config"
+[ -z "$KEEP" ] || sed -i "s|<appSettings>|<appSettings>\n    $KEEP|" "$RUN/site/web.config"
 
 # Web host
 stop_pid "$RUN/fastcgi.pid"
