@@ -78,6 +78,22 @@ CREATE TABLE IF NOT EXISTS devicelogs (
     UNIQUE KEY UK_devicelogs (DeviceId, EmployeeCode, LogDate)
 );
 
+-- Location holds the Codes of the locations the employee may punch at, comma-separated;
+-- AttendanceLocationId is the employee's base location.
+CREATE TABLE IF NOT EXISTS employees (
+    EmployeeId INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    EmployeeCode VARCHAR(250) NOT NULL UNIQUE,
+    EmployeeName VARCHAR(250) NOT NULL DEFAULT '',
+    Location VARCHAR(2000) NOT NULL DEFAULT '',
+    AttendanceLocationId INT NOT NULL DEFAULT 0,
+    Role VARCHAR(50) NOT NULL DEFAULT 'Normal User',
+    EmployeeRFIDNumber VARCHAR(100) NOT NULL DEFAULT '',
+    VerificationType INT NOT NULL DEFAULT 0,
+    ExpiryFrom DATE NOT NULL DEFAULT '2000-01-01',
+    ExpiryTo DATE NOT NULL DEFAULT '3000-01-01',
+    GroupId VARCHAR(25) NOT NULL DEFAULT '1'
+);
+
 -- Seed: the licence row holds no valid licence; the licence authority must validate a key first.
 INSERT IGNORE INTO mastersettings (Id, ActivationCode, LicenseKey, IsValidLicense, LEmployees, LDevices)
     VALUES (1, UPPER(LEFT(REPLACE(UUID(), '-', ''), 16)), '', 0, 0, 0);
@@ -90,3 +106,6 @@ INSERT IGNORE INTO users (UserId, LoginName, Password, RoleName, Permissions, Lo
     'ViewUsers,AddUsers,EditUsers,DeleteUsers,ViewLocations,AddLocations,EditLocations,DeleteLocations,ViewEmployeesAC,AddEmployeesAC,EditEmployeesAC,DeleteEmployeesAC,EmployeeBiometrics,ViewDevices,AddDevices,EditDevices,DeleteDevices,DeviceEmployees,DeviceVisitors,DeviceGroups,DeviceTimePeriods,DeviceCommands,DeviceLogs,DeviceOPLogs,CompanySettings,ViewEmployeesAT,AddEmployeesAT,EditEmployeesAT,DeleteEmployeesAT,LeaveLimits,EditLeaveLimits,ViewHolidays,AddHolidays,EditHolidays,DeleteHolidays,ViewLeaveTypes,AddLeaveTypes,EditLeaveTypes,DeleteLeaveTypes,ViewShiftTypes,AddShiftTypes,EditShiftTypes,DeleteShiftTypes,ViewShiftSchedule,EditShiftSchedule,PeriodSettings,ViewLeaveRocords,AddLeaveRocords,EditLeaveRocords,DeleteLeaveRocords,ViewOutDutyRocords,AddOutDutyRocords,EditOutDutyRocords,DeleteOutDutyRocords,ViewCompOffRocords,AddCompOffRocords,EditCompOffRocords,DeleteCompOffRocords,ViewAttendanceRegister,EditAttendanceRegister,ViewPayComponents,AddPayComponents,EditPayComponents,DeletePayComponents,ViewSalaryStructures,AddSalaryStructures,EditSalaryStructures,DeleteSalaryStructures,ViewPayCycles,AddPayCycles,EditPayCycles,DeletePayCycles,ViewPayslips,EditPayslips,ExportSalaryStructures,ExportPaySlips,PayslipReport,Reports,VisitorLogs,ViewVisitorCards,AddVisitorCards,EditVisitorCards,DeleteVisitorCards,ViewVisitorDesks,AddVisitorDesks,EditVisitorDesks,DeleteVisitorDesks,ImportEmployees,ExportEmployees,ImportEmployeesA,ExportEmployeesA,ImportEmployeesShiftSchedule,ExportEmployeesShiftSchedule,ImportLeaveLimits,ExportLeaveLimits,ImportDevices,ExportDevices,ExportLogs,ParalellLogsExport,Webhook,FileUpload,DatabaseSettings,APISettings,License',
     '', '', 0, CURDATE());
 
+-- Verification types a device offers; 0 leaves the choice to the device.
+INSERT IGNORE INTO verificationtypes (Id, Name) VALUES (-1, 'Group Verification'), (0, 'Any (Device Default)'),
+    (1, 'Fingerprint'), (2, 'User ID'), (3, 'Password'), (4, 'Card'), (15, 'Face');
