@@ -94,6 +94,104 @@ CREATE TABLE IF NOT EXISTS employees (
     GroupId VARCHAR(25) NOT NULL DEFAULT '1'
 );
 
+-- Device push and web service (issue 5).
+-- Commands queued for a device. getrequest.aspx serves the pending ones (SentDate NULL) with the
+-- placeholder UniqueId replaced by DeviceCommandId; devicecmd.aspx stores the device's Return code.
+CREATE TABLE IF NOT EXISTS devicecommands (
+    DeviceCommandId INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    DeviceId INT NOT NULL,
+    Title VARCHAR(250) NOT NULL DEFAULT '',
+    DeviceCommand TEXT NOT NULL,
+    Type VARCHAR(100) NOT NULL DEFAULT '',
+    CreatedDate DATETIME NOT NULL,
+    ExecutionDate DATETIME NOT NULL DEFAULT '2000-01-01 00:00:00',
+    SentDate DATETIME NULL,
+    ReturnValue VARCHAR(50) NULL,
+    ResultData TEXT NULL,
+    KEY IX_devicecommands_device (DeviceId, SentDate)
+);
+
+-- Users as a device reports them (USER lines of the OpStamp upload).
+CREATE TABLE IF NOT EXISTS deviceusers (
+    DeviceId INT NOT NULL,
+    EmployeeCode VARCHAR(250) NOT NULL,
+    Name VARCHAR(250) NOT NULL DEFAULT '',
+    Privilege VARCHAR(10) NOT NULL DEFAULT '0',
+    Password VARCHAR(100) NOT NULL DEFAULT '',
+    Card VARCHAR(100) NOT NULL DEFAULT '',
+    GroupId VARCHAR(25) NOT NULL DEFAULT '',
+    TimeZones VARCHAR(100) NOT NULL DEFAULT '',
+    VerificationType VARCHAR(10) NOT NULL DEFAULT '',
+    UpdatedDate DATETIME NOT NULL,
+    PRIMARY KEY (DeviceId, EmployeeCode)
+);
+
+-- Operation logs of a device (OPLOG lines): OPCode, the operator, the time and four operands.
+CREATE TABLE IF NOT EXISTS deviceoplogs (
+    OPLogId BIGINT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    DeviceId INT NOT NULL,
+    OPCode INT NOT NULL,
+    Operator VARCHAR(50) NOT NULL DEFAULT '',
+    OPLogDate DATETIME NOT NULL,
+    Obj1 VARCHAR(100) NOT NULL DEFAULT '',
+    Obj2 VARCHAR(100) NOT NULL DEFAULT '',
+    Obj3 VARCHAR(100) NOT NULL DEFAULT '',
+    Obj4 VARCHAR(100) NOT NULL DEFAULT '',
+    UNIQUE KEY UK_deviceoplogs (DeviceId, OPCode, Operator, OPLogDate, Obj1)
+);
+
+-- Biometric templates a device uploaded (FP, FACE, BIODATA lines): Type FP/FACE/PALM/AI and index.
+CREATE TABLE IF NOT EXISTS employeebiometrics (
+    EmployeeCode VARCHAR(250) NOT NULL,
+    BiometricType VARCHAR(10) NOT NULL,
+    BiometricIndex INT NOT NULL DEFAULT 0,
+    Template MEDIUMTEXT NOT NULL,
+    DeviceId INT NOT NULL,
+    UpdatedDate DATETIME NOT NULL,
+    PRIMARY KEY (EmployeeCode, BiometricType, BiometricIndex)
+);
+
+-- Punch photos (fdata.aspx): the header text and the image bytes, stored against the punch.
+CREATE TABLE IF NOT EXISTS devicelogphotos (
+    DeviceId INT NOT NULL,
+    EmployeeCode VARCHAR(250) NOT NULL,
+    LogDate DATETIME NOT NULL,
+    FileName VARCHAR(250) NOT NULL DEFAULT '',
+    Header TEXT NOT NULL,
+    Photo MEDIUMBLOB NOT NULL,
+    UploadDate DATETIME NOT NULL,
+    PRIMARY KEY (DeviceId, EmployeeCode, LogDate)
+);
+
+-- Access time periods of a device (1..50), each day "HH:mm-HH:mm".
+CREATE TABLE IF NOT EXISTS devicetimeperiods (
+    Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    DeviceId INT NOT NULL,
+    TimePeriodId INT NOT NULL,
+    Name VARCHAR(50) NOT NULL DEFAULT '',
+    Sunday VARCHAR(11) NOT NULL DEFAULT '00:00-00:00',
+    Monday VARCHAR(11) NOT NULL DEFAULT '00:00-00:00',
+    Tuesday VARCHAR(11) NOT NULL DEFAULT '00:00-00:00',
+    Wednesday VARCHAR(11) NOT NULL DEFAULT '00:00-00:00',
+    Thursday VARCHAR(11) NOT NULL DEFAULT '00:00-00:00',
+    Friday VARCHAR(11) NOT NULL DEFAULT '00:00-00:00',
+    Saturday VARCHAR(11) NOT NULL DEFAULT '00:00-00:00',
+    UNIQUE KEY UK_devicetimeperiods (DeviceId, TimePeriodId)
+);
+
+-- An employee's device time periods per location ("tp1|tp2|tp3", "" = none).
+CREATE TABLE IF NOT EXISTS employeelocationsettings (
+    EmployeeId INT NOT NULL,
+    LocationCode VARCHAR(250) NOT NULL,
+    Settings VARCHAR(50) NOT NULL DEFAULT '',
+    PRIMARY KEY (EmployeeId, LocationCode)
+);
+
+-- The photo (base64, encrypted) and AI face (base64) of an employee, and the device password.
+ALTER TABLE employees ADD COLUMN IF NOT EXISTS Photo MEDIUMTEXT NULL;
+ALTER TABLE employees ADD COLUMN IF NOT EXISTS AIFace MEDIUMTEXT NULL;
+ALTER TABLE employees ADD COLUMN IF NOT EXISTS EmployeeDevicePassword VARCHAR(100) NOT NULL DEFAULT '';
+
 -- Seed: the licence row holds no valid licence; the licence authority must validate a key first.
 INSERT IGNORE INTO mastersettings (Id, ActivationCode, LicenseKey, IsValidLicense, LEmployees, LDevices)
     VALUES (1, UPPER(LEFT(REPLACE(UUID(), '-', ''), 16)), '', 0, 0, 0);

@@ -18,5 +18,9 @@ Namespace Data.Master
         Public Property ExpiryFrom As String = "2000-01-01"
         Public Property ExpiryTo As String = "3000-01-01"
         Public Property GroupId As String = "1"
+        ''' <summary>Password for the device keypad.</summary>
+        Public Property EmployeeDevicePassword As String = ""
+        ''' <summary>Photo as the web service stores it (encrypted base64).</summary>
+        Public Property Photo As String = ""
     End Class
 End Namespace
