@@ -213,7 +213,7 @@ Partial Class Attendance_ODs
     End Sub
 
     Protected Sub btlReset_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btlReset.Click
-        Response.Redirect("OutDuties.aspx?Location=" + drpLocation.SelectedValue + "&Year=" + ddlYears.SelectedValue + "&Status=" + ddlStatus.SelectedValue)
+        Response.Redirect("ODs.aspx?Location=" + drpLocation.SelectedValue + "&Year=" + ddlYears.SelectedValue + "&Status=" + ddlStatus.SelectedValue)
     End Sub
     <WebMethod()>
     Public Shared Function SearchEmployees(ByVal prefixText As String, ByVal count As Integer) As List(Of String)

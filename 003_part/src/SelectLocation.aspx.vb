@@ -57,7 +57,7 @@ Partial Class Attendance_SelectLocation
         dy = Now.Day
         If Now.Day < 10 Then dy = "0" + dy
 
-        sPage = "AttendanceRegister.aspx?Location=" + drpLocation.SelectedValue + "&Year=" + CStr(yr) + "&Month=" + mth + "&Day=" + dy
+        sPage = "../Reports/AttendanceRegister.aspx?Location=" + drpLocation.SelectedValue + "&Year=" + CStr(yr) + "&Month=" + mth + "&Day=" + dy
         sPage = sPage.Replace("?", "{")
         sPage = sPage.Replace("&", "}")
         sPage = sPage.Replace("=", "[")

@@ -192,6 +192,126 @@ ALTER TABLE employees ADD COLUMN IF NOT EXISTS Photo MEDIUMTEXT NULL;
 ALTER TABLE employees ADD COLUMN IF NOT EXISTS AIFace MEDIUMTEXT NULL;
 ALTER TABLE employees ADD COLUMN IF NOT EXISTS EmployeeDevicePassword VARCHAR(100) NOT NULL DEFAULT '';
 
+-- Attendance: company settings, attendance details of employees, holidays, leave types, leaves,
+-- out-duties, comp-offs, shift types, the monthly shift schedule and period settings.
+-- Logo holds the page's image text whole (a data URL of a resized BMP runs to ~90 KB).
+ALTER TABLE company ADD COLUMN IF NOT EXISTS Logo MEDIUMTEXT NULL;
+ALTER TABLE company ADD COLUMN IF NOT EXISTS AttendanceDay VARCHAR(2) NOT NULL DEFAULT '1';
+ALTER TABLE company ADD COLUMN IF NOT EXISTS AttendanceMonth VARCHAR(2) NOT NULL DEFAULT '1';
+ALTER TABLE company ADD COLUMN IF NOT EXISTS WorkBeginTime VARCHAR(10) NOT NULL DEFAULT '09:00';
+ALTER TABLE company ADD COLUMN IF NOT EXISTS WorkEndTime VARCHAR(10) NOT NULL DEFAULT '18:00';
+ALTER TABLE company ADD COLUMN IF NOT EXISTS DuplicatePunchSeconds VARCHAR(10) NOT NULL DEFAULT '60';
+ALTER TABLE company ADD COLUMN IF NOT EXISTS PunchBeginBefore VARCHAR(10) NOT NULL DEFAULT '02:00';
+ALTER TABLE company ADD COLUMN IF NOT EXISTS PunchEndAfter VARCHAR(10) NOT NULL DEFAULT '04:00';
+ALTER TABLE company ADD COLUMN IF NOT EXISTS FullDayDuration VARCHAR(10) NOT NULL DEFAULT '08:00';
+
+-- Password: the self-service password as EncryptPassword.getEncryptedPassword stores it.
+ALTER TABLE employees ADD COLUMN IF NOT EXISTS Department VARCHAR(250) NOT NULL DEFAULT '';
+ALTER TABLE employees ADD COLUMN IF NOT EXISTS Designation VARCHAR(250) NOT NULL DEFAULT '';
+ALTER TABLE employees ADD COLUMN IF NOT EXISTS DefaultShiftCode VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE employees ADD COLUMN IF NOT EXISTS ReportingTo VARCHAR(250) NOT NULL DEFAULT '';
+ALTER TABLE employees ADD COLUMN IF NOT EXISTS WeeklyOff1 VARCHAR(20) NOT NULL DEFAULT 'Sunday';
+ALTER TABLE employees ADD COLUMN IF NOT EXISTS WeeklyOff2 VARCHAR(20) NOT NULL DEFAULT 'None';
+ALTER TABLE employees ADD COLUMN IF NOT EXISTS WeeklyOffDays VARCHAR(20) NOT NULL DEFAULT '';
+ALTER TABLE employees ADD COLUMN IF NOT EXISTS AllPunchConsideration VARCHAR(10) NOT NULL DEFAULT 'No';
+ALTER TABLE employees ADD COLUMN IF NOT EXISTS WorkStatus VARCHAR(20) NOT NULL DEFAULT 'Working';
+ALTER TABLE employees ADD COLUMN IF NOT EXISTS OverTimeApplicable VARCHAR(10) NOT NULL DEFAULT 'No';
+ALTER TABLE employees ADD COLUMN IF NOT EXISTS Password VARCHAR(128) NOT NULL DEFAULT '';
+
+-- LocationId 0 = every location.
+CREATE TABLE IF NOT EXISTS holidays (
+    Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    Name VARCHAR(250) NOT NULL,
+    LocationId INT NOT NULL DEFAULT 0,
+    `Date` DATE NOT NULL
+);
+
+CREATE TABLE IF NOT EXISTS leavetypes (
+    Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    Code VARCHAR(50) NOT NULL UNIQUE,
+    Description VARCHAR(250) NOT NULL DEFAULT ''
+);
+
+CREATE TABLE IF NOT EXISTS leaves (
+    Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    EmployeeCode VARCHAR(250) NOT NULL,
+    LeaveTypeId INT NOT NULL,
+    FromDate DATE NOT NULL,
+    ToDate DATE NOT NULL,
+    Duration VARCHAR(20) NOT NULL DEFAULT 'Full Day',
+    Status VARCHAR(20) NOT NULL DEFAULT 'Pending',
+    AppliedDate DATE NOT NULL,
+    ApprovedByCode VARCHAR(250) NOT NULL DEFAULT '',
+    ApprovedDate DATE NULL,
+    Remarks VARCHAR(1000) NOT NULL DEFAULT '',
+    KEY IX_leaves_employee (EmployeeCode)
+);
+
+CREATE TABLE IF NOT EXISTS outduties (
+    Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    EmployeeCode VARCHAR(250) NOT NULL,
+    `Date` DATE NOT NULL,
+    Duration VARCHAR(50) NOT NULL DEFAULT '',
+    Status VARCHAR(20) NOT NULL DEFAULT 'Pending',
+    AppliedDate DATE NOT NULL,
+    ApprovedByCode VARCHAR(250) NOT NULL DEFAULT '',
+    ApprovedDate DATE NULL,
+    Remarks VARCHAR(1000) NOT NULL DEFAULT '',
+    KEY IX_outduties_employee (EmployeeCode)
+);
+
+CREATE TABLE IF NOT EXISTS compoffs (
+    Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    EmployeeCode VARCHAR(250) NOT NULL,
+    `Date` DATE NOT NULL,
+    Duration VARCHAR(20) NOT NULL DEFAULT 'Full Day',
+    Status VARCHAR(20) NOT NULL DEFAULT 'Pending',
+    AppliedDate DATE NOT NULL,
+    ApprovedByCode VARCHAR(250) NOT NULL DEFAULT '',
+    ApprovedDate DATE NULL,
+    Remarks VARCHAR(1000) NOT NULL DEFAULT '',
+    KEY IX_compoffs_employee (EmployeeCode)
+);
+
+-- Times and durations "HH:mm"; PartialDay is a weekday with shorter hours, or 'None'.
+CREATE TABLE IF NOT EXISTS shifttypes (
+    Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    Code VARCHAR(50) NOT NULL UNIQUE,
+    Name VARCHAR(250) NOT NULL DEFAULT '',
+    LocationId INT NOT NULL DEFAULT 0,
+    BeginTime VARCHAR(5) NOT NULL,
+    EndTime VARCHAR(5) NOT NULL,
+    PartialDayBeginTime VARCHAR(5) NOT NULL DEFAULT '',
+    PartialDayEndTime VARCHAR(5) NOT NULL DEFAULT '',
+    PartialDay VARCHAR(20) NOT NULL DEFAULT 'None',
+    FullDayDuration VARCHAR(5) NOT NULL DEFAULT '',
+    PartialDayDuration VARCHAR(5) NOT NULL DEFAULT '',
+    PunchBeginBefore VARCHAR(5) NOT NULL DEFAULT '',
+    PunchEndAfter VARCHAR(5) NOT NULL DEFAULT ''
+);
+
+-- One row per employee and day that has a shift code other than the employee's default.
+CREATE TABLE IF NOT EXISTS shiftschedule (
+    EmployeeId INT NOT NULL,
+    ShiftDate DATE NOT NULL,
+    ShiftCode VARCHAR(50) NOT NULL,
+    PRIMARY KEY (EmployeeId, ShiftDate)
+);
+
+-- Three rows, PeriodNo 1..3.
+CREATE TABLE IF NOT EXISTS periodsettings (
+    PeriodNo INT NOT NULL PRIMARY KEY,
+    Name VARCHAR(100) NOT NULL DEFAULT '',
+    BeginTime VARCHAR(10) NOT NULL DEFAULT '',
+    EndTime VARCHAR(10) NOT NULL DEFAULT '',
+    Duration VARCHAR(10) NOT NULL DEFAULT '',
+    Status VARCHAR(1) NOT NULL DEFAULT '0'
+);
+INSERT IGNORE INTO periodsettings (PeriodNo) VALUES (1), (2), (3);
+
+-- No page of the program adds leave types, and a leave needs one.
+INSERT IGNORE INTO leavetypes (Id, Code, Description) VALUES (1, 'CL', 'Casual Leave'), (2, 'SL', 'Sick Leave'), (3, 'EL', 'Earned Leave');
+
 -- Seed: the licence row holds no valid licence; the licence authority must validate a key first.
 INSERT IGNORE INTO mastersettings (Id, ActivationCode, LicenseKey, IsValidLicense, LEmployees, LDevices)
     VALUES (1, UPPER(LEFT(REPLACE(UUID(), '-', ''), 16)), '', 0, 0, 0);

@@ -22,5 +22,24 @@ Namespace Data.Master
         Public Property EmployeeDevicePassword As String = ""
         ''' <summary>Photo as the web service stores it (encrypted base64).</summary>
         Public Property Photo As String = ""
+        ' Attendance details (Attendance/Employees.aspx).
+        Public Property Department As String = ""
+        Public Property Designation As String = ""
+        Public Property DefaultShiftCode As String = ""
+        ''' <summary>Code of the employee's manager.</summary>
+        Public Property ReportingTo As String = ""
+        ''' <summary>Weekday names or "None".</summary>
+        Public Property WeeklyOff1 As String = "Sunday"
+        Public Property WeeklyOff2 As String = "None"
+        ''' <summary>Weeks of the month WeeklyOff2 applies to, as "1,3," (trailing comma).</summary>
+        Public Property WeeklyOffDays As String = ""
+        ''' <summary>"Yes" or "No".</summary>
+        Public Property AllPunchConsideration As String = "No"
+        ''' <summary>"Working" or "Resigned".</summary>
+        Public Property WorkStatus As String = "Working"
+        ''' <summary>"Yes" or "No".</summary>
+        Public Property OverTimeApplicable As String = "No"
+        ''' <summary>Self-service password as typed; "" keeps the stored one.</summary>
+        Public Property Password As String = ""
     End Class
 End Namespace
