@@ -65,7 +65,7 @@
         <eb:SessionValueField ID="rnumb" runat="server" Key="rnumb" />
         <eb:SessionValueField ID="SessionId" runat="server" Key="SessionID" />
         <h3>System Users</h3>
-        <obout:Grid ID="grid_SystemUsers" runat="server" PageSize="20" OnInsertCommand="InsertRecord" OnDeleteCommand="DeleteRecord" OnRebind="RebindGrid">
+        <obout:Grid ID="grid_SystemUsers" runat="server" EnableViewState="false" OnInsertCommand="InsertRecord" OnDeleteCommand="DeleteRecord" OnRebind="RebindGrid">
             <Columns>
                 <obout:Column ID="Column0" DataField="UserId" HeaderText="Id" TemplateId="tplUserId" Width="50" />
                 <obout:Column ID="Column1" DataField="LoginName" HeaderText="Login Name" Width="150" />
