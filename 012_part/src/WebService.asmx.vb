@@ -60,7 +60,7 @@ Public Class WebService
             tmp = tmp - 1234567
             ' The key is today's date in "yyyyddMM" order, with day before month, in the invariant
             ' culture. The same UUID therefore encrypts to a different result each day.
-            Dim varKey As String = Now.ToString("yyyyddMM", Globalization.CultureInfo.InvariantCulture)
+            Dim varKey As String = Now.ToString("yyyyddMM", System.Globalization.CultureInfo.InvariantCulture)
             ' "+", "/" and "=" are mapped to ".", "_" and "-" so the result contains no characters
             ' that have special meaning in URLs.
             ret = Encryption64.Encrypt(tmp, varKey).Replace("+", ".").Replace("/", "_").Replace("=", "-")
@@ -512,7 +512,7 @@ Public Class WebService
         base64 = base64.Trim()
         ' Accepts only the base64 alphabet, with up to three trailing "=" and a total length that
         ' is a multiple of 4. An empty string passes this test, so callers check for "" first.
-        Return (base64.Length Mod 4 = 0) AndAlso System.Text.RegularExpressions.Regex.IsMatch(base64, "^[a-zA-Z0-9\+/]*={0,3}$", Text.RegularExpressions.RegexOptions.None)
+        Return (base64.Length Mod 4 = 0) AndAlso System.Text.RegularExpressions.Regex.IsMatch(base64, "^[a-zA-Z0-9\+/]*={0,3}$", System.Text.RegularExpressions.RegexOptions.None)
     End Function
 
     <WebMethod()> _
@@ -621,8 +621,8 @@ Public Class WebService
             ' The date is parsed with the invariant culture, and the query covers that day up to
             ' the next day. For example, "2/3/2020" means February 3, giving "2020-02-03" and
             ' "2020-02-04".
-            varDate = Convert.ToDateTime(AttendanceDate, Globalization.CultureInfo.InvariantCulture).ToString("yyyy-MM-dd")
-            varDate2 = Convert.ToDateTime(AttendanceDate, Globalization.CultureInfo.InvariantCulture).AddDays(1).ToString("yyyy-MM-dd")
+            varDate = Convert.ToDateTime(AttendanceDate, System.Globalization.CultureInfo.InvariantCulture).ToString("yyyy-MM-dd")
+            varDate2 = Convert.ToDateTime(AttendanceDate, System.Globalization.CultureInfo.InvariantCulture).AddDays(1).ToString("yyyy-MM-dd")
         Catch ex As Exception
             Return "error"
         End Try
@@ -644,14 +644,14 @@ Public Class WebService
                     ' depends on the order the rows come back in.
                     Dim itime As DateTime = Convert.ToDateTime(varTable.Rows(i)("LogDate"))
                     If i = 0 Then
-                        punchDate = itime.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
-                        varTimeIn = itime.ToString("HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
-                        varTimeOut = itime.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+                        punchDate = itime.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+                        varTimeIn = itime.ToString("HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+                        varTimeOut = itime.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
                     ElseIf Not (i = 0) And i = varTable.Rows.Count - 1 Then
-                        varTimeIn = varTimeIn + "," + itime.ToString("HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
-                        varTimeOut = itime.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+                        varTimeIn = varTimeIn + "," + itime.ToString("HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+                        varTimeOut = itime.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
                     ElseIf Not (i = 0) And Not (i = varTable.Rows.Count - 1) Then
-                        varTimeIn = varTimeIn + "," + itime.ToString("HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+                        varTimeIn = varTimeIn + "," + itime.ToString("HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
                     End If
                 Next
             End If
@@ -803,7 +803,7 @@ Public Class WebService
             ' The caller's LogDate string is passed on unchanged as the start. It is parsed here
             ' only to build the end bound, which is the following day formatted "yyyy-MM-dd" in
             ' the invariant culture.
-            varLogDate = CDate(LogDate).AddDays(1).ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture)
+            varLogDate = CDate(LogDate).AddDays(1).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
         Catch ex As Exception
             Return "error"
         End Try
@@ -880,7 +880,7 @@ Public Class WebService
         Try
             ' Same window as GetDeviceLogs: the raw LogDate as the start and the next day as the
             ' end. Illegal-log records carry no direction field.
-            varLogDate = CDate(LogDate).AddDays(1).ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture)
+            varLogDate = CDate(LogDate).AddDays(1).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
         Catch ex As Exception
             Return "error"
         End Try

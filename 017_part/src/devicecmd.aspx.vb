@@ -40,7 +40,7 @@ Partial Class devicecmd
                 nTotalBytesProcessed = 0
 
                 While nTotalBytesProcessed < nTotalBytes
-                    nTotalBytesProcessed += Request.InputStream.Read(arrData, nTotalBytesProcessed, 2048)
+                    nTotalBytesProcessed += Request.InputStream.Read(arrData, nTotalBytesProcessed, Math.Min(2048, nTotalBytes - nTotalBytesProcessed))
                 End While
 
                 strData = System.Text.Encoding.ASCII.GetString(arrData)

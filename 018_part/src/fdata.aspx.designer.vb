@@ -1,2 +1,2 @@
-Partial Class fdata
+Partial Public Class fdata
 End Class
