@@ -264,6 +264,14 @@ Public Class DevicePushTests
     End Sub
 
     <Fact>
+    Public Sub UpdateEmployeeExStoresGroupOneWhenNoGroupIsGiven()
+        Assert.Equal("success", Api("UpdateEmployeeEx", "EmployeeCode", "DPX1", "EmployeeName", "Xu", "EmployeeLocation", "DP-HQ", "EmployeeRole", "Admin User",
+                                    "EmployeeVerificationType", "1", "EmployeeExpiryFrom", "2026-01-01", "EmployeeExpiryTo", "2027-01-01", "EmployeeCardNumber", "44'55", "GroupId", "", "EmployeePhoto", ""))
+        Assert.EndsWith(",EmployeeExpiryFrom=2026-01-01,EmployeeExpiryTo=2027-01-01,GroupId=1", Api("GetEmployeeDetails", "EmployeeCode", "DPX1"))
+        Assert.Equal("4455", DatabaseConnection.Scalar("SELECT EmployeeRFIDNumber FROM employees WHERE EmployeeCode = 'DPX1'"))
+    End Sub
+
+    <Fact>
     Public Sub DevicesPunchesAndLogsAreListedThroughTheService()
         Assert.Equal("success", Api("UpdateDevice", "DeviceSerialNumber", "DPWSDEV", "DeviceName", "Service gate", "DeviceDiretion", "IN", "DeviceType", "", "TimeZone", "2",
                                     "DeviceActivationCode", "", "Location", "DP-HQ", "IsAttendanceDevice", "1"))

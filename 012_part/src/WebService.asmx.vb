@@ -203,7 +203,7 @@ Public Class WebService
         objEmployee.GroupId = GroupId
 
         If GroupId = "" Or GroupId = "0" Then
-            GroupId = "1"
+            objEmployee.GroupId = "1"
         End If
 
         If EmployeePhoto <> "" Then
