@@ -35,7 +35,7 @@ Partial Class Manage_EmployeeQR
             oBitmap.Save(stream, ImageFormat.Bmp)
             Dim bytes = stream.ToArray()
 
-            imgLogo.ImageUrl = "data:image/jpg;base64," + System.Convert.ToBase64String(bytes)
+            imgLogo.ImageUrl = "data:image/bmp;base64," + System.Convert.ToBase64String(bytes)
 
 
         End If

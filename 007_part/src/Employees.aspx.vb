@@ -275,6 +275,7 @@ Public Class Manage_Employees
         e.Record.Item("Error") = cMessage
 
         EmployeeManagement.UpdateEmployeeAccess(empobj, CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location, CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).UserId, err, False)
+        If Not err.Message = "" Then e.Record.Item("Error") = err.Message
 
     End Sub
 

@@ -312,6 +312,22 @@ INSERT IGNORE INTO periodsettings (PeriodNo) VALUES (1), (2), (3);
 -- No page of the program adds leave types, and a leave needs one.
 INSERT IGNORE INTO leavetypes (Id, Code, Description) VALUES (1, 'CL', 'Casual Leave'), (2, 'SL', 'Sick Leave'), (3, 'EL', 'Earned Leave');
 
+-- Members (Manage/Members.aspx): people enrolled on the devices who are not employees; Location
+-- is a location Code.
+CREATE TABLE IF NOT EXISTS members (
+    MemberId INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    MemberCode VARCHAR(250) NOT NULL UNIQUE,
+    MemberName VARCHAR(250) NOT NULL DEFAULT '',
+    Location VARCHAR(250) NOT NULL DEFAULT '',
+    Role VARCHAR(50) NOT NULL DEFAULT 'Normal User',
+    MemberRFIDNumber VARCHAR(100) NOT NULL DEFAULT '',
+    VerificationType INT NOT NULL DEFAULT 0,
+    ExpiryFrom DATE NOT NULL DEFAULT '2000-01-01',
+    ExpiryTo DATE NOT NULL DEFAULT '3000-01-01',
+    GroupId VARCHAR(25) NOT NULL DEFAULT '1',
+    MemberDevicePassword VARCHAR(100) NOT NULL DEFAULT ''
+);
+
 -- Seed: the licence row holds no valid licence; the licence authority must validate a key first.
 INSERT IGNORE INTO mastersettings (Id, ActivationCode, LicenseKey, IsValidLicense, LEmployees, LDevices)
     VALUES (1, UPPER(LEFT(REPLACE(UUID(), '-', ''), 16)), '', 0, 0, 0);
@@ -321,7 +337,7 @@ INSERT IGNORE INTO company (CompanyId, CompanyName) VALUES (1, 'My Company');
 -- The administrator: login admin, password admin (stored as EncryptPassword.getEncryptedPassword), every permission.
 INSERT IGNORE INTO users (UserId, LoginName, Password, RoleName, Permissions, Locations, LocationIds, PasswordExpiryDays, PasswordSetOn)
     VALUES (1, 'admin', '8c6976e5b5410415bde908bd4dee15dfb167a9c873fc4bb8a81f6f2ab448a918', 'Administrator',
-    'ViewUsers,AddUsers,EditUsers,DeleteUsers,ViewLocations,AddLocations,EditLocations,DeleteLocations,ViewEmployeesAC,AddEmployeesAC,EditEmployeesAC,DeleteEmployeesAC,EmployeeBiometrics,ViewDevices,AddDevices,EditDevices,DeleteDevices,DeviceEmployees,DeviceVisitors,DeviceGroups,DeviceTimePeriods,DeviceCommands,DeviceLogs,DeviceOPLogs,CompanySettings,ViewEmployeesAT,AddEmployeesAT,EditEmployeesAT,DeleteEmployeesAT,LeaveLimits,EditLeaveLimits,ViewHolidays,AddHolidays,EditHolidays,DeleteHolidays,ViewLeaveTypes,AddLeaveTypes,EditLeaveTypes,DeleteLeaveTypes,ViewShiftTypes,AddShiftTypes,EditShiftTypes,DeleteShiftTypes,ViewShiftSchedule,EditShiftSchedule,PeriodSettings,ViewLeaveRocords,AddLeaveRocords,EditLeaveRocords,DeleteLeaveRocords,ViewOutDutyRocords,AddOutDutyRocords,EditOutDutyRocords,DeleteOutDutyRocords,ViewCompOffRocords,AddCompOffRocords,EditCompOffRocords,DeleteCompOffRocords,ViewAttendanceRegister,EditAttendanceRegister,ViewPayComponents,AddPayComponents,EditPayComponents,DeletePayComponents,ViewSalaryStructures,AddSalaryStructures,EditSalaryStructures,DeleteSalaryStructures,ViewPayCycles,AddPayCycles,EditPayCycles,DeletePayCycles,ViewPayslips,EditPayslips,ExportSalaryStructures,ExportPaySlips,PayslipReport,Reports,VisitorLogs,ViewVisitorCards,AddVisitorCards,EditVisitorCards,DeleteVisitorCards,ViewVisitorDesks,AddVisitorDesks,EditVisitorDesks,DeleteVisitorDesks,ImportEmployees,ExportEmployees,ImportEmployeesA,ExportEmployeesA,ImportEmployeesShiftSchedule,ExportEmployeesShiftSchedule,ImportLeaveLimits,ExportLeaveLimits,ImportDevices,ExportDevices,ExportLogs,ParalellLogsExport,Webhook,FileUpload,DatabaseSettings,APISettings,License',
+    'ViewUsers,AddUsers,EditUsers,DeleteUsers,ViewLocations,AddLocations,EditLocations,DeleteLocations,ViewEmployeesAC,AddEmployeesAC,EditEmployeesAC,DeleteEmployeesAC,EmployeeBiometrics,ViewMembersAC,EditMembersAC,DeleteMembersAC,EmployeeTimePeriods,ViewDevices,AddDevices,EditDevices,DeleteDevices,DeviceEmployees,DeviceVisitors,DeviceGroups,DeviceTimePeriods,DeviceCommands,DeviceLogs,DeviceOPLogs,CompanySettings,ViewEmployeesAT,AddEmployeesAT,EditEmployeesAT,DeleteEmployeesAT,LeaveLimits,EditLeaveLimits,ViewHolidays,AddHolidays,EditHolidays,DeleteHolidays,ViewLeaveTypes,AddLeaveTypes,EditLeaveTypes,DeleteLeaveTypes,ViewShiftTypes,AddShiftTypes,EditShiftTypes,DeleteShiftTypes,ViewShiftSchedule,EditShiftSchedule,PeriodSettings,ViewLeaveRocords,AddLeaveRocords,EditLeaveRocords,DeleteLeaveRocords,ViewOutDutyRocords,AddOutDutyRocords,EditOutDutyRocords,DeleteOutDutyRocords,ViewCompOffRocords,AddCompOffRocords,EditCompOffRocords,DeleteCompOffRocords,ViewAttendanceRegister,EditAttendanceRegister,ViewPayComponents,AddPayComponents,EditPayComponents,DeletePayComponents,ViewSalaryStructures,AddSalaryStructures,EditSalaryStructures,DeleteSalaryStructures,ViewPayCycles,AddPayCycles,EditPayCycles,DeletePayCycles,ViewPayslips,EditPayslips,ExportSalaryStructures,ExportPaySlips,PayslipReport,Reports,VisitorLogs,ViewVisitorCards,AddVisitorCards,EditVisitorCards,DeleteVisitorCards,ViewVisitorDesks,AddVisitorDesks,EditVisitorDesks,DeleteVisitorDesks,ImportEmployees,ExportEmployees,ImportEmployeesA,ExportEmployeesA,ImportEmployeesShiftSchedule,ExportEmployeesShiftSchedule,ImportLeaveLimits,ExportLeaveLimits,ImportDevices,ExportDevices,ExportLogs,ParalellLogsExport,Webhook,FileUpload,DatabaseSettings,APISettings,License',
     '', '', 0, CURDATE());
 
 -- Verification types a device offers; 0 leaves the choice to the device.

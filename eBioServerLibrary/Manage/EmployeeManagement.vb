@@ -57,6 +57,8 @@ Namespace Manage
                         "VerificationType = @p6, ExpiryFrom = @p7, ExpiryTo = @p8, GroupId = @p9 WHERE EmployeeId = @p10", Employee.EmployeeCode, Employee.EmployeeName, Employee.Location,
                         Employee.AttendanceLocationId, Employee.Role, Employee.EmployeeRFIDNumber, CInt(Employee.VerificationType), fromDate, toDate, Employee.GroupId, id)
                 End If
+                ' The device keypad password as Manage/Employees.aspx sends it; "" keeps the stored one.
+                If Employee.EmployeeDevicePassword <> "" Then DatabaseConnection.Execute("UPDATE employees SET EmployeeDevicePassword = @p0 WHERE EmployeeCode = @p1", Employee.EmployeeDevicePassword, Employee.EmployeeCode)
             Catch ex As Exception
                 err.Message = ex.Message
             End Try

@@ -4,7 +4,8 @@ Namespace Data.Admin
         Public Property UserId As Integer
         Public Property Login As String = ""
         Public Property Password As String = ""
-        Public Property PermissionList As String = ""
+        ''' <summary>The permission names; assigned from and read as the stored text "Name1,Name2,...".</summary>
+        Public Property PermissionList As PermissionNames = New PermissionNames()
         ''' <summary>Comma list of location codes the user is limited to; "" = all.</summary>
         Public Property Location As String = ""
         Public Property LocationIds As String = ""
