@@ -281,12 +281,12 @@ Partial Public Class Reports_MonthlyAttendance
                         TotalHolidayPresents += dr(0)("HolidayPresent")
                         TotalCompOffs += dr(0)("CompOff")
 
+                        ' Each used row is removed, so later lookups for other employees scan a
+                        ' smaller table.
+                        dtAttendance.Rows.Remove(dr(0))
                     End If
                     currentDate = currentDate.AddDays(1)
                     cnt += 1
-                    ' Each used row is removed, so later lookups for other employees scan a
-                    ' smaller table.
-                    dtAttendance.Rows.Remove(dr(0))
                 End While
 
                 NewRow("Present") = TotalPresents

@@ -274,6 +274,7 @@ Partial Class Reports_PeriodWise
                 drReport.Item("Designation") = EmployeeObj.Designation
 
                 Summary = ""
+                P1Pre = 0 : P2Pre = 0 : P3Pre = 0
                 ' I1 runs from 1 to the number of days in the range and picks the numbered column
                 ' set, for example P1InTime1 up to P1InTime31.
                 Dim I1 As Integer = 1
@@ -325,9 +326,8 @@ Partial Class Reports_PeriodWise
                             P3Pre += 1
                         End If
 
+                        dtAttendance.Rows.Remove(drSerachResult(0))
                     End If
-
-                    dtAttendance.Rows.Remove(drSerachResult(0))
 
                     date1 = date1.AddDays(1)
                     I1 = I1 + 1

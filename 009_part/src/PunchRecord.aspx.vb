@@ -58,9 +58,9 @@ Public Class Reports_PunchRecord
             Dim CYear As Integer = Now.Year()
             Dim CMonth As String = Now.Month()
             Dim CDay As String = Now.Day()
-            Dim FYear As Integer = CYear
-            Dim FMonth As String = CMonth
-            Dim FDay As String = CDay
+            Dim FYear As Integer = Now.AddMonths(-1).AddDays(1).Year()
+            Dim FMonth As String = Now.AddMonths(-1).AddDays(1).Month()
+            Dim FDay As String = Now.AddMonths(-1).AddDays(1).Day()
 
             ' Pads to two digits to match the list values, so month 3 becomes "03".
             If Now.Month() < 10 Then

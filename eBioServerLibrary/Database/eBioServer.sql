@@ -328,6 +328,10 @@ CREATE TABLE IF NOT EXISTS members (
     MemberDevicePassword VARCHAR(100) NOT NULL DEFAULT ''
 );
 
+-- Reports (issue 9): the days of each leave type an employee is allotted per attendance year
+-- (the leave summary's Leaves Alloted; no page sets it, 0 until set in the database).
+ALTER TABLE leavetypes ADD COLUMN IF NOT EXISTS LeavesAlloted DECIMAL(6,1) NOT NULL DEFAULT 0;
+
 -- Seed: the licence row holds no valid licence; the licence authority must validate a key first.
 INSERT IGNORE INTO mastersettings (Id, ActivationCode, LicenseKey, IsValidLicense, LEmployees, LDevices)
     VALUES (1, UPPER(LEFT(REPLACE(UUID(), '-', ''), 16)), '', 0, 0, 0);

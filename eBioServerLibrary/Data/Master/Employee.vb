@@ -9,6 +9,8 @@ Namespace Data.Master
         Public Property Location As String = ""
         ''' <summary>Id of the employee's base (attendance) location.</summary>
         Public Property AttendanceLocationId As Integer
+        ''' <summary>Code of the base location (the attendance reports set it).</summary>
+        Public Property AttendanceLocation As String = ""
         ''' <summary>"Normal User" or "Admin User".</summary>
         Public Property Role As String = "Normal User"
         ''' <summary>Code of a verification type.</summary>
