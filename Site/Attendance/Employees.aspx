@@ -62,7 +62,7 @@
                 <obout:GridTemplate ID="tplAddBtn" runat="server"><Template><a href="#" onclick="return AddEmployee();">Add</a></Template></obout:GridTemplate>
             </Templates>
         </obout:Grid>
-        <fly:Flyout ID="Flyout1" runat="server">
+        <fly:Flyout ID="Flyout1" runat="server" style="background:#fff;border:1px solid #8aa;padding:8px;">
             <table>
                 <tr><td>Employee Code</td><td><asp:TextBox ID="txt_Employeecode" runat="server" MaxLength="250" /></td></tr>
                 <tr><td>Employee Name</td><td><asp:TextBox ID="txt_employeeName" runat="server" MaxLength="250" /></td></tr>

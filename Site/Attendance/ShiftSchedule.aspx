@@ -71,7 +71,7 @@
                 <obout:GridTemplate ID="tplEditBtn" runat="server"><Template><a href="#" onclick="return EditSchedule(this, '<%# Eval("EmployeeId") %>');">Edit</a></Template></obout:GridTemplate>
             </Templates>
         </obout:Grid>
-        <fly:Flyout ID="Flyout1" runat="server">
+        <fly:Flyout ID="Flyout1" runat="server" style="background:#fff;border:1px solid #8aa;padding:8px;">
             <table>
                 <tr><td colspan="8"><span id="lblEmployee"></span> (shift codes; empty = default shift)</td></tr>
                 <tr><td>1</td><td>2</td><td>3</td><td>4</td><td>5</td><td>6</td><td>7</td><td>8</td></tr>

@@ -52,7 +52,7 @@
                 <obout:GridTemplate ID="tplAddBtn" runat="server"><Template><a href="#" onclick="return AddShift();">Add</a></Template></obout:GridTemplate>
             </Templates>
         </obout:Grid>
-        <fly:Flyout ID="Flyout1" runat="server">
+        <fly:Flyout ID="Flyout1" runat="server" style="background:#fff;border:1px solid #8aa;padding:8px;">
             <table>
                 <tr><td>Code</td><td><asp:TextBox ID="txt_Code" runat="server" MaxLength="50" /></td></tr>
                 <tr><td>Name</td><td><asp:TextBox ID="txt_Name" runat="server" MaxLength="250" /></td></tr>

@@ -19,6 +19,9 @@ function OpenForm(idField, id) {
     SetValue(idField, id);
     $id('Lbl_InvalidError').innerHTML = '';
     window['Flyout1'].Open();
+    var f = $id('Flyout1');
+    f.style.left = (window.pageXOffset + 20) + 'px';
+    f.style.top = (window.pageYOffset + 40) + 'px';
     return false;
 }
 function CloseForm() { window['Flyout1'].Close(); return false; }
