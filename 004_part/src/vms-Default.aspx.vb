@@ -19,7 +19,7 @@ Public Class vms_Default
     End Property
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Session("VMSLoginName") = Nothing
+        Session("VisitorDeskName") = Nothing
         If Not IsPostBack Then
             divError.Visible = False
 

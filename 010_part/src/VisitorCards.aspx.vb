@@ -180,8 +180,8 @@ Partial Class Visitor_VisitorCards
         End If
         Dim strMode As String
         strMode = "Access Locations updated Successfully."
-        e.Record("Error") = strMode
         VisitorCardManagement.UpdateVisitorCardAccess(VisitorCardAccess, CType(Session("LoginUser"), User).Location, CType(Session("LoginUser"), User).UserId, _ErrorObj, False)
+        e.Record("Error") = If(_ErrorObj.Message <> "", _ErrorObj.Message, strMode)
     End Sub
 
     Public Sub DeleteRecord(ByVal sender As Object, ByVal e As Obout.Grid.GridRecordEventArgs)

@@ -332,6 +332,50 @@ CREATE TABLE IF NOT EXISTS members (
 -- (the leave summary's Leaves Alloted; no page sets it, 0 until set in the database).
 ALTER TABLE leavetypes ADD COLUMN IF NOT EXISTS LeavesAlloted DECIMAL(6,1) NOT NULL DEFAULT 0;
 
+-- Visitor management (issue 13). A desk signs in with its login and the token the web service
+-- makes from its UUID (a number); LocationId 0 = every location.
+CREATE TABLE IF NOT EXISTS visitordesks (
+    Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    UUID VARCHAR(20) NOT NULL UNIQUE,
+    Name VARCHAR(250) NOT NULL DEFAULT '',
+    LocationId INT NOT NULL DEFAULT 0,
+    LoginName VARCHAR(100) NOT NULL UNIQUE,
+    Password VARCHAR(128) NOT NULL
+);
+
+-- Cards handed to visitors: LocationId is the base location, Location the Codes of the locations
+-- the card gives access to, comma-separated.
+CREATE TABLE IF NOT EXISTS visitorcards (
+    Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    Name VARCHAR(250) NOT NULL,
+    CardNumber VARCHAR(100) NOT NULL DEFAULT '',
+    LocationId INT NOT NULL DEFAULT 0,
+    Location VARCHAR(2000) NOT NULL DEFAULT '',
+    ExpiryFrom DATE NOT NULL,
+    ExpiryTo DATE NOT NULL
+);
+
+-- Visits: ToMeetCode is the employee met; VisitorCardId 0 = no card; Photo a data URL.
+CREATE TABLE IF NOT EXISTS visitorlogs (
+    Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    LocationId INT NOT NULL DEFAULT 0,
+    VisitorDeskId INT NOT NULL DEFAULT 0,
+    VisitorCardId INT NOT NULL DEFAULT 0,
+    Name VARCHAR(250) NOT NULL,
+    Company VARCHAR(250) NOT NULL DEFAULT '',
+    Designation VARCHAR(250) NOT NULL DEFAULT '',
+    ContactNumber VARCHAR(100) NOT NULL DEFAULT '',
+    Email VARCHAR(250) NOT NULL DEFAULT '',
+    Purpose VARCHAR(1000) NOT NULL DEFAULT '',
+    ToMeetCode VARCHAR(250) NOT NULL DEFAULT '',
+    Remarks VARCHAR(1000) NOT NULL DEFAULT '',
+    Status VARCHAR(10) NOT NULL DEFAULT 'IN',
+    InDate DATETIME NOT NULL,
+    OutDate DATETIME NOT NULL,
+    Photo MEDIUMTEXT NULL,
+    KEY IX_visitorlogs_indate (InDate)
+);
+
 -- Seed: the licence row holds no valid licence; the licence authority must validate a key first.
 INSERT IGNORE INTO mastersettings (Id, ActivationCode, LicenseKey, IsValidLicense, LEmployees, LDevices)
     VALUES (1, UPPER(LEFT(REPLACE(UUID(), '-', ''), 16)), '', 0, 0, 0);
