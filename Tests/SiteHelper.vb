@@ -159,7 +159,9 @@ Public Class Browser
             Next
         End If
         Dim action As String = WebUtility.HtmlDecode(Regex.Match(Current.Html, "<form[^>]*action=""([^""]*)""").Groups(1).Value)
-        Dim request As New HttpRequestMessage(HttpMethod.Post, New Uri(Current.Url, action)) With {.Content = New FormUrlEncodedContent(fields)}
+        Dim request As New HttpRequestMessage(HttpMethod.Post, New Uri(Current.Url, action)) With {
+            .Content = New StringContent(String.Join("&", fields.Select(Function(f) WebUtility.UrlEncode(f.Key) & "=" & WebUtility.UrlEncode(f.Value))),
+                                         Encoding.UTF8, "application/x-www-form-urlencoded")}
         Return Send(request)
     End Function
 
