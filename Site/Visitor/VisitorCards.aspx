@@ -1,5 +1,5 @@
 <%@ Page Language="C#" AutoEventWireup="false" Inherits="Visitor_VisitorCards" %>
-<%-- The access lists are filled by script and never posted: they are disabled except while the window is open. --%>
+<%-- The access lists are filled by script. A browser does not post them (disabled except while the window is open); their empty item matches the empty value a form post without script sends. --%>
 <%@ Register Src="~/header.ascx" TagName="header" TagPrefix="uc" %>
 <!DOCTYPE html>
 <html>
