@@ -149,6 +149,20 @@ Public Class AdminTests
         Assert.Contains(">Delete</a>", SignInAs("admin", "admin").Get("Admin/Users2.aspx").Html)
     End Sub
 
+    ''' <summary>The web service's UpdateLocation over SOAP 1.1; returns its result text.</summary>
+    Private Function UpdateLocationThroughWebService(userName As String, password As String, code As String) As String
+        Dim body As String = "<?xml version=""1.0"" encoding=""utf-8""?><soap:Envelope xmlns:soap=""http://schemas.xmlsoap.org/soap/envelope/""><soap:Body>" &
+            "<UpdateLocation xmlns=""http://tempuri.org/""><UserName>" & userName & "</UserName><Password>" & password & "</Password>" &
+            "<LocationCode>" & code & "</LocationCode><LocationDescription>api</LocationDescription></UpdateLocation></soap:Body></soap:Envelope>"
+        Using client As New Net.Http.HttpClient()
+            Dim request As New Net.Http.HttpRequestMessage(Net.Http.HttpMethod.Post, Site.BaseUrl & "WebService.asmx") With {
+                .Content = New Net.Http.StringContent(body, Encoding.UTF8, "text/xml")}
+            request.Headers.Add("SOAPAction", """http://tempuri.org/UpdateLocation""")
+            Dim reply As String = client.SendAsync(request).Result.Content.ReadAsStringAsync().Result
+            Return Text.RegularExpressions.Regex.Match(reply, "<UpdateLocationResult>(.*?)</UpdateLocationResult>").Groups(1).Value
+        End Using
+    End Function
+
     <Fact>
     Public Sub ApiSettingsAreSavedShownAgainWithoutTheCodeAndGrantTheWebServiceLogin()
         Dim b As Browser = SignInAs("admin", "admin")
@@ -159,8 +173,10 @@ Public Class AdminTests
         page = b.Get("Admin/APISettings.aspx")
         Assert.Equal("erp", page.Value("Txt_APIUserName"))
         Assert.Equal("", page.Value("Txt_APICode"))
-        Assert.True(DatabaseConnection.IsValidAPILogin("erp", "S3cret!"))
-        Assert.False(DatabaseConnection.IsValidAPILogin("erp", "wrong"))
+        Assert.Equal("success", UpdateLocationThroughWebService("erp", "S3cret!", "APILOC"))
+        Assert.Equal("error", UpdateLocationThroughWebService("erp", "wrong", "APILOC2"))
+        Assert.Equal("", Convert.ToString(DatabaseConnection.Scalar("SELECT Code FROM locations WHERE Code = 'APILOC2'")))
+        Assert.Equal("APILOC", Convert.ToString(DatabaseConnection.Scalar("SELECT Code FROM locations WHERE Code = 'APILOC'")))
         b.Post("Btn_Save", New Dictionary(Of String, String) From {{"Txt_APIUserName", "erp2"}, {"Txt_APICode", ""}})
         Assert.True(DatabaseConnection.IsValidAPILogin("erp2", "S3cret!"))
         Assert.False(DatabaseConnection.IsValidAPILogin("erp", "S3cret!"))
