@@ -152,7 +152,7 @@ Partial Class Payroll_ExportPayslips
                         ' payslip column name, in the same order as the header, so headers and
                         ' cells stay aligned. A DBNull value gives an empty cell, and only the
                         ' text before the first "|" is written.
-                        temp += IIf(IsDBNull(Row(PayComponent("Id"))), "", Row(PayComponent("Id").ToString)).ToString.Split("|")(0) + ","
+                        temp += IIf(IsDBNull(Row(PayComponent("Id").ToString)), "", Row(PayComponent("Id").ToString)).ToString.Split("|")(0) + ","
                     Next
                     temp = temp + Row("GrossSalary") + "," + Row("NetSalary") + "," + Row("Remarks")
                 End If

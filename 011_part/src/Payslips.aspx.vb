@@ -74,7 +74,7 @@ Partial Public Class Payroll_Payslips
             'Hide and show stuff according to permissions
             Dim intCount As Integer
 
-            If CType(Session("LoginUser"), User).PermissionList.Contains("EditLeaveRocords") = False Then
+            If CType(Session("LoginUser"), User).PermissionList.Contains("EditPayslips") = False Then
                 intCount = 0
                 Do Until intCount = Dg_List.Columns.Count
                     If Dg_List.Columns(intCount).HeaderText = "Edit" Then
@@ -86,7 +86,7 @@ Partial Public Class Payroll_Payslips
                 Loop
             End If
 
-            If CType(Session("LoginUser"), User).PermissionList.Contains("DeleteLeaveRocords") = False Then
+            If CType(Session("LoginUser"), User).PermissionList.Contains("EditPayslips") = False Then
                 intCount = 0
                 Do Until intCount = Dg_List.Columns.Count
                     If Dg_List.Columns(intCount).HeaderText = "Delete" Then

@@ -376,6 +376,56 @@ CREATE TABLE IF NOT EXISTS visitorlogs (
     KEY IX_visitorlogs_indate (InDate)
 );
 
+-- Payroll (issue 10). Component values are text, as the CSV exports join them. An open pay cycle
+-- has a payslip per employee with a salary structure in effect on its ToDate; payslipcomponents
+-- holds the final values edited on a payslip (and all of them once the cycle is 'Freezed').
+CREATE TABLE IF NOT EXISTS paycomponents (
+    Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    Name VARCHAR(250) NOT NULL UNIQUE,
+    Type VARCHAR(20) NOT NULL DEFAULT 'Addition',
+    SortOrder INT NOT NULL DEFAULT 0
+);
+
+CREATE TABLE IF NOT EXISTS paycycles (
+    Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    Name VARCHAR(250) NOT NULL,
+    FromDate DATE NOT NULL,
+    ToDate DATE NOT NULL,
+    PayDate DATE NOT NULL,
+    Status VARCHAR(20) NOT NULL DEFAULT 'Open'
+);
+
+CREATE TABLE IF NOT EXISTS salarystructures (
+    Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    EmployeeId INT NOT NULL,
+    EffectiveDate DATE NOT NULL,
+    Remarks VARCHAR(1000) NOT NULL DEFAULT '',
+    UNIQUE KEY UK_salarystructures (EmployeeId, EffectiveDate)
+);
+
+CREATE TABLE IF NOT EXISTS salarystructurecomponents (
+    SalaryStructureId INT NOT NULL,
+    PayComponentId INT NOT NULL,
+    Value VARCHAR(50) NOT NULL,
+    PRIMARY KEY (SalaryStructureId, PayComponentId)
+);
+
+CREATE TABLE IF NOT EXISTS payslips (
+    Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    PayCycleId INT NOT NULL,
+    EmployeeId INT NOT NULL,
+    Remarks VARCHAR(1000) NOT NULL DEFAULT '',
+    UNIQUE KEY UK_payslips (PayCycleId, EmployeeId)
+);
+
+CREATE TABLE IF NOT EXISTS payslipcomponents (
+    PayslipId INT NOT NULL,
+    PayComponentId INT NOT NULL,
+    FinalValue VARCHAR(50) NOT NULL,
+    Remarks VARCHAR(1000) NOT NULL DEFAULT '',
+    PRIMARY KEY (PayslipId, PayComponentId)
+);
+
 -- Seed: the licence row holds no valid licence; the licence authority must validate a key first.
 INSERT IGNORE INTO mastersettings (Id, ActivationCode, LicenseKey, IsValidLicense, LEmployees, LDevices)
     VALUES (1, UPPER(LEFT(REPLACE(UUID(), '-', ''), 16)), '', 0, 0, 0);
