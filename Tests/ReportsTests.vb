@@ -192,6 +192,36 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub PayslipsListCyclesOfTheYearSuggestEmployeesAndShowThePay()
+        DatabaseConnection.Execute("INSERT IGNORE INTO paycomponents (Name, Type, SortOrder) VALUES ('RPT Basic', 'Addition', 1), ('RPT PF', 'Deduction', 2)")
+        If DatabaseConnection.Scalar("SELECT Id FROM paycycles WHERE Name = 'RPT Mar 2025'") Is Nothing Then
+            DatabaseConnection.Execute("INSERT INTO paycycles (Name, FromDate, ToDate, PayDate) VALUES ('RPT Mar 2025', '2025-03-01', '2025-03-31', '2025-03-31')")
+        End If
+        Dim cycle As String = CStr(DatabaseConnection.Scalar("SELECT Id FROM paycycles WHERE Name = 'RPT Mar 2025'"))
+        DatabaseConnection.Execute("INSERT IGNORE INTO salarystructures (EmployeeId, EffectiveDate) SELECT EmployeeId, '2025-01-01' FROM employees WHERE EmployeeCode = 'RPT1'")
+        DatabaseConnection.Execute("REPLACE INTO salarystructurecomponents (SalaryStructureId, PayComponentId, Value) SELECT s.Id, k.Id, IF(k.Name = 'RPT Basic', '5000', '600') " &
+            "FROM salarystructures s JOIN employees e ON e.EmployeeId = s.EmployeeId CROSS JOIN paycomponents k WHERE e.EmployeeCode = 'RPT1' AND k.Name LIKE 'RPT %'")
+
+        Dim b As Browser = SignedIn()
+        b.Get("Reports/Payslips.aspx")
+        Dim page As WebPage = b.Post("", New Dictionary(Of String, String) From {{"__EVENTTARGET", "ddlFromYears"}, {"ddlFromYears", "2025"}})
+        Assert.Contains(">RPT Mar 2025</option>", Regex.Match(page.Html, "id=""ddlPayCycle"".*?</select>", RegexOptions.Singleline).Value)
+
+        Using client As New HttpClient()
+            Dim request As New HttpRequestMessage(HttpMethod.Post, Site.BaseUrl & "Reports/Payslips.aspx/SearchEmployees") With {
+                .Content = New StringContent("{""prefixText"":""RPT"",""count"":10}", Encoding.UTF8, "application/json")}
+            request.Headers.Add("Cookie", "ASP.NET_SessionId=" & b.Cookie("ASP.NET_SessionId"))
+            Dim json As String = client.SendAsync(request).Result.Content.ReadAsStringAsync().Result
+            Assert.Contains("""RPT1:Asha Rao""", json)
+        End Using
+
+        Dim report As WebPage = Run("Payslips.aspx", New Dictionary(Of String, String) From {{"ddlFromYears", "2025"}, {"ddlPayCycle", cycle}, {"txt_EmployeeCode", "RPT1:Asha Rao"}}, b, False)
+        Dim slip = ReportRows(report, "PayslipDataSet").Single()
+        Assert.Equal({"Employee Code: RPT1", "Net Salary: 4400", "5000", "600", "RPT PF"}, {slip("EmployeeCode"), slip("NetSalary"), slip("TotalAdditions"), slip("TotalDeductions"), slip("DeductionsText").Trim()})
+        Assert.Contains("Payslip of RPT Mar 2025", report.Html)
+    End Sub
+
+    <Fact>
     Public Sub ReportsRefuseAMissingLocationAndToBeforeFrom()
         Dim b As Browser = SignedIn()
         Dim values As Dictionary(Of String, String) = Day("", "2025-03-03")
