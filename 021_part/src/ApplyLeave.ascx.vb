@@ -79,7 +79,7 @@ Public Class ess_ApplyLeave
         m_Leave.EmployeeCode = Session("EmployeeCode")
         m_Leave.Status = "Pending"
         m_Leave.ApprovedByCode = ""
-        m_Leave.ApprovedDate = Now.Year.ToString & "-" & IIf(Now.Month < 10, "" & Now.Month, Now.Month.ToString) & "-" + IIf(Now.Day < 10, "" & Now.Day, Now.Day.ToString)
+        m_Leave.ApprovedDate = Now.Year.ToString & "-" & IIf(Now.Month < 10, "0" & Now.Month, Now.Month.ToString) & "-" + IIf(Now.Day < 10, "0" & Now.Day, Now.Day.ToString)
         m_Leave.Remarks = txt_Remarks.Text.Replace("'", "")
 
         LeaveManagement.AddUpdateLeave(m_Leave, "", "", m_Err)

@@ -104,7 +104,7 @@ Partial Class ess_Attendance
                 ElseIf drAtn("Absent") = "0.5" Then
                     Absent = Absent.Replace("Absent", "½Absent")
                 End If
-                If drAtn("LateBy") = "0" And drAtn("LateBy") = "0" Then
+                If drAtn("LateBy") = "0" And drAtn("EarlyBy") = "0" Then
                     LateEarly = ""
                 End If
                 If drAtn("Leave") = "0" Then

@@ -129,8 +129,8 @@ Partial Public Class ess_Dashboard
                 Else
                     Absent += 1
                 End If
-                ' Any day with a nonzero LateBy adds exactly one to Late, whatever the minutes.
-                If drAttendance("LateBy") = "0" And drAttendance("LateBy") = "0" Then
+                ' Any day with a nonzero LateBy or EarlyBy adds exactly one to Late, whatever the minutes.
+                If drAttendance("LateBy") = "0" And drAttendance("EarlyBy") = "0" Then
                     strLateOrEarly = ""
                 Else
                     Late += 1
