@@ -35,11 +35,10 @@
             <oem:MenuItem ID="MenuItem40" runat="server" Text="Locations" NavigateUrl="Manage/Locations.aspx" Target="content" />
             <oem:MenuItem ID="MenuItem2" runat="server" Text="Employees" NavigateUrl="Manage/Employees.aspx" Target="content" />
             <oem:MenuItem ID="MenuItem17" runat="server" Text="Members" NavigateUrl="Manage/Members.aspx" Target="content" />
-            <oem:MenuItem ID="MenuItem74" runat="server" Text="Employee Time Periods" NavigateUrl="Manage/EmployeeTimePeriods.aspx" Target="content" />
-            <oem:MenuItem ID="MenuItem19" runat="server" Text="Devices" NavigateUrl="Manage/DeviceList.aspx" Target="content" />
-            <oem:MenuItem ID="MenuItem7" runat="server" Text="Device Commands" NavigateUrl="Manage/DeviceCommands.aspx" Target="content" />
-            <oem:MenuItem ID="MenuItem46" runat="server" Text="Device Logs" NavigateUrl="Manage/DeviceLogs.aspx" Target="content" />
-            <oem:MenuItem runat="server" Text="Illegal Device Logs" NavigateUrl="Manage/DeviceLogsillegal.aspx" Target="content" />
+            <oem:MenuItem ID="MenuItem74" runat="server" Text="Devices" NavigateUrl="Manage/DeviceList.aspx" Target="content" />
+            <oem:MenuItem ID="MenuItem19" runat="server" Text="Device Commands" NavigateUrl="Manage/DeviceCommands.aspx" Target="content" />
+            <oem:MenuItem ID="MenuItem7" runat="server" Text="Device Logs" NavigateUrl="Manage/DeviceLogs.aspx" Target="content" />
+            <oem:MenuItem ID="MenuItem46" runat="server" Text="Illegal Device Logs" NavigateUrl="Manage/DeviceLogsillegal.aspx" Target="content" />
             <oem:MenuItem runat="server" Text="Device Operation Logs" NavigateUrl="Manage/DeviceOPLogs.aspx" Target="content" />
         </oem:EasyMenu>
         <oem:EasyMenu ID="EasymenuAttendance" runat="server" AttachTo="MenuAttendanceManagement">
