@@ -147,7 +147,7 @@ Public Class Browser
         For Each sel As Match In Regex.Matches(Current.Html, "<select[^>]*name=""([^""]+)""[^>]*>(.*?)</select>", RegexOptions.Singleline)
             Dim opt As Match = Regex.Match(sel.Groups(2).Value, "<option[^>]*selected[^>]*value=""([^""]*)""")
             If Not opt.Success Then opt = Regex.Match(sel.Groups(2).Value, "<option[^>]*value=""([^""]*)""")
-            fields(sel.Groups(1).Value) = WebUtility.HtmlDecode(opt.Groups(1).Value)
+            If opt.Success Then fields(sel.Groups(1).Value) = WebUtility.HtmlDecode(opt.Groups(1).Value)
         Next
         For Each area As Match In Regex.Matches(Current.Html, "<textarea[^>]*name=""([^""]+)""[^>]*>(.*?)</textarea>", RegexOptions.Singleline)
             fields(area.Groups(1).Value) = WebUtility.HtmlDecode(area.Groups(2).Value).TrimStart(ControlChars.Cr, ControlChars.Lf)
