@@ -20,7 +20,7 @@ Partial Public Class Manage_DeviceCommands
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents MyHeader As Global.ASP.header
+    Protected WithEvents MyHeader As Global.header
 
     '''<summary>
     '''Hdn_DeviceCommandId control.

@@ -674,6 +674,7 @@ Public Class Manage_DeviceList
                 If objErrorObj.Message = "" Then
                     Dim strOpStamp1 As String = "0"
                     objErrorObj = New eBioServerLibrary.Data.Common.ErrorObj
+                    eBioServerLibrary.Manage.DeviceManagement.UpdateDeviceOpStamp(strDeviceId, strOpStamp1, objErrorObj)
                 End If
 
 

@@ -20,7 +20,7 @@ Partial Public Class Manage_DeviceOPLogs
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents Header1 As Global.ASP.header
+    Protected WithEvents Header1 As Global.header
 
     '''<summary>
     '''MyHeader control.
@@ -29,7 +29,7 @@ Partial Public Class Manage_DeviceOPLogs
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents MyHeader As Global.ASP.header
+    Protected WithEvents MyHeader As Global.header
 
     '''<summary>
     '''ddlFromDate control.

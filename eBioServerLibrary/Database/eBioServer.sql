@@ -426,6 +426,21 @@ CREATE TABLE IF NOT EXISTS payslipcomponents (
     PRIMARY KEY (PayslipId, PayComponentId)
 );
 
+-- Device pages (issue 6): access groups of a device (GroupId 0..99), each with a verification
+-- type, whether holidays apply, and up to three of the device's time periods (0 = none).
+CREATE TABLE IF NOT EXISTS devicegroups (
+    Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    DeviceId INT NOT NULL,
+    GroupId INT NOT NULL,
+    Name VARCHAR(50) NOT NULL DEFAULT '',
+    VerificationCode VARCHAR(10) NOT NULL DEFAULT '0',
+    IsHolidayApplicable VARCHAR(1) NOT NULL DEFAULT '0',
+    TimePeriod1 INT NOT NULL DEFAULT 0,
+    TimePeriod2 INT NOT NULL DEFAULT 0,
+    TimePeriod3 INT NOT NULL DEFAULT 0,
+    UNIQUE KEY UK_devicegroups (DeviceId, GroupId)
+);
+
 -- Seed: the licence row holds no valid licence; the licence authority must validate a key first.
 INSERT IGNORE INTO mastersettings (Id, ActivationCode, LicenseKey, IsValidLicense, LEmployees, LDevices)
     VALUES (1, UPPER(LEFT(REPLACE(UUID(), '-', ''), 16)), '', 0, 0, 0);

@@ -57,8 +57,10 @@ Namespace Manage
         ''' <summary>
         ''' Queues a command for the device. CreatedOn ("yyyy-MM-dd HH:mm") is when it was queued;
         ''' ExecutedOn ("2000-01-01" = not yet) becomes the time the device reports its result.
+        ''' err.Message is cleared first: the device list passes one ErrorObj for device after device.
         ''' </summary>
         Public Shared Sub AddDeviceCommand(DeviceId As String, Command As Data.Master.DeviceCommand, CreatedOn As String, ExecutedOn As String, ByRef err As ErrorObj)
+            err.Message = ""
             Try
                 If CInt(DatabaseConnection.Scalar("SELECT COUNT(*) FROM devices WHERE DeviceId = @p0", DeviceId)) = 0 Then
                     err.Message = "Device not found."

@@ -4,7 +4,7 @@ Namespace Manage
     ''' <summary>Devices and their punch logs.</summary>
     Public Class DeviceManagement
 
-        Private Const LogColumns As String = "l.DeviceLogId, l.LogDate, l.DownloadDate, l.EmployeeCode, d.DeviceName, d.SerialNumber, l.Direction, d.DeviceDirection, " &
+        Private Const LogColumns As String = "l.DeviceLogId, l.DeviceId, l.LogDate, l.DownloadDate, l.EmployeeCode, d.DeviceName, d.SerialNumber, l.Direction, d.DeviceDirection, " &
             "IFNULL(v.Name, '') AS VerificationTypeName, l.WorkCode, l.GPS, IFNULL(loc.Code, '') AS Location, IFNULL(e.EmployeeName, '') AS EmployeeName " &
             "FROM devicelogs l JOIN devices d ON d.DeviceId = l.DeviceId LEFT JOIN verificationtypes v ON v.Id = l.VerificationType LEFT JOIN locations loc ON loc.Id = d.LocationId " &
             "LEFT JOIN employees e ON e.EmployeeCode = l.EmployeeCode "
