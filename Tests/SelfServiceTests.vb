@@ -285,8 +285,9 @@ Public Class SelfServiceTests
         Assert.Equal("", err.Message)
         Dim b As Browser = SignIn("SSKE", "epass")
         b.Get("ess/Main.aspx?Page=payslips")
-        Assert.Contains("<td>SS&nbsp;Cycle&nbsp;Feb</td>", b.Current.Html)
-        Open(b, "payslipsdetails")
+        Dim href As String = Regex.Match(b.Current.Html, "<td>SS&nbsp;Cycle&nbsp;Feb</td>.*?href='(\?Page=payslipsdetails&[^']*)'", RegexOptions.Singleline).Groups(1).Value
+        Assert.NotEqual("", href)
+        b.Get("ess/Main.aspx" & href)
         Assert.Equal("SS Cycle Feb", b.Current.Text("essPayCycle").Replace(ChrW(160), " "))
         Assert.Contains("<td style='text-align:left;'>SS&nbsp;Basic</td><td>Addition</td><td>5000</td>", b.Current.Html)
         Assert.Contains("<td style='text-align:left;'>SS&nbsp;Tax</td><td>Deduction</td><td>300</td>", b.Current.Html)
