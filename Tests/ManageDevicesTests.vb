@@ -333,8 +333,7 @@ Public Class ManageDevicesTests
         Dim list As WebPage = b.Get("Manage/DeviceList.aspx")
         Dim employees As String() = GridRows(b.Get(LinkFor(list, "DeviceUsers.aspx", ids(0))), "Dg_Employees").Single()
         Assert.Equal({Tag & "E1", "Meena S", "Admin", "4455", "2"}, employees.Skip(1).Take(5).ToArray())
-        Dim visitorLink As String = LinkFor(list, "DeviceUsers.aspx", ids(0)).Replace("DeviceUsers.aspx", "DeviceVisitors.aspx")
-        Assert.Equal({Tag & "V1", "Guest One", "Normal User", "9911", "3"}, GridRows(b.Get(visitorLink), "Dg_Employees").Single().Take(5).ToArray())
+        Assert.Equal({Tag & "V1", "Guest One", "Normal User", "9911", "3"}, GridRows(b.Get(LinkFor(list, "DeviceVisitors.aspx", ids(0))), "Dg_Employees").Single().Take(5).ToArray())
         ' A link made for another session leads to logout.
         Dim foreign As String = "Manage/DeviceUsers.aspx?Id=" & Utilities.URLEncodeDecode.Encode("sessionid=other&DeviceId=" & ids(0))
         Assert.EndsWith("/Default.aspx", b.Get(foreign).Url.AbsolutePath)

@@ -182,6 +182,7 @@
                 <obout:Column ID="Column12" DataField="TransactionStamp" HeaderText="Stamps" TemplateId="LastReset_Template" Width="120" />
                 <obout:Column ID="Column13" DataField="ActivationCode" HeaderText="Activation Code" TemplateId="tplValidateActivation" Width="120" />
                 <obout:Column ID="Column14" HeaderText="Users" TemplateId="tplViewUsersInDeviceBtn" Width="60" />
+                <obout:Column HeaderText="Visitors" TemplateId="tplViewVisitorsInDeviceBtn" Width="60" />
                 <obout:Column ID="Column21" HeaderText="Groups" TemplateId="tplViewGroupsInDeviceBtn" Width="60" />
                 <obout:Column ID="Column22" HeaderText="Time Periods" TemplateId="tplViewTimePeriodsInDeviceBtn" Width="80" />
                 <obout:Column ID="Column44" HeaderText="Edit" TemplateId="tplEditBtn" Width="60" />
@@ -192,6 +193,7 @@
                 <obout:GridTemplate ID="LastReset_Template" runat="server"><Template>Log <%# Eval("TransactionStamp") %> / Op <%# Eval("OPStamp") %></Template></obout:GridTemplate>
                 <obout:GridTemplate ID="tplValidateActivation" runat="server"><Template><span><%# Eval("ActivationCode") %></span></Template></obout:GridTemplate>
                 <obout:GridTemplate ID="tplViewUsersInDeviceBtn" runat="server"><Template><eb:EncodedLink runat="server" Address="DeviceUsers.aspx" Fields="DeviceId" Text="Users" /></Template></obout:GridTemplate>
+                <obout:GridTemplate ID="tplViewVisitorsInDeviceBtn" runat="server"><Template><eb:EncodedLink runat="server" Address="DeviceVisitors.aspx" Fields="DeviceId" Text="Visitors" /></Template></obout:GridTemplate>
                 <obout:GridTemplate ID="tplViewGroupsInDeviceBtn" runat="server"><Template><eb:EncodedLink runat="server" Address="DeviceGroups.aspx" Fields="DeviceId" Text="Groups" /></Template></obout:GridTemplate>
                 <obout:GridTemplate ID="tplViewTimePeriodsInDeviceBtn" runat="server"><Template><eb:EncodedLink runat="server" Address="DeviceTimePeriods.aspx" Fields="DeviceId" Text="Time Periods" /></Template></obout:GridTemplate>
                 <obout:GridTemplate ID="tplEditBtn" runat="server"><Template><a href="#" data-id='<%# Eval("DeviceId") %>' data-name='<%# Eval("DeviceName") %>' data-serial='<%# Eval("SerialNumber") %>' data-timezone='<%# Eval("Timezone") %>' data-activation='<%# Eval("ActivationCode") %>' data-direction='<%# Eval("DeviceDirection") %>' data-type='<%# Eval("DeviceType") %>' data-location='<%# Eval("LocationId") %>' data-attendance='<%# Eval("IsAttendanceDevice") %>' onclick="EditDevice(this);return false;">Edit</a></Template></obout:GridTemplate>
