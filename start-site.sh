@@ -54,9 +54,13 @@ KEEP="$(grep -o '<add key="IsAttendanceEnabled" value="[^"]*" />' "$RUN/site/web
 cp "$ROOT/Site/web.config" "$RUN/site/web.config"
 [ -z "$KEEP" ] || sed -i "s|<appSettings>|<appSettings>\n    $KEEP|" "$RUN/site/web.config"
 
+# ODBC driver the parallel-database sync names (global.asax), for unixodbc with odbc-mariadb
+mkdir -p "$RUN/odbc"
+printf '[MySQL ODBC 8.1 ANSI Driver]\nDriver=libmaodbc.so\n' >"$RUN/odbc/odbcinst.ini"
+
 # Web host
 stop_pid "$RUN/fastcgi.pid"
-MONO_IOMAP=all EBIOSERVER_SETTINGS="$SETTINGS" nohup fastcgi-mono-server4 /applications=/:"$RUN/site" \
+ODBCSYSINI="$RUN/odbc" MONO_IOMAP=all EBIOSERVER_SETTINGS="$SETTINGS" nohup fastcgi-mono-server4 /applications=/:"$RUN/site" \
     /socket=tcp:127.0.0.1:"$FCGI_PORT" >"$RUN/fastcgi.log" 2>&1 &
 echo $! >"$RUN/fastcgi.pid"
 mkdir -p "$RUN/nginx"

@@ -100,7 +100,7 @@ Partial Class Utilities_ParallelDataExport
         If txt_Password.Text = "" Then
             _Settings(7) = txt_Password1.Text
         Else
-            _Settings(7) = eBioServerLibrary.Utilities.Encryption64.Encrypt(txt_Password.Text, "ENCRYPTION_KEY_PLACEHOLDER")
+            _Settings(7) = eBioServerLibrary.Utilities.Encryption64.Encrypt(txt_Password.Text, "<encryption-key>")
         End If
 
         _Settings(8) = txt_TableName.Text.Replace("'", "")

@@ -80,6 +80,13 @@ Public Class global_asax
     ''' </summary>
     Public Sub CacheItemRemoved(ByVal key As String, ByVal value As Object, ByVal reason As CacheItemRemovedReason)
 
+        ' Mono raises the removal while it holds the cache's lock, where the loop's own cache read
+        ' fails and would block the cache: the loop runs on a thread of its own instead.
+        If Threading.Thread.CurrentThread.Name <> "eBioService" Then
+            Dim worker As New Threading.Thread(Sub() CacheItemRemoved(key, value, reason)) With {.IsBackground = True, .Name = "eBioService"}
+            worker.Start()
+            Exit Sub
+        End If
         Do While (True)
 
             ' Stop when the control item is no longer in the cache

@@ -441,6 +441,16 @@ CREATE TABLE IF NOT EXISTS devicegroups (
     UNIQUE KEY UK_devicegroups (DeviceId, GroupId)
 );
 
+-- Utilities (issue 11): the days of each leave type an employee is allowed per year
+-- (Utilities/ImportLeaveLimits.aspx and ExportLeaveLimits.aspx).
+CREATE TABLE IF NOT EXISTS employeeleavelimits (
+    EmployeeId INT NOT NULL,
+    LeaveTypeId INT NOT NULL,
+    `Year` INT NOT NULL,
+    AllowedLimit DECIMAL(6,1) NOT NULL DEFAULT 0,
+    PRIMARY KEY (EmployeeId, LeaveTypeId, `Year`)
+);
+
 -- Seed: the licence row holds no valid licence; the licence authority must validate a key first.
 INSERT IGNORE INTO mastersettings (Id, ActivationCode, LicenseKey, IsValidLicense, LEmployees, LDevices)
     VALUES (1, UPPER(LEFT(REPLACE(UUID(), '-', ''), 16)), '', 0, 0, 0);

@@ -36,6 +36,8 @@ Namespace Manage
         ''' <summary>Adds the device when DeviceId is 0, else updates it. CheckOnly validates without saving.</summary>
         Public Shared Sub AddUpdateDevice(Device As Data.Master.Device, UserLocation As String, UserId As String, ByRef err As ErrorObj, CheckOnly As Boolean)
             Try
+                ' The device imports give the location by its Code only.
+                If Device.LocationId = 0 AndAlso If(Device.Location, "") <> "" Then Device.LocationId = CInt(If(DatabaseConnection.Scalar("SELECT Id FROM locations WHERE Code = @p0", Device.Location.Trim()), 0))
                 If Device.SerialNumber = "" Then
                     err.Message = "Please enter the Serial Number."
                 ElseIf Device.DeviceName = "" Then
@@ -44,7 +46,7 @@ Namespace Manage
                     err.Message = "Serial Number " & Device.SerialNumber & " already exists."
                 End If
                 If err.Message <> "" OrElse CheckOnly Then Exit Sub
-                If Device.DeviceId = 0 Then
+                If RecordId(Device.DeviceId) = 0 Then
                     DatabaseConnection.Execute("INSERT INTO devices (DeviceName, SerialNumber, DeviceDirection, DeviceType, TimeZone, DeviceActivationCode, LocationId, IsAttendanceDevice) " &
                         "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7)", Device.DeviceName, Device.SerialNumber, Device.DeviceDirection, Device.DeviceType,
                         Device.TimeZone, Device.DeviceActivationCode, Device.LocationId, Device.IsAttendanceDevice)

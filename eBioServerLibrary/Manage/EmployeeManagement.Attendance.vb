@@ -52,6 +52,10 @@ Namespace Manage
         ''' </summary>
         Public Shared Sub AddUpdateEmployeeForAttendance(Employee As Data.Master.Employee, FromWebService As Boolean, UserLocation As String, UserId As String, ByRef err As ErrorObj, CheckOnly As Boolean)
             Try
+                ' The employee imports give the base location by its Code only,
+                If Employee.AttendanceLocationId = 0 AndAlso If(Employee.AttendanceLocation, "") <> "" Then Employee.AttendanceLocationId = CInt(If(DatabaseConnection.Scalar("SELECT Id FROM locations WHERE Code = @p0", Employee.AttendanceLocation.Trim()), 0))
+                ' and the weeks of WeeklyOffDays without the trailing comma the stored form ends with.
+                If If(Employee.WeeklyOffDays, "").Trim() <> "" AndAlso Not Employee.WeeklyOffDays.Trim().EndsWith(",") Then Employee.WeeklyOffDays = Employee.WeeklyOffDays.Trim() & ","
                 Dim id As Integer = RecordId(Employee.EmployeeId)
                 Dim code As String = If(Employee.EmployeeCode, "").Trim()
                 Dim locationCode As Object = DatabaseConnection.Scalar("SELECT Code FROM locations WHERE Id = @p0", Employee.AttendanceLocationId)

@@ -36,6 +36,8 @@ Namespace Manage
         ''' </summary>
         Public Shared Sub AddUpdateEmployee(Employee As Data.Master.Employee, FromWebService As Boolean, UserLocation As String, UserId As String, ByRef err As ErrorObj, CheckOnly As Boolean)
             Try
+                ' The employee imports give the base location by its Code only.
+                If Employee.AttendanceLocationId = 0 AndAlso If(Employee.AttendanceLocation, "") <> "" Then Employee.AttendanceLocationId = CInt(If(DatabaseConnection.Scalar("SELECT Id FROM locations WHERE Code = @p0", Employee.AttendanceLocation.Trim()), 0))
                 Dim id As Integer = If(Employee.EmployeeId = "", 0, CInt(Employee.EmployeeId))
                 Dim fromDate, toDate As Date
                 If Employee.EmployeeCode = "" Then
