@@ -355,6 +355,7 @@ Namespace Obout.Grid
 
         Private Sub AddCell(key As String, tpl As GridTemplate, item As Object, index As Integer, value As String)
             Dim cell As New GridTemplateContainer(item, index, value)
+            cell.EnableViewState = False
             If tpl.Template IsNot Nothing Then tpl.Template.InstantiateIn(cell)
             Controls.Add(cell)
             cell.DataBind()
