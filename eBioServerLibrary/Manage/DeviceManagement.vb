@@ -68,11 +68,11 @@ Namespace Manage
             End Try
         End Sub
 
-        ''' <summary>Punches logged from FromDate up to (not including) ToDate, at a location ("0" = all).</summary>
+        ''' <summary>Punches logged from FromDate up to (not including) ToDate, at a location ("0" = all) among the user's locations ("" = all).</summary>
         Public Shared Sub GetDeviceLogs(ByRef dt As DataTable, LocationId As String, UserLocation As String, UserId As String, FromDate As String, ToDate As String, ByRef err As ErrorObj)
             Try
-                DatabaseConnection.Fill(dt, "SELECT " & LogColumns & "WHERE l.LogDate >= @p0 AND l.LogDate < @p1 AND (@p2 = '0' OR d.LocationId = @p2) ORDER BY l.LogDate",
-                    CDate(FromDate), CDate(ToDate), CStr(LocationId))
+                DatabaseConnection.Fill(dt, "SELECT " & LogColumns & "WHERE l.LogDate >= @p0 AND l.LogDate < @p1 AND (@p2 = '0' OR d.LocationId = @p2) AND (@p3 = '' OR FIND_IN_SET(loc.Code, @p3)) ORDER BY l.LogDate",
+                    CDate(FromDate), CDate(ToDate), CStr(LocationId), If(UserLocation, ""))
             Catch ex As Exception
                 err.Message = ex.Message
             End Try
