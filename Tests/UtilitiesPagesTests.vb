@@ -128,9 +128,9 @@ Public Class UtilitiesPagesTests
         Assert.StartsWith(header & vbCrLf, csv)
         Assert.Contains("ID=UPA1,Ada Park,UPA-HQ,Sales,Clerk,,Sunday,Saturday,""1,3"",No,""Codes="",Working,No," & vbCrLf, csv)
 
-        ' No row is saved when one row fails.
+        ' No row is saved when one row fails; the error names the failing line, the last here.
         b.Get("Utilities/ImportAttendanceEmployees.aspx")
-        Assert.EndsWith("Please select the Location.", Result(Upload(b, header & vbCrLf &
+        Assert.Equal("Line 3 - Please select the Location.", Result(Upload(b, header & vbCrLf &
             "ID=UPA3,Cy Park,UPA-HQ,,,,Sunday,None,"""",No,""Codes="",Working,No," & vbCrLf &
             "ID=UPA4,Di Park,NOWHERE,,,,Sunday,None,"""",No,""Codes="",Working,No," & vbCrLf)))
         Assert.Null(DatabaseConnection.Scalar("SELECT EmployeeId FROM employees WHERE EmployeeCode = 'UPA3'"))
@@ -153,7 +153,7 @@ Public Class UtilitiesPagesTests
         Assert.Contains("ID=UPC1,Cal Ray,UPC-HQ,""UPC-HQ"",Admin User,CARD=778,Card,DateTime=2026-01-01 00:00:00,DateTime=2027-01-01 00:00:00,2,0,0,0,0" & vbCrLf, csv)
 
         b.Get("Utilities/ImportEmployees.aspx")
-        Assert.EndsWith("Employee UPC9 not found.", Result(Upload(b, header & vbCrLf & rows & "ID=UPC9,Nobody,UPC-HQ,,,,,,,1,0,0,0,0" & vbCrLf, V("drp_Pupose", "Delete"))))
+        Assert.Equal("Line 4 - Employee UPC9 not found.", Result(Upload(b, header & vbCrLf & rows & "ID=UPC9,Nobody,UPC-HQ,,,,,,,1,0,0,0,0" & vbCrLf, V("drp_Pupose", "Delete"))))
         Assert.NotNull(DatabaseConnection.Scalar("SELECT EmployeeId FROM employees WHERE EmployeeCode = 'UPC1'"))
         b.Get("Utilities/ImportEmployees.aspx")
         Assert.Equal("Imported Successfully", Result(Upload(b, header & vbCrLf & rows, V("drp_Pupose", "Delete"))))
@@ -186,7 +186,7 @@ Public Class UtilitiesPagesTests
         Dim y As Integer = Now.Year
         Dim b As Browser = SignedIn()
         b.Get("Utilities/ImportEmployeesShiftSchedule.aspx?Month=02&Year=" & y)
-        Assert.EndsWith("Invalid Shift Code XX on day 2.", Result(Upload(b, header & vbCrLf & "UPS1,UPN" & New String(","c, 30) & vbCrLf & "UPS1,,XX" & New String(","c, 29) & vbCrLf)))
+        Assert.Equal("Line 3 - Invalid Shift Code XX on day 2.", Result(Upload(b, header & vbCrLf & "UPS1,UPN" & New String(","c, 30) & vbCrLf & "UPS1,,XX" & New String(","c, 29) & vbCrLf)))
         Assert.Null(DatabaseConnection.Scalar("SELECT ShiftCode FROM shiftschedule s JOIN employees e ON e.EmployeeId = s.EmployeeId WHERE e.EmployeeCode = 'UPS1'"))
         b.Get("Utilities/ImportEmployeesShiftSchedule.aspx?Month=02&Year=" & y)
         Assert.Equal("Imported Successfully", Result(Upload(b, header & vbCrLf & "UPS1,UPN,UPN" & New String(","c, 29) & vbCrLf)))
@@ -205,7 +205,7 @@ Public Class UtilitiesPagesTests
         Dim y As String = CStr(Now.Year)
         Dim b As Browser = SignedIn()
         b.Get("Utilities/ImportLeaveLimits.aspx?Year=" & y)
-        Assert.EndsWith("Invalid Leave Limit Value", Result(Upload(b, "EmployeeCode,EmployeeName," & types(0) & vbCrLf & "UPL1,Lee Up,2.25" & vbCrLf)))
+        Assert.Equal("Line 2 - Invalid Leave Limit Value", Result(Upload(b, "EmployeeCode,EmployeeName," & types(0) & vbCrLf & "UPL1,Lee Up,2.25" & vbCrLf)))
         b.Get("Utilities/ImportLeaveLimits.aspx?Year=" & y)
         Assert.Equal("Imported Successfully", Result(Upload(b, "EmployeeCode,EmployeeName," & types(0) & vbCrLf & "UPL1,Lee Up,2.5" & vbCrLf)))
 

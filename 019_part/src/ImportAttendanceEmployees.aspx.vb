@@ -55,6 +55,7 @@ Partial Class Utilities_ImportAttendanceEmployees
                         Else
                             ' A row with fewer than 14 fields throws when indexed, and the catch
                             ' shows that error with no line number.
+                            Dim _RowLine As Long = .LineNumber
                             _DelimLine = .ReadFields
                             ' The "ID=" prefix on the code and "Codes=" on ReportingTo are
                             ' removed. The password is neither trimmed nor stripped of quotes.
@@ -80,7 +81,7 @@ Partial Class Utilities_ImportAttendanceEmployees
                             _Employee.EmployeeId = eBioServerLibrary.Manage.EmployeeManagement.GetEmployeeIdByCode(_Employee.EmployeeCode, _ErrorObj)
                             eBioServerLibrary.Manage.EmployeeManagement.AddUpdateEmployeeForAttendance(_Employee, False, CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location, CStr(CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).UserId), _ErrorObj, True)
                             If _ErrorObj.Message <> "" Then
-                                Throw New Exception("Line " & (.LineNumber - 1).ToString & " - " & _ErrorObj.Message)
+                                Throw New Exception("Line " & _RowLine.ToString & " - " & _ErrorObj.Message)
                             End If
                             _EmployeeList.Add(_Employee)
                         End If

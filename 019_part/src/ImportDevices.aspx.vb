@@ -61,6 +61,7 @@ Public Class Utilities_ImportDevices
                         End If
                         ' A row with fewer than seven fields makes the indexing below throw, and
                         ' that exception's message is what gets shown.
+                        Dim RowLine As Long = MyReader.LineNumber
                         Dim justRead As String() = MyReader.ReadFields()
 
                         ' Apostrophes are stripped from every field before use.
@@ -80,7 +81,7 @@ Public Class Utilities_ImportDevices
                         eBioServerLibrary.Manage.DeviceManagement.AddUpdateDevice(DeviceInfoDetails, DirectCast(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location, DirectCast(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).UserId, ErrObj, True)
 
                         If ErrObj.Message <> "" Then
-                            Throw New Exception("Line " + (MyReader.LineNumber - 1).ToString + " - " + ErrObj.Message)
+                            Throw New Exception("Line " + RowLine.ToString + " - " + ErrObj.Message)
                         End If
 
                         DeviceList.Add(DeviceInfoDetails)

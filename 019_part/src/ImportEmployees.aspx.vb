@@ -54,6 +54,7 @@ Partial Class Utilities_ImportEmployees
                                 Continue While
                             End If
                         End If
+                        Dim RowLine As Long = .LineNumber
                         Dim currentRow As String() = .ReadFields()
                         ' Quotes, surrounding spaces and an "ID=" prefix are removed. The "CARD="
                         ' prefix is removed the same way from the card number.
@@ -102,7 +103,7 @@ Partial Class Utilities_ImportEmployees
                             EmployeeManagement.DeleteEmployee(EmpComp.EmployeeCode, CType(Session("LoginUser"), User).Location, CType(Session("LoginUser"), User).UserId, ErrorObj, True)
                         End If
                         If Not ErrorObj.Message = "" Then
-                            Throw New Exception("Line " & (.LineNumber - 1).ToString & " - " & ErrorObj.Message)
+                            Throw New Exception("Line " & RowLine.ToString & " - " & ErrorObj.Message)
                         End If
 
                         CompList.Add(EmpComp)

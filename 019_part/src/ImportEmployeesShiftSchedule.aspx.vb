@@ -114,6 +114,7 @@ Partial Class Utilities_ImportEmployeesShiftSchedule
                     End If
                     ' FC-171
                     'Process the fields in the current line
+                    Dim RowLine As Long = MyReader.LineNumber
                     Dim Fields As String() = MyReader.ReadFields()
 
                     ' The schedule starts on the first day of the year and month chosen in the
@@ -158,9 +159,9 @@ Partial Class Utilities_ImportEmployeesShiftSchedule
 
                     ' FC-171
                     If (eBioServerLibrary.Manage.EmployeeManagement.IsEmployeeAccessible(Schedule.EmployeeCode, CType(Session("LoginUser"), Data.Admin.User).Location, CType(Session("LoginUser"), Data.Admin.User).UserId, Err) = False) Then
-                        ' LineNumber has already moved past the row just read, so one is
-                        ' subtracted to report that row.
-                        Throw New Exception("Line " & (MyReader.LineNumber - 1).ToString & " - " & "Employee not accessible")
+                        ' RowLine is the row's line, kept before the read: LineNumber has
+                        ' moved past the row by now, and is -1 after the last one.
+                        Throw New Exception("Line " & RowLine.ToString & " - " & "Employee not accessible")
                     End If
                     Schedule.EmployeeId = eBioServerLibrary.Manage.EmployeeManagement.GetEmployeeIdByCode(Schedule.EmployeeCode, Err)
 
@@ -168,10 +169,10 @@ Partial Class Utilities_ImportEmployeesShiftSchedule
                     If Schedule.EmployeeId <> "" Then
                         eBioServerLibrary.Manage.ShiftManagement.UpdateShiftSchedule(Schedule, Err, True)
                         If Err.Message <> "" Then
-                            Throw New Exception("Line " & (MyReader.LineNumber - 1).ToString & " - " & Err.Message)
+                            Throw New Exception("Line " & RowLine.ToString & " - " & Err.Message)
                         End If
                     Else
-                        Throw New Exception("Line " & (MyReader.LineNumber - 1).ToString & " - " & "Employee Code inaaccessible.")
+                        Throw New Exception("Line " & RowLine.ToString & " - " & "Employee Code inaaccessible.")
                     End If
                     ScheduleList.Add(Schedule)
 

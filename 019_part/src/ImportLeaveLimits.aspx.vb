@@ -82,27 +82,28 @@ Partial Public Class Utilities_ImportLeaveLimits
                             LeaveTypeIdList.Add(LeaveTypeId)
                         Next
                     Else
+                        Dim RowLine As Long = MyReader.LineNumber
                         pFields = MyReader.ReadFields()
                         ' Apostrophes are stripped from the employee code. The same stripped code
                         ' is used for the access check below.
                         EmployeeId = eBioServerLibrary.Manage.EmployeeManagement.GetEmployeeIdByCode(pFields(0).Replace("'", ""), Err)
                         If EmployeeId = "" Then
-                            Throw New Exception("Line " & (MyReader.LineNumber - 1).ToString & " - Invalid Employee Code")
+                            Throw New Exception("Line " & RowLine.ToString & " - Invalid Employee Code")
                         End If
                         If Not eBioServerLibrary.Manage.EmployeeManagement.IsEmployeeAccessible(pFields(0).Replace("'", ""), CType(Session.Item("LoginUser"), eBioServerLibrary.Data.Admin.User).Location, CStr(CType(Session.Item("LoginUser"), eBioServerLibrary.Data.Admin.User).UserId), Err) Then
-                            Throw New Exception("Line " & (MyReader.LineNumber - 1).ToString & " - Employee not accessible")
+                            Throw New Exception("Line " & RowLine.ToString & " - Employee not accessible")
                         End If
                         For i = 2 To pFields.Length - 1
                             Try
                                 limit_value = CDec(pFields(i))
                             Catch ex As Exception
-                                Throw New Exception("Line " & (MyReader.LineNumber - 1).ToString & " - Invalid Leave Limit Value")
+                                Throw New Exception("Line " & RowLine.ToString & " - Invalid Leave Limit Value")
                             End Try
                             ' Only whole days or half days are accepted. For example, 2.5 passes
                             ' and 2.25 is rejected.
                             If limit_value.ToString.Contains(".") Then
                                 If limit_value.ToString.Split("."c)(1) <> "5" Then
-                                    Throw New Exception("Line " & (MyReader.LineNumber - 1).ToString & " - Invalid Leave Limit Value")
+                                    Throw New Exception("Line " & RowLine.ToString & " - Invalid Leave Limit Value")
                                 End If
                             End If
                             ItemEmployeeLeaveLimit = New EmployeeLeaveLimit
