@@ -285,6 +285,34 @@ Public Class UtilitiesPagesTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AnOleDbTargetIsTestedAndSyncedWithoutEndingTheSite()
+        Punches("UPO1", "UPOSN")
+        ' Many waiting punches make each pass allocate, so the site collects garbage (and runs finalizers) often.
+        Dim rows As String = String.Join(",", Enumerable.Range(1, 1000).Select(Function(i) "(@p0, 'UPO1', DATE_ADD(@p1, INTERVAL " & i & " SECOND), @p1)"))
+        Sql("INSERT IGNORE INTO devicelogs (DeviceId, EmployeeCode, LogDate, DownloadDate) VALUES " & rows,
+            DatabaseConnection.Scalar("SELECT DeviceId FROM devices WHERE SerialNumber = 'UPOSN'"), CDate(Today))
+        Dim b As Browser = SignedIn()
+        Try
+            b.Get("Utilities/ParallelDataExport.aspx")
+            Dim settings = V("chk_IsParallelDatabaseExport", "on", "drp_DatabaseType", "Oracle", "txt_Ip", "127.0.0.1", "txt_Port", "1521", "txt_Service", "ORCL",
+                             "txt_UserName", "ora", "txt_Password", "pw", "txt_TableName", "punches", "txt_EmployeeCode", "Emp")
+            b.Post("btn_TestConnection", settings)
+            Assert.Equal("OLE DB providers are not available on this host.", b.Current.Text("Lbl_Error"))
+            b.Post("Btn_Save", settings)
+            Assert.Equal("Settings Updated Successfully", b.Current.Text("Lbl_Error"))
+            ' Mono's OleDbConnection throws from its finalizer; sync passes that made one would end the site
+            ' (the loop starts 10 s after the site's first request).
+            Threading.Thread.Sleep(20000)
+            Dim page As WebPage = SignedIn().Get("Utilities/ParallelDataExport.aspx")
+            Assert.Equal(HttpStatusCode.OK, page.Status)
+            Assert.Contains("selected=""selected"" value=""Oracle""", page.Html)
+        Finally
+            Sql("UPDATE settings SET Value = '0' WHERE Name = 'ParalellDB0'")
+            Sql("DELETE FROM devicelogs WHERE EmployeeCode = 'UPO1'")
+        End Try
+    End Sub
+
     ''' <summary>A local webhook receiver (plain HTTP on a socket) answering every post with the given text; keeps the posts' API key and body.</summary>
     Private Class Receiver
         Implements IDisposable

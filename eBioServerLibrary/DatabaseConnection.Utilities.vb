@@ -6,6 +6,8 @@ Partial Public Class DatabaseConnection
 
     ''' <summary>"" when an Oracle database opens through its OLE DB provider, else the error text.</summary>
     Public Shared Function TestOracleDB(Host As String, UserName As String, Password As String, Port As String, Service As String) As String
+        ' Mono has no OLE DB: any OleDbConnection it makes throws from its finalizer and ends the process.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then Return "OLE DB providers are not available on this host."
         Try
             Dim source As String = "(DESCRIPTION=(ADDRESS_LIST=(ADDRESS=(PROTOCOL=TCP)(HOST=" & Host & ")(PORT=" & Port & ")))(CONNECT_DATA=(SERVICE_NAME=" & Service & ")))"
             Using con As New OleDbConnection("Provider=OraOLEDB.Oracle;User ID=" & Trim(UserName) & ";password=" & Password & ";Data Source=" & source)

@@ -352,6 +352,9 @@ Public Class global_asax
                     cn.Dispose()
                     cn = Nothing
                 Else
+                    ' Mono has no OLE DB: an OleDbConnection made there throws from its finalizer
+                    ' and ends the site's process, so these targets are left alone on Mono.
+                    If Type.GetType("Mono.Runtime") IsNot Nothing Then Exit Sub
 
                     Dim cn As New OleDbConnection(con)
                     Dim cmd As New OleDbCommand
