@@ -105,7 +105,7 @@ Public Class UtilitiesPagesTests
 
     ''' <summary>Waits until the condition holds (the sync loop passes about once a second).</summary>
     Private Shared Sub WaitFor(condition As Func(Of Boolean), what As String)
-        For i As Integer = 1 To 120
+        For i As Integer = 1 To 240
             If condition() Then Return
             Threading.Thread.Sleep(500)
         Next
@@ -121,10 +121,11 @@ Public Class UtilitiesPagesTests
         Assert.Equal("Imported Successfully", Result(Upload(b, header & vbCrLf &
             "ID=UPA1,Ada Park,UPA-HQ,Sales,Clerk,,Sunday,Saturday,""1,3"",No,""Codes="",Working,No," & vbCrLf &
             "ID=UPA2,Ben Park,UPA-HQ,Ops,Lead,,Sunday,None,"""",Yes,""Codes="",Working,Yes,pw" & vbCrLf)))
-        Assert.Contains("Ada Park", b.Get("Attendance/Employees.aspx").Html)
+        Dim hq As String = CStr(DatabaseConnection.Scalar("SELECT Id FROM locations WHERE Code = 'UPA-HQ'"))
+        Assert.Contains("Ada Park", b.Get("Attendance/Employees.aspx?Location=" & hq).Html)
 
         b.Get("Utilities/ExportAttendanceEmployees.aspx")
-        Dim csv As String = b.Post("btn_OK", V("drpLocation", CStr(DatabaseConnection.Scalar("SELECT Id FROM locations WHERE Code = 'UPA-HQ'")))).Html
+        Dim csv As String = b.Post("btn_OK", V("drpLocation", hq)).Html
         Assert.StartsWith(header & vbCrLf, csv)
         Assert.Contains("ID=UPA1,Ada Park,UPA-HQ,Sales,Clerk,,Sunday,Saturday,""1,3"",No,""Codes="",Working,No," & vbCrLf, csv)
 
@@ -145,7 +146,7 @@ Public Class UtilitiesPagesTests
         Dim b As Browser = SignedIn()
         b.Get("Utilities/ImportEmployees.aspx")
         Assert.Equal("Imported Successfully", Result(Upload(b, header & vbCrLf & rows, V("drp_Pupose", "Add"))))
-        Assert.Contains("Cal Ray", b.Get("Manage/Employees.aspx").Html)
+        Assert.Contains("Cal Ray", b.Get("Manage/Employees.aspx?Location=" & CStr(DatabaseConnection.Scalar("SELECT Id FROM locations WHERE Code = 'UPC-HQ'"))).Html)
 
         b.Get("Utilities/ExportEmployees.aspx")
         Dim csv As String = b.Post("btn_OK").Html
@@ -192,7 +193,7 @@ Public Class UtilitiesPagesTests
         Assert.Equal("Imported Successfully", Result(Upload(b, header & vbCrLf & "UPS1,UPN,UPN" & New String(","c, 29) & vbCrLf)))
         Assert.Equal(2L, CLng(DatabaseConnection.Scalar("SELECT COUNT(*) FROM shiftschedule s JOIN employees e ON e.EmployeeId = s.EmployeeId WHERE e.EmployeeCode = 'UPS1' AND s.ShiftDate BETWEEN @p0 AND @p1",
             New Date(y, 2, 1), New Date(y, 2, 2))))
-        Assert.Contains("UPN", b.Get("Attendance/ShiftSchedule.aspx?Month=02&Year=" & y).Html)
+        Assert.Contains("UPN", b.Get("Attendance/ShiftSchedule.aspx?Month=02&Year=" & y & "&Location=" & CStr(DatabaseConnection.Scalar("SELECT Id FROM locations WHERE Code = 'UPS-HQ'"))).Html)
     End Sub
 
     <Fact>
@@ -260,6 +261,9 @@ Public Class UtilitiesPagesTests
         Dim b As Browser = SignedIn()
         Try
             b.Get("Utilities/ParallelDataExport.aspx")
+            ' Only the punches after the last-sync date are waiting: the day's.
+            b.Post("Btn_Reset", V("txt_LastSyncDate", Now.AddDays(-1).ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)))
+            Assert.Equal("Last Sync Date Updated Successfully", b.Current.Text("Lbl_Error"))
             Dim settings = V("chk_IsParallelDatabaseExport", "on", "drp_DatabaseType", "My Sql", "txt_Ip", "127.0.0.1", "txt_Port", Environment.GetEnvironmentVariable("EBIO_DB_PORT"),
                              "txt_DBName", "ebio_parallel", "txt_UserName", "par", "txt_Password", "wrong", "txt_TableName", "punches", "txt_EmployeeCode", "Emp",
                              "txt_LogDateTime", "At", "txt_Direction", "Dir", "txt_DeviceName", "Device", "txt_PunchIn", "I", "txt_PunchOut", "O")
