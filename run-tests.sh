@@ -12,5 +12,6 @@ if [ -z "${DISPLAY:-}" ]; then
     trap 'kill $XVFB_PID 2>/dev/null || true' EXIT
     export DISPLAY=":$n"
     for _ in $(seq 50); do [ -e "/tmp/.X11-unix/X$n" ] && break; sleep 0.1; done
+    sleep 1
 fi
 MONO_IOMAP=all dotnet test eBioServer.slnx

@@ -11,30 +11,13 @@ Public Class AdminTests
 
     Public Sub New(site As SiteFixture)
         Me.Site = site
-        EnsureAttendanceSetting()
-    End Sub
-
-    ''' <summary>Pages hosting header.ascx need IsAttendanceEnabled; sets it through AboutUs when missing and waits for the restart.</summary>
-    Private Sub EnsureAttendanceSetting()
-        If Site.AttendanceSetting() IsNot Nothing Then Return
-        Dim b As New Browser(Site)
-        b.SignIn("admin", "admin")
-        b.Get("AboutUs.aspx")
-        b.Post("lnk_EditLicense", New Dictionary(Of String, String) From {{"drpEnableAttendance", "Yes"}})
-        For i As Integer = 1 To 60
-            If SignInAs("admin", "admin").Get("Admin/Users2.aspx").Url.AbsolutePath.EndsWith("/Users2.aspx") Then Exit For
-            Threading.Thread.Sleep(500)
-        Next
+        site.EnableAttendance()
     End Sub
 
     ''' <summary>Signs in behind the licence as this user (stores the session's token as SetAuthToken would) and opens Main.</summary>
     Private Function SignInAs(login As String, password As String) As Browser
         Dim b As New Browser(Site)
-        b.SignIn(login, password)
-        Dim err As New ErrorObj()
-        UserManagement.SetAuthToken(CStr(DatabaseConnection.Scalar("SELECT UserId FROM users WHERE LoginName = @p0", login)), b.Cookie("AuthToken"), err)
-        Assert.Equal("", err.Message)
-        b.Get("Main.aspx")
+        b.SignInBehindLicence(login, password)
         Return b
     End Function
 

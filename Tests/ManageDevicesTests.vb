@@ -24,24 +24,13 @@ Public Class ManageDevicesTests
         Me.Site = site
         DatabaseConnection.Execute("INSERT IGNORE INTO locations (Code, Description) VALUES ('MD-HQ', 'Device page tests')")
         LocationId = CStr(DatabaseConnection.Scalar("SELECT Id FROM locations WHERE Code = 'MD-HQ'"))
-        If Site.AttendanceSetting() Is Nothing Then
-            ' Pages hosting header.ascx need IsAttendanceEnabled: set it through AboutUs and wait for the restart.
-            Dim b As New Browser(Site)
-            b.SignIn("admin", "admin")
-            b.Get("AboutUs.aspx")
-            b.Post("lnk_EditLicense", New Dictionary(Of String, String) From {{"drpEnableAttendance", "Yes"}})
-            For i As Integer = 1 To 60
-                If Admin().Get("Manage/DeviceList.aspx").Url.AbsolutePath.EndsWith("/DeviceList.aspx") Then Exit For
-                Threading.Thread.Sleep(500)
-            Next
-        End If
+        site.EnableAttendance()
     End Sub
 
     ''' <summary>Signs in behind the licence as admin and opens Main, as the frame pages need.</summary>
     Private Function Admin() As Browser
         Dim b As New Browser(Site)
         b.SignInBehindLicence()
-        b.Get("Main.aspx")
         Return b
     End Function
 

@@ -15,27 +15,13 @@ Public Class ManagePeopleTests
 
     Public Sub New(site As SiteFixture)
         Me.Site = site
-        If Site.AttendanceSetting() Is Nothing Then
-            ' Pages hosting header.ascx need IsAttendanceEnabled: set it through AboutUs and wait for the restart.
-            Dim b As New Browser(Site)
-            b.SignIn("admin", "admin")
-            b.Get("AboutUs.aspx")
-            b.Post("lnk_EditLicense", New Dictionary(Of String, String) From {{"drpEnableAttendance", "Yes"}})
-            For i As Integer = 1 To 60
-                If SignInAs("admin").Get("Manage/Locations.aspx").Url.AbsolutePath.EndsWith("/Locations.aspx") Then Exit For
-                Threading.Thread.Sleep(500)
-            Next
-        End If
+        site.EnableAttendance()
     End Sub
 
     ''' <summary>Signs in behind the licence as this user (password admin), stores the session's token as SetAuthToken would, opens Main.</summary>
     Private Function SignInAs(login As String) As Browser
         Dim b As New Browser(Site)
-        b.SignIn(login, "admin")
-        Dim err As New ErrorObj()
-        UserManagement.SetAuthToken(CStr(DatabaseConnection.Scalar("SELECT UserId FROM users WHERE LoginName = @p0", login)), b.Cookie("AuthToken"), err)
-        Assert.Equal("", err.Message)
-        b.Get("Main.aspx")
+        b.SignInBehindLicence(login)
         Return b
     End Function
 

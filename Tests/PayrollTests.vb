@@ -15,26 +15,12 @@ Public Class PayrollTests
 
     Public Sub New(site As SiteFixture)
         Me.Site = site
-        If site.AttendanceSetting() Is Nothing Then
-            ' Pages hosting header.ascx need IsAttendanceEnabled: answer the first-run page, then wait for the restart.
-            Dim b As New Browser(site)
-            b.SignIn("admin", "admin")
-            b.Get("CollectInstallerDetails.aspx")
-            b.Post("btnOK", New Dictionary(Of String, String) From {{"drpIsAttendanceEnabled", "Yes"}})
-            For i As Integer = 1 To 60
-                If SignIn().Get("Payroll/PayComponents.aspx").Url.AbsolutePath.EndsWith("/PayComponents.aspx") Then Exit For
-                Threading.Thread.Sleep(500)
-            Next
-        End If
+        site.EnableAttendance()
     End Sub
 
     Private Function SignIn(Optional login As String = "admin", Optional password As String = "admin") As Browser
         Dim b As New Browser(Site)
-        b.SignIn(login, password)
-        Dim err As New ErrorObj()
-        UserManagement.SetAuthToken(CStr(DatabaseConnection.Scalar("SELECT UserId FROM users WHERE LoginName = @p0", login)), b.Cookie("AuthToken"), err)
-        Assert.Equal("", err.Message)
-        b.Get("Main.aspx")
+        b.SignInBehindLicence(login, password)
         Return b
     End Function
 

@@ -53,20 +53,9 @@ Public Class ReportsTests
 
     ''' <summary>Signs in behind the licence; on a first run answers the attendance question first.</summary>
     Private Function SignedIn() As Browser
+        Site.EnableAttendance()
         Dim b As New Browser(Site)
         b.SignInBehindLicence()
-        b.Get("Main.aspx")
-        If Site.AttendanceSetting() Is Nothing Then
-            b.Get("Attendance/Company.aspx")
-            b.Post("btnOK", New Dictionary(Of String, String) From {{"drpIsAttendanceEnabled", "Yes"}})
-            For i As Integer = 1 To 60
-                b = New Browser(Site)
-                b.SignInBehindLicence()
-                b.Get("Main.aspx")
-                If b.Get("Reports/LeaveSummary.aspx").Url.AbsolutePath.EndsWith("/LeaveSummary.aspx") Then Exit For
-                Threading.Thread.Sleep(500)
-            Next
-        End If
         Return b
     End Function
 

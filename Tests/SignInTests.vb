@@ -52,7 +52,6 @@ Public Class SignInTests
         Site.RemoveAttendanceSetting()
         Dim browser As New Browser(Site)
         browser.SignInBehindLicence()
-        browser.Get("Main.aspx")
         Dim page As WebPage = browser.Get("UserPermissions.aspx")
         Assert.EndsWith("/CollectInstallerDetails.aspx", page.Url.AbsolutePath)
         page = browser.Post("btnOK", New Dictionary(Of String, String) From {{"drpIsAttendanceEnabled", "No"}})
@@ -90,12 +89,10 @@ Public Class SignInTests
     Public Sub AHeaderPageLogsOutASessionWhoseTokenIsNotTheStoredOne()
         Dim browser As New Browser(Site)
         browser.SignInBehindLicence()
-        browser.Get("Main.aspx")
         If Site.AttendanceSetting() Is Nothing Then
             browser.Get("UserPermissions.aspx")
             browser.Post("btnOK")
             browser.SignInBehindLicence()
-            browser.Get("Main.aspx")
         End If
         Assert.EndsWith("/UserPermissions.aspx", browser.Get("UserPermissions.aspx").Url.AbsolutePath)
         Dim other As New Browser(Site)

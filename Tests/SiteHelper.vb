@@ -174,14 +174,16 @@ Public Class Browser
     End Function
 
     ''' <summary>
-    ''' Signs in as admin (the licence is invalid, so the login stops at the licence window) and then
-    ''' stores the session's token for the user, as the valid-licence branch's SetAuthToken would.
+    ''' Signs in as this user (the licence is invalid, so the login stops at the licence window), stores
+    ''' the session's token for the user as the valid-licence branch's SetAuthToken would, and opens Main.
     ''' </summary>
-    Public Sub SignInBehindLicence()
-        SignIn("admin", "admin")
+    Public Sub SignInBehindLicence(Optional login As String = "admin", Optional password As String = "admin")
+        SignIn(login, password)
         Dim err As New eBioServerLibrary.Data.Common.ErrorObj()
-        eBioServerLibrary.Manage.UserManagement.SetAuthToken("1", Cookie("AuthToken"), err)
+        Dim userId As String = CStr(eBioServerLibrary.DatabaseConnection.Scalar("SELECT UserId FROM users WHERE LoginName = @p0", login))
+        eBioServerLibrary.Manage.UserManagement.SetAuthToken(userId, Cookie("AuthToken"), err)
         Assert.Equal("", err.Message)
+        [Get]("Main.aspx")
     End Sub
 End Class
 
@@ -192,6 +194,24 @@ Partial Public Class SiteFixture
         Dim add As XElement = doc.Root.Element("appSettings").Elements("add").FirstOrDefault(Function(a) a.@key = "IsAttendanceEnabled")
         Return add?.@value
     End Function
+
+    ''' <summary>
+    ''' Answers the first-run question (attendance module "Yes") as the admin does when the site has not
+    ''' been asked yet, and waits until a page hosting the header opens: those pages need the setting.
+    ''' </summary>
+    Public Sub EnableAttendance()
+        If AttendanceSetting() IsNot Nothing Then Return
+        Dim b As New Browser(Me)
+        b.SignIn("admin", "admin")
+        b.Get("CollectInstallerDetails.aspx")
+        b.Post("btnOK", New Dictionary(Of String, String) From {{"drpIsAttendanceEnabled", "Yes"}})
+        For i As Integer = 1 To 60
+            b = New Browser(Me)
+            b.SignInBehindLicence()
+            If b.Get("UserPermissions.aspx").Url.AbsolutePath.EndsWith("/UserPermissions.aspx") Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+    End Sub
 
     ''' <summary>
     ''' Takes IsAttendanceEnabled out of the site's web.config, as on a new installation, and waits

@@ -23,23 +23,12 @@ Public Class UtilitiesPagesTests
 
     Public Sub New(site As SiteFixture)
         Me.Site = site
-        If site.AttendanceSetting() Is Nothing Then
-            ' Pages hosting header.ascx need IsAttendanceEnabled: answer the first-run page, then wait for the restart.
-            Dim b As New Browser(site)
-            b.SignIn("admin", "admin")
-            b.Get("CollectInstallerDetails.aspx")
-            b.Post("btnOK", New Dictionary(Of String, String) From {{"drpIsAttendanceEnabled", "Yes"}})
-            For i As Integer = 1 To 60
-                If SignedIn().Get("Utilities/ExportLogs.aspx").Url.AbsolutePath.EndsWith("/ExportLogs.aspx") Then Exit For
-                Threading.Thread.Sleep(500)
-            Next
-        End If
+        site.EnableAttendance()
     End Sub
 
     Private Function SignedIn() As Browser
         Dim b As New Browser(Site)
         b.SignInBehindLicence()
-        b.Get("Main.aspx")
         Return b
     End Function
 

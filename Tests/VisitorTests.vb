@@ -58,12 +58,8 @@ Public Class VisitorTests
 
     ''' <summary>An admin signed in behind the licence, with the attendance choice made (the header asks for it).</summary>
     Private Function SignedInAdmin() As Browser
+        Site.EnableAttendance()
         Dim browser As New Browser(Site)
-        If Site.AttendanceSetting() Is Nothing Then
-            browser.SignIn("admin", "admin")
-            browser.Get("AboutUs.aspx")
-            browser.Post("lnk_EditLicense", New Dictionary(Of String, String) From {{"drpEnableAttendance", "Yes"}})
-        End If
         browser.SignInBehindLicence()
         Return browser
     End Function
