@@ -1,6 +1,7 @@
 ' Stand-in for Obout's EasyMenu Pro (OboutInc.EasyMenu_Pro, a third-party menu library that no
 ' package registry serves). A menu renders its items as links in a list. A menu attached to an item
-' (AttachTo) is its submenu and is left out once that item has been removed.
+' (AttachTo) is its submenu: it opens with a click on that item and is left out once that item has
+' been removed.
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 
@@ -24,6 +25,14 @@ Namespace OboutInc.EasyMenu_Pro
         Protected Overrides Sub OnPreRender(e As EventArgs)
             MyBase.OnPreRender(e)
             If AttachTo <> "" AndAlso NamingContainer.FindControl(AttachTo) Is Nothing Then Visible = False
+            If Visible AndAlso AttachTo <> "" Then
+                ' The submenu opens and closes with a click on its item, and closes when one of its links is taken.
+                Page.ClientScript.RegisterStartupScript(GetType(EasyMenu), ClientID,
+                    "(function(){var m=document.getElementById('" & ClientID & "'),t=document.getElementById('" & NamingContainer.FindControl(AttachTo).ClientID & "');" &
+                    "m.style.display='none';t.href='#';t.onclick=function(){var open=m.style.display=='none',all=document.querySelectorAll('ul.submenu');" &
+                    "for(var i=0;i<all.length;i++)all[i].style.display='none';m.style.display=open?'block':'none';return false;};" &
+                    "m.onclick=function(){m.style.display='none';};})();", True)
+            End If
         End Sub
 
         Protected Overrides Sub AddAttributesToRender(writer As HtmlTextWriter)
