@@ -107,7 +107,7 @@
         <owd:Window ID="PasswordExpiryEindow" runat="server" Title="Password">
             <asp:Label ID="lblPasswordMsg" runat="server" />
         </owd:Window>
-        <iframe name="content" class="content"></iframe>
+        <iframe name="content" class="content" src="Dashboard.aspx"></iframe>
     </form>
 </body>
 </html>
