@@ -1,8 +1,12 @@
 Imports Xunit
 
-''' <summary>Sign-in, the main menu, the licence page, first run and the pages' login guard.</summary>
+''' <summary>
+''' Sign-in, the main menu, the licence page, first run and the pages' login guard. The class runs
+''' after the other site tests (a collection runs its classes in name order): its first-run test
+''' edits web.config, and the host restarts the site for that.
+''' </summary>
 <Collection("Site")>
-Public Class SignInTests
+Public Class WebSiteSignInTests
     Private ReadOnly Site As SiteFixture
 
     Public Sub New(site As SiteFixture)
