@@ -70,5 +70,26 @@ Namespace Manage
             Dim a As String = "@p" & firstParam, b As String = "@p" & (firstParam + 1)
             Return "(" & a & " IN ('0', '') OR e.AttendanceLocationId = " & a & ") AND (" & b & " = '' OR FIND_IN_SET(l.Code, " & b & "))"
         End Function
+
+        ''' <summary>
+        ''' The day requests of Table (compoffs or outduties) in Year with Status ("" = all) of employees
+        ''' whose base location is LocationId ("0" = all) within UserLocation, with the columns their
+        ''' list pages read; dates "yyyy-MM-dd".
+        ''' </summary>
+        Friend Function GetDayRequests(Table As String, LocationId As String, UserLocation As String, Year As String, Status As String, err As Data.Common.ErrorObj, SortOrder As String) As DataView
+            Dim dt As New DataTable()
+            Try
+                DatabaseConnection.Fill(dt, "SELECT CAST(r.Id AS CHAR) AS Id, r.EmployeeCode, e.EmployeeName, IFNULL(l.Code, '') AS Location, DATE_FORMAT(r.`Date`, '%Y-%m-%d') AS `Date`, " &
+                    "DATE_FORMAT(r.`Date`, '%Y-%m-%d') AS FDate, r.Duration, r.Status, DATE_FORMAT(r.AppliedDate, '%Y-%m-%d') AS AppliedDate, r.ApprovedByCode, IFNULL(a.EmployeeName, '') AS ApprovedBy, " &
+                    "IFNULL(DATE_FORMAT(r.ApprovedDate, '%Y-%m-%d'), '') AS ApprovedDate, r.Remarks FROM " & Table & " r JOIN employees e ON e.EmployeeCode = r.EmployeeCode " &
+                    "LEFT JOIN locations l ON l.Id = e.AttendanceLocationId LEFT JOIN employees a ON a.EmployeeCode = r.ApprovedByCode " &
+                    "WHERE " & EmployeeFilter(0) & " AND YEAR(r.`Date`) = @p2 AND (@p3 = '' OR r.Status = @p3) ORDER BY r.`Date`" & SortDirection(SortOrder) & ", r.EmployeeCode",
+                    If(LocationId, "0"), If(UserLocation, ""), If(Year, ""), If(Status, ""))
+            Catch ex As Exception
+                err.Message = ex.Message
+            End Try
+            EnsureColumns(dt, "Id,EmployeeCode,EmployeeName,Location,Date,FDate,Duration,Status,AppliedDate,ApprovedByCode,ApprovedBy,ApprovedDate,Remarks")
+            Return New DataView(dt)
+        End Function
     End Module
 End Namespace

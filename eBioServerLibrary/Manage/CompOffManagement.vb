@@ -12,19 +12,7 @@ Namespace Manage
         ''' dates "yyyy-MM-dd".
         ''' </summary>
         Public Shared Sub GetCompOffs(ByRef dv As DataView, LocationId As String, UserLocation As String, UserId As String, Year As String, Status As String, ByRef err As ErrorObj, SortOrder As String)
-            Dim dt As New DataTable()
-            Try
-                DatabaseConnection.Fill(dt, "SELECT CAST(r.Id AS CHAR) AS Id, r.EmployeeCode, e.EmployeeName, IFNULL(l.Code, '') AS Location, DATE_FORMAT(r.`Date`, '%Y-%m-%d') AS `Date`, " &
-                    "DATE_FORMAT(r.`Date`, '%Y-%m-%d') AS FDate, r.Duration, r.Status, DATE_FORMAT(r.AppliedDate, '%Y-%m-%d') AS AppliedDate, r.ApprovedByCode, IFNULL(a.EmployeeName, '') AS ApprovedBy, " &
-                    "IFNULL(DATE_FORMAT(r.ApprovedDate, '%Y-%m-%d'), '') AS ApprovedDate, r.Remarks FROM compoffs r JOIN employees e ON e.EmployeeCode = r.EmployeeCode " &
-                    "LEFT JOIN locations l ON l.Id = e.AttendanceLocationId LEFT JOIN employees a ON a.EmployeeCode = r.ApprovedByCode " &
-                    "WHERE " & EmployeeFilter(0) & " AND YEAR(r.`Date`) = @p2 AND (@p3 = '' OR r.Status = @p3) ORDER BY r.`Date`" & SortDirection(SortOrder) & ", r.EmployeeCode",
-                    If(LocationId, "0"), If(UserLocation, ""), If(Year, ""), If(Status, ""))
-            Catch ex As Exception
-                err.Message = ex.Message
-            End Try
-            EnsureColumns(dt, "Id,EmployeeCode,EmployeeName,Location,Date,FDate,Duration,Status,AppliedDate,ApprovedByCode,ApprovedBy,ApprovedDate,Remarks")
-            dv = New DataView(dt)
+            dv = GetDayRequests("compoffs", LocationId, UserLocation, Year, Status, err, SortOrder)
         End Sub
 
         ''' <summary>
