@@ -45,14 +45,6 @@ Public Class AttendanceTests
         Assert.Equal("", err.Message)
     End Sub
 
-    ''' <summary>Posts the grid command (insert/update/delete) with the form fields and returns the grid's message.</summary>
-    Private Shared Function Command(b As Browser, grid As String, name As String, values As Dictionary(Of String, String)) As String
-        values("__EVENTTARGET") = grid
-        values("__EVENTARGUMENT") = name
-        Dim page As WebPage = b.Post("", values)
-        Return WebUtility.HtmlDecode(Regex.Match(page.Html, "class=""grid-message""[^>]*>(.*?)</div>", RegexOptions.Singleline).Groups(1).Value).Trim()
-    End Function
-
     ''' <summary>The cell texts of the grid's body rows.</summary>
     Private Shared Function Rows(page As WebPage, grid As String) As List(Of String())
         Dim table As String = Regex.Match(page.Html, "<div[^>]*id=""" & grid & """[^>]*>.*?<tbody>(.*?)</tbody>", RegexOptions.Singleline).Groups(1).Value
@@ -132,22 +124,22 @@ Public Class AttendanceTests
         Dim b As Browser = SignedIn()
         Dim north As String = LocationId("AT-EMP1"), south As String = LocationId("AT-EMP2")
         b.Get("Attendance/Employees.aspx")
-        Assert.Equal("Please select the Location.", Command(b, "Dg_Employee", "insert", New Dictionary(Of String, String) From {
+        Assert.Equal("Please select the Location.", b.GridCommand("Dg_Employee", "insert", New Dictionary(Of String, String) From {
             {"Hdn_EmployeeId", "0"}, {"txt_Employeecode", "AT-E1"}, {"txt_employeeName", "Asha Rao"}, {"drpBaseLocation", "0"}}))
-        Assert.Equal("Employee Added Successfully.", Command(b, "Dg_Employee", "insert", New Dictionary(Of String, String) From {
+        Assert.Equal("Employee Added Successfully.", b.GridCommand("Dg_Employee", "insert", New Dictionary(Of String, String) From {
             {"Hdn_EmployeeId", "0"}, {"txt_Employeecode", "AT-E1"}, {"txt_employeeName", "Asha Rao"}, {"drpBaseLocation", north}, {"txt_Department", "Sales"}}))
-        Assert.Equal("Employee Added Successfully.", Command(b, "Dg_Employee", "insert", New Dictionary(Of String, String) From {
+        Assert.Equal("Employee Added Successfully.", b.GridCommand("Dg_Employee", "insert", New Dictionary(Of String, String) From {
             {"Hdn_EmployeeId", "0"}, {"txt_Employeecode", "AT-E2"}, {"txt_employeeName", "Ben Cole"}, {"drpBaseLocation", north}, {"txt_ReportingTo", "AT-E1"},
             {"drp_WeeklyOff2", "Saturday"}, {"chkSecond", "on"}, {"chkFourth", "on"}, {"txt_Password", "secret"}}))
         Dim id As String = CStr(DatabaseConnection.Scalar("SELECT EmployeeId FROM employees WHERE EmployeeCode = 'AT-E2'"))
-        Assert.Equal("Employee Updated Successfully.", Command(b, "Dg_Employee", "update", New Dictionary(Of String, String) From {
+        Assert.Equal("Employee Updated Successfully.", b.GridCommand("Dg_Employee", "update", New Dictionary(Of String, String) From {
             {"Hdn_EmployeeId", id}, {"txt_Employeecode", "AT-E2"}, {"txt_employeeName", "Ben Cole Jr"}, {"drpBaseLocation", south}, {"txt_ReportingTo", "AT-E1"},
             {"drp_WeeklyOff2", "Saturday"}, {"chkSecond", "on"}, {"chkFourth", "on"}}))
         Dim row As String() = Rows(b.Get("Attendance/Employees.aspx?Location=" & south & "&Status=Working"), "Dg_Employee").Single()
         Assert.Equal({"AT-E2", "Ben Cole Jr", "AT-EMP2", "Sales", "", "", "None", "Saturday", "2,4,", "No", "AT-E1", "Working", "No", "Edit", "Delete"}, row)
         Assert.Equal(Utilities.EncryptPassword.getEncryptedPassword("secret"), CStr(DatabaseConnection.Scalar("SELECT Password FROM employees WHERE EmployeeId = @p0", id)))
         Assert.EndsWith("/Employees.aspx?Location=" & north & "&Status=", b.Post("btlReset", New Dictionary(Of String, String) From {{"drpLocation", north}, {"ddlStatus", ""}}).Url.PathAndQuery)
-        Assert.Equal("Employee Deleted Successfully.", Command(b, "Dg_Employee", "delete", New Dictionary(Of String, String) From {{"Hdn_EmployeeId", id}}))
+        Assert.Equal("Employee Deleted Successfully.", b.GridCommand("Dg_Employee", "delete", New Dictionary(Of String, String) From {{"Hdn_EmployeeId", id}}))
         Assert.Equal({"AT-E1"}, Rows(b.Get("Attendance/Employees.aspx"), "Dg_Employee").Select(Function(r) r(0)).Where(Function(c) c.StartsWith("AT-E")).ToArray())
     End Sub
 
@@ -157,7 +149,7 @@ Public Class AttendanceTests
         Dim north As String = LocationId("AT-NORTH"), south As String = LocationId("AT-SOUTH")
         Dim year As String = CStr(Now.Year)
         b.Get("Attendance/Holidays.aspx")
-        Dim add = Function(name As String, location As String, month As String, day As String) Command(b, "Dg_Holidays", "insert", New Dictionary(Of String, String) From {
+        Dim add = Function(name As String, location As String, month As String, day As String) b.GridCommand("Dg_Holidays", "insert", New Dictionary(Of String, String) From {
             {"Hdn_Id", "0"}, {"txt_Name", name}, {"drpBaseLocation", location}, {"drpYear", year}, {"drpMonth", month}, {"drpDay", day}})
         Assert.Equal("Holiday Added Successfully.", add("AT New Year", "0", "01", "01"))
         Assert.Equal("Holiday Added Successfully.", add("AT North Fair", north, "03", "15"))
@@ -166,10 +158,10 @@ Public Class AttendanceTests
         Dim list = Rows(b.Get("Attendance/Holidays.aspx?Location=" & north & "&Year=" & year), "Dg_Holidays")
         Assert.Equal({"AT New Year", "AT North Fair"}, list.Select(Function(r) r(1)).Where(Function(n) n.StartsWith("AT ")).ToArray())
         Dim id As String = CStr(DatabaseConnection.Scalar("SELECT Id FROM holidays WHERE Name = 'AT North Fair'"))
-        Assert.Equal("Holiday Updated Successfully.", Command(b, "Dg_Holidays", "update", New Dictionary(Of String, String) From {
+        Assert.Equal("Holiday Updated Successfully.", b.GridCommand("Dg_Holidays", "update", New Dictionary(Of String, String) From {
             {"Hdn_Id", id}, {"txt_Name", "AT North Festival"}, {"drpBaseLocation", north}, {"drpYear", year}, {"drpMonth", "03"}, {"drpDay", "16"}}))
         Assert.Contains("16-03-" & year & "|AT North Festival|AT-NORTH|Edit|Delete", Rows(b.Get("Attendance/Holidays.aspx"), "Dg_Holidays").Select(Function(r) String.Join("|", r)))
-        Assert.Equal("Holiday Deleted Successfully.", Command(b, "Dg_Holidays", "delete", New Dictionary(Of String, String) From {{"Hdn_Id", id}}))
+        Assert.Equal("Holiday Deleted Successfully.", b.GridCommand("Dg_Holidays", "delete", New Dictionary(Of String, String) From {{"Hdn_Id", id}}))
         Dim page As WebPage = b.Post("btlReset", New Dictionary(Of String, String) From {{"drpLocation", south}, {"ddlYears", year}})
         Assert.EndsWith("/Holidays.aspx?Location=" & south & "&Year=" & year, page.Url.PathAndQuery)
         Assert.Equal({"AT New Year", "AT South Fair"}, Rows(page, "Dg_Holidays").Select(Function(r) r(1)).Where(Function(n) n.StartsWith("AT ")).ToArray())
@@ -193,7 +185,7 @@ Public Class AttendanceTests
         Dim year As String = CStr(Now.Year)
         b.Get("Attendance/Leaves.aspx")
         Assert.Equal("{""d"":[""AT-L1:Lena Ray"",""AT-L2:Liam Ng""]}", Search(b, "Leaves.aspx", "AT-L"))
-        Dim leave = Function(cmd As String, recordId As String, code As String, toDay As String) Command(b, "Dg_List", cmd, New Dictionary(Of String, String) From {
+        Dim leave = Function(cmd As String, recordId As String, code As String, toDay As String) b.GridCommand("Dg_List", cmd, New Dictionary(Of String, String) From {
             {"Hdn_Id", recordId}, {"txt_EmployeeCode", code}, {"drpFYear", year}, {"drpFMonth", "05"}, {"drpFDay", "10"}, {"drpTYear", year}, {"drpTMonth", "05"}, {"drpTDay", toDay},
             {"drpLeaveType", "1"}, {"drpDuration", "Full Day"}, {"drpStatus", "Pending"}, {"txt_ApproverCode", "AT-L2"}, {"drpAYear", year}, {"drpAMonth", "05"}, {"drpADay", "01"}})
         Assert.Equal("Leave Added Successfully.", leave("insert", "0", "AT-L1:Lena Ray", "12"))
@@ -207,7 +199,7 @@ Public Class AttendanceTests
         Assert.Empty(Rows(b.Post("btlReset", New Dictionary(Of String, String) From {{"ddlStatus", "Approved"}}), "Dg_List"))
         Assert.EndsWith("&Status=Approved", b.Current.Url.Query)
         b.Get("Attendance/Leaves.aspx")
-        Assert.Equal("Leave Deleted Successfully.", Command(b, "Dg_List", "delete", New Dictionary(Of String, String) From {{"Hdn_Id", id}}))
+        Assert.Equal("Leave Deleted Successfully.", b.GridCommand("Dg_List", "delete", New Dictionary(Of String, String) From {{"Hdn_Id", id}}))
         Assert.Null(DatabaseConnection.Scalar("SELECT Id FROM leaves WHERE Id = @p0", id))
     End Sub
 
@@ -218,7 +210,7 @@ Public Class AttendanceTests
         Dim year As String = CStr(Now.Year)
         b.Get("Attendance/ODs.aspx")
         Assert.Contains("AT-O1:Omar Diaz", Search(b, "ODs.aspx", "AT-O"))
-        Dim od = Function(cmd As String, recordId As String, code As String, duration As String, status As String) Command(b, "Dg_List", cmd, New Dictionary(Of String, String) From {
+        Dim od = Function(cmd As String, recordId As String, code As String, duration As String, status As String) b.GridCommand("Dg_List", cmd, New Dictionary(Of String, String) From {
             {"Hdn_Id", recordId}, {"txt_EmployeeCode", code}, {"drpFYear", year}, {"drpFMonth", "06"}, {"drpFDay", "02"}, {"txt_Duration", duration}, {"drpStatus", status},
             {"drpAYear", year}, {"drpAMonth", "06"}, {"drpADay", "03"}, {"txt_Remarks", "client visit"}})
         Assert.Equal("Out Duty Added Successfully.", od("insert", "0", "AT-O1:Omar Diaz", "04:00", "Pending"))
@@ -228,7 +220,7 @@ Public Class AttendanceTests
         Dim page As WebPage = b.Post("btlReset", New Dictionary(Of String, String) From {{"ddlStatus", "Approved"}, {"ddlYears", year}})
         Assert.EndsWith("/Attendance/ODs.aspx?Location=0&Year=" & year & "&Status=Approved", page.Url.PathAndQuery)
         Assert.Contains("AT-O1|Omar Diaz|AT-NORTH|" & year & "-06-02|Full Day|Approved", Rows(page, "Dg_List").Select(Function(r) String.Join("|", r.Take(6))))
-        Assert.Equal("Out Duty Deleted Successfully.", Command(b, "Dg_List", "delete", New Dictionary(Of String, String) From {{"Hdn_Id", id}}))
+        Assert.Equal("Out Duty Deleted Successfully.", b.GridCommand("Dg_List", "delete", New Dictionary(Of String, String) From {{"Hdn_Id", id}}))
         Assert.Null(DatabaseConnection.Scalar("SELECT Id FROM outduties WHERE Id = @p0", id))
     End Sub
 
@@ -239,19 +231,19 @@ Public Class AttendanceTests
         Dim year As String = CStr(Now.Year)
         b.Get("Attendance/CompOffs.aspx")
         Assert.Contains("AT-C1:Cara Lee", Search(b, "CompOffs.aspx", "AT-C"))
-        Dim co = Function(cmd As String, recordId As String, code As String, duration As String) Command(b, "Dg_List", cmd, New Dictionary(Of String, String) From {
+        Dim co = Function(cmd As String, recordId As String, code As String, duration As String) b.GridCommand("Dg_List", cmd, New Dictionary(Of String, String) From {
             {"Hdn_Id", recordId}, {"txt_EmployeeCode", code}, {"drpFYear", year}, {"drpFMonth", "07"}, {"drpFDay", "04"}, {"drpDuration", duration}, {"drpStatus", "Pending"},
             {"txt_ApproverCode", "AT-NONE"}, {"drpAYear", year}, {"drpAMonth", "07"}, {"drpADay", "05"}})
         Assert.Equal("Approver Code AT-NONE not found.", co("insert", "0", "AT-C1:Cara Lee", "Half Day"))
-        Assert.Equal("Comp Off Added Successfully.", Command(b, "Dg_List", "insert", New Dictionary(Of String, String) From {
+        Assert.Equal("Comp Off Added Successfully.", b.GridCommand("Dg_List", "insert", New Dictionary(Of String, String) From {
             {"Hdn_Id", "0"}, {"txt_EmployeeCode", "AT-C1:Cara Lee"}, {"drpFYear", year}, {"drpFMonth", "07"}, {"drpFDay", "04"}, {"drpDuration", "Half Day"}, {"txt_ApproverCode", ""}}))
         Dim id As String = CStr(DatabaseConnection.Scalar("SELECT Id FROM compoffs WHERE EmployeeCode = 'AT-C1'"))
-        Assert.Equal("Comp Off Updated Successfully.", Command(b, "Dg_List", "update", New Dictionary(Of String, String) From {
+        Assert.Equal("Comp Off Updated Successfully.", b.GridCommand("Dg_List", "update", New Dictionary(Of String, String) From {
             {"Hdn_Id", id}, {"txt_EmployeeCode", "AT-C1"}, {"drpFYear", year}, {"drpFMonth", "07"}, {"drpFDay", "06"}, {"drpDuration", "Full Day"}, {"txt_ApproverCode", ""}}))
         Dim page As WebPage = b.Get("Attendance/CompOffs.aspx?Location=" & LocationId("AT-SOUTH") & "&Year=" & year & "&Status=Pending")
         Assert.Equal({"AT-C1", "Cara Lee", "AT-SOUTH", year & "-07-06", "Full Day", "Pending"}, Rows(page, "Dg_List").Single().Take(6).ToArray())
         Assert.EndsWith("/CompOffs.aspx?Location=0&Year=" & year & "&Status=", b.Post("btlReset", New Dictionary(Of String, String) From {{"drpLocation", "0"}, {"ddlStatus", ""}}).Url.PathAndQuery)
-        Assert.Equal("Comp Off Deleted Successfully.", Command(b, "Dg_List", "delete", New Dictionary(Of String, String) From {{"Hdn_Id", id}}))
+        Assert.Equal("Comp Off Deleted Successfully.", b.GridCommand("Dg_List", "delete", New Dictionary(Of String, String) From {{"Hdn_Id", id}}))
         Assert.Null(DatabaseConnection.Scalar("SELECT Id FROM compoffs WHERE Id = @p0", id))
     End Sub
 
@@ -259,7 +251,7 @@ Public Class AttendanceTests
     Public Sub ShiftTypesAreListedAddedEditedAndDeletedUnlessInUse()
         Dim b As Browser = SignedIn()
         b.Get("Attendance/Shifts.aspx")
-        Dim shift = Function(cmd As String, recordId As String, code As String, begin As String) Command(b, "Dg_List", cmd, New Dictionary(Of String, String) From {
+        Dim shift = Function(cmd As String, recordId As String, code As String, begin As String) b.GridCommand("Dg_List", cmd, New Dictionary(Of String, String) From {
             {"Hdn_Id", recordId}, {"txt_Code", code}, {"txt_Name", "Shift " & code}, {"drpBaseLocation", "0"}, {"txt_BeginTime", begin}, {"txt_EndTime", "18:00"},
             {"txt_FullDayDuration", "08:00"}, {"txt_PunchBeginBefore", "02:00"}, {"txt_PunchEndAfter", "04:00"}, {"drp_PartialDay", "None"}})
         Assert.Equal("Shift Type Added Successfully.", shift("insert", "0", "ATG", "09:00"))
@@ -271,8 +263,8 @@ Public Class AttendanceTests
         Employee("AT-S9", "Sam Poe", "AT-NORTH")
         DatabaseConnection.Execute("UPDATE employees SET DefaultShiftCode = 'ATG' WHERE EmployeeCode = 'AT-S9'")
         Dim used As String = CStr(DatabaseConnection.Scalar("SELECT Id FROM shifttypes WHERE Code = 'ATG'"))
-        Assert.Equal("Shift Type ATG is in use.", Command(b, "Dg_List", "delete", New Dictionary(Of String, String) From {{"Hdn_Id", used}}))
-        Assert.Equal("Shift Type Deleted Successfully.", Command(b, "Dg_List", "delete", New Dictionary(Of String, String) From {{"Hdn_Id", id}}))
+        Assert.Equal("Shift Type ATG is in use.", b.GridCommand("Dg_List", "delete", New Dictionary(Of String, String) From {{"Hdn_Id", used}}))
+        Assert.Equal("Shift Type Deleted Successfully.", b.GridCommand("Dg_List", "delete", New Dictionary(Of String, String) From {{"Hdn_Id", id}}))
         Assert.DoesNotContain("ATN", Rows(b.Get("Attendance/Shifts.aspx"), "Dg_List").Select(Function(r) r(0)))
     End Sub
 
@@ -291,8 +283,8 @@ Public Class AttendanceTests
         Assert.DoesNotContain("txt_Day31", page.Html)
         Assert.Equal(Date.DaysInMonth(year, 2) = 29, page.Html.Contains("txt_Day29"))
         Dim id As String = CStr(DatabaseConnection.Scalar("SELECT EmployeeId FROM employees WHERE EmployeeCode = 'AT-H1'"))
-        Assert.Equal("Invalid Shift Code NOPE on day 3.", Command(b, "Dg_Shifts", "update", New Dictionary(Of String, String) From {{"Hdn_Id", id}, {"txt_Day3", "NOPE"}}))
-        Assert.Equal("Shifts Updated Successfully.", Command(b, "Dg_Shifts", "update", New Dictionary(Of String, String) From {{"Hdn_Id", id}, {"txt_Day1", "ATD"}, {"txt_Day3", ""}, {"txt_Day28", "ATD"}}))
+        Assert.Equal("Invalid Shift Code NOPE on day 3.", b.GridCommand("Dg_Shifts", "update", New Dictionary(Of String, String) From {{"Hdn_Id", id}, {"txt_Day3", "NOPE"}}))
+        Assert.Equal("Shifts Updated Successfully.", b.GridCommand("Dg_Shifts", "update", New Dictionary(Of String, String) From {{"Hdn_Id", id}, {"txt_Day1", "ATD"}, {"txt_Day3", ""}, {"txt_Day28", "ATD"}}))
         Dim row As String() = Rows(b.Get("Attendance/ShiftSchedule.aspx?Month=02&Year=" & year & "&Location=" & LocationId("AT-EAST")), "Dg_Shifts").Single()
         Dim expected As String() = {"AT-H1", "Hana Ito", "AT-EAST", ""}.Concat(Enumerable.Range(1, 28).Select(Function(d) If(d = 1 OrElse d = 28, "ATD", ""))).ToArray()
         Assert.Equal(expected, row.Take(32).ToArray())

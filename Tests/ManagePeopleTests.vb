@@ -25,14 +25,6 @@ Public Class ManagePeopleTests
         Return b
     End Function
 
-    ''' <summary>Runs a grid command as the page script does (the form's fields plus these) and returns the message the grid reports.</summary>
-    Private Shared Function GridCommand(b As Browser, grid As String, command As String, values As Dictionary(Of String, String)) As String
-        values("__EVENTTARGET") = grid
-        values("__EVENTARGUMENT") = command
-        Dim page As WebPage = b.Post("", values)
-        Return WebUtility.HtmlDecode(Regex.Match(page.Html, "class=""grid-message""[^>]*>(.*?)</div>", RegexOptions.Singleline).Groups(1).Value).Trim()
-    End Function
-
     ''' <summary>The texts of the grid's body cells, row by row.</summary>
     Private Shared Function GridRows(page As WebPage, grid As String) As List(Of String())
         Dim body As String = Regex.Match(page.Html, "id=""" & grid & """.*?<tbody>(.*?)</tbody>", RegexOptions.Singleline).Groups(1).Value
@@ -47,7 +39,7 @@ Public Class ManagePeopleTests
 
     Private Function AddLocation(b As Browser, code As String) As String
         b.Get("Manage/Locations.aspx")
-        Assert.Equal("Location Added Successfully.", GridCommand(b, "Dg_List", "insert", New Dictionary(Of String, String) From {{"Hdn_Id", "0"}, {"txt_Code", code}, {"txt_Description", code & " site"}}))
+        Assert.Equal("Location Added Successfully.", b.GridCommand("Dg_List", "insert", New Dictionary(Of String, String) From {{"Hdn_Id", "0"}, {"txt_Code", code}, {"txt_Description", code & " site"}}))
         Return CStr(DatabaseConnection.Scalar("SELECT Id FROM locations WHERE Code = @p0", code))
     End Function
 
@@ -67,12 +59,12 @@ Public Class ManagePeopleTests
         Dim b As Browser = SignInAs("admin")
         Dim idA As String = AddLocation(b, Tag & "A")
         AddLocation(b, Tag & "B")
-        Assert.Equal("Please enter the Location Code.", GridCommand(b, "Dg_List", "insert", New Dictionary(Of String, String) From {{"Hdn_Id", "0"}, {"txt_Code", " "}, {"txt_Description", "x"}}))
-        Assert.Equal("Location Updated Successfully.", GridCommand(b, "Dg_List", "update", New Dictionary(Of String, String) From {{"Hdn_Id", idA}, {"txt_Code", Tag & "C"}, {"txt_Description", "Renamed"}}))
+        Assert.Equal("Please enter the Location Code.", b.GridCommand("Dg_List", "insert", New Dictionary(Of String, String) From {{"Hdn_Id", "0"}, {"txt_Code", " "}, {"txt_Description", "x"}}))
+        Assert.Equal("Location Updated Successfully.", b.GridCommand("Dg_List", "update", New Dictionary(Of String, String) From {{"Hdn_Id", idA}, {"txt_Code", Tag & "C"}, {"txt_Description", "Renamed"}}))
         Dim rows As List(Of String()) = GridRows(b.Get("Manage/Locations.aspx"), "Dg_List")
         Assert.Contains(rows, Function(r) r(1) = Tag & "C" AndAlso r(2) = "Renamed")
         Assert.Contains(rows, Function(r) r(1) = Tag & "B")
-        Assert.Equal("Location Deleted Successfully.", GridCommand(b, "Dg_List", "delete", New Dictionary(Of String, String) From {{"Hdn_Id", idA}}))
+        Assert.Equal("Location Deleted Successfully.", b.GridCommand("Dg_List", "delete", New Dictionary(Of String, String) From {{"Hdn_Id", idA}}))
         Assert.DoesNotContain(GridRows(b.Get("Manage/Locations.aspx"), "Dg_List"), Function(r) r(1) = Tag & "C")
     End Sub
 
@@ -85,8 +77,8 @@ Public Class ManagePeopleTests
         Dim b As Browser = SignInAs(Tag.ToLowerInvariant())
         Dim rows As List(Of String()) = GridRows(b.Get("Manage/Locations.aspx"), "Dg_List")
         Assert.Equal({Tag & "L"}, rows.Select(Function(r) r(1)).ToArray())
-        Assert.Equal("No Permission.", GridCommand(b, "Dg_List", "update", New Dictionary(Of String, String) From {{"Hdn_Id", id}, {"txt_Code", Tag & "X"}, {"txt_Description", "x"}}))
-        Assert.Equal("No Permission.", GridCommand(b, "Dg_List", "delete", New Dictionary(Of String, String) From {{"Hdn_Id", id}}))
+        Assert.Equal("No Permission.", b.GridCommand("Dg_List", "update", New Dictionary(Of String, String) From {{"Hdn_Id", id}, {"txt_Code", Tag & "X"}, {"txt_Description", "x"}}))
+        Assert.Equal("No Permission.", b.GridCommand("Dg_List", "delete", New Dictionary(Of String, String) From {{"Hdn_Id", id}}))
         Assert.Equal(Tag & "L", CStr(DatabaseConnection.Scalar("SELECT Code FROM locations WHERE Id = @p0", id)))
     End Sub
 
@@ -96,21 +88,21 @@ Public Class ManagePeopleTests
         Dim locA As String = AddLocation(b, Tag & "EA")
         Dim locB As String = AddLocation(b, Tag & "EB")
         b.Get("Manage/Employees.aspx")
-        Assert.Equal("Employee Added Successfully.", GridCommand(b, "Dg_Employee", "insert", EmployeeForm("0", Tag & "1", "Asha Rao", locA)))
-        Assert.Equal("Employee Added Successfully.", GridCommand(b, "Dg_Employee", "insert", EmployeeForm("0", Tag & "2", "Bala K", locB)))
-        Assert.Equal("Please select Base Location", GridCommand(b, "Dg_Employee", "insert", EmployeeForm("0", Tag & "3", "No Base", "0")))
+        Assert.Equal("Employee Added Successfully.", b.GridCommand("Dg_Employee", "insert", EmployeeForm("0", Tag & "1", "Asha Rao", locA)))
+        Assert.Equal("Employee Added Successfully.", b.GridCommand("Dg_Employee", "insert", EmployeeForm("0", Tag & "2", "Bala K", locB)))
+        Assert.Equal("Please select Base Location", b.GridCommand("Dg_Employee", "insert", EmployeeForm("0", Tag & "3", "No Base", "0")))
         Dim late As Dictionary(Of String, String) = EmployeeForm("0", Tag & "3", "Bad Dates", locA)
         late("txt_ExpiryTo") = "2020-01-01"
-        Assert.Equal("Invalid Expiry Dates", GridCommand(b, "Dg_Employee", "insert", late))
+        Assert.Equal("Invalid Expiry Dates", b.GridCommand("Dg_Employee", "insert", late))
         Dim edit As Dictionary(Of String, String) = EmployeeForm(EmployeeId(Tag & "2"), Tag & "2", "Bala Krishnan", locA)
         edit("txt_EmpDevicePassword") = "4321"
-        Assert.Equal("Employee Updated Successfully.", GridCommand(b, "Dg_Employee", "update", edit))
+        Assert.Equal("Employee Updated Successfully.", b.GridCommand("Dg_Employee", "update", edit))
         Assert.Equal("4321", CStr(DatabaseConnection.Scalar("SELECT EmployeeDevicePassword FROM employees WHERE EmployeeCode = @p0", Tag & "2")))
         Dim rows As List(Of String()) = GridRows(b.Get("Manage/Employees.aspx?Location=" & locA), "Dg_Employee")
         Assert.Equal({Tag & "1", Tag & "2"}, rows.Select(Function(r) r(1)).ToArray())
         Assert.Equal({"Asha Rao", "Bala Krishnan"}, rows.Select(Function(r) r(2)).ToArray())
         Assert.Empty(GridRows(b.Get("Manage/Employees.aspx?Location=" & locB), "Dg_Employee"))
-        Assert.Equal("Employee Deleted Successfully.", GridCommand(b, "Dg_Employee", "delete", New Dictionary(Of String, String) From {{"Hdn_EmployeeId", EmployeeId(Tag & "1")}}))
+        Assert.Equal("Employee Deleted Successfully.", b.GridCommand("Dg_Employee", "delete", New Dictionary(Of String, String) From {{"Hdn_EmployeeId", EmployeeId(Tag & "1")}}))
         Assert.Equal({Tag & "2"}, GridRows(b.Get("Manage/Employees.aspx?Location=" & locA), "Dg_Employee").Select(Function(r) r(1)).ToArray())
     End Sub
 
@@ -121,13 +113,13 @@ Public Class ManagePeopleTests
         AddLocation(b, Tag & "AB")
         b.Get("Manage/Employees.aspx")
         Assert.Contains(Tag & "AA," & Tag & "AB,", b.Current.Value("Hdn_Locations"))
-        GridCommand(b, "Dg_Employee", "insert", EmployeeForm("0", Tag & "5", "Chen Li", locA))
+        b.GridCommand("Dg_Employee", "insert", EmployeeForm("0", Tag & "5", "Chen Li", locA))
         Dim id As String = EmployeeId(Tag & "5")
-        Assert.Equal("Access Locations updated Successfully.", GridCommand(b, "Dg_Employee", "update",
+        Assert.Equal("Access Locations updated Successfully.", b.GridCommand("Dg_Employee", "update",
             New Dictionary(Of String, String) From {{"Hdn_SaveOption", "Locations"}, {"Hdn_EmployeeId", id}, {"Hdn_SelectedLocations", Tag & "AA," & Tag & "AB,"}}))
         Assert.Equal(Tag & "AA," & Tag & "AB", CStr(DatabaseConnection.Scalar("SELECT Location FROM employees WHERE EmployeeId = @p0", id)))
         ' A code that is no location: the page reported success before, whatever happened.
-        Assert.Equal("Location " & Tag & "ZZ not found.", GridCommand(b, "Dg_Employee", "update",
+        Assert.Equal("Location " & Tag & "ZZ not found.", b.GridCommand("Dg_Employee", "update",
             New Dictionary(Of String, String) From {{"Hdn_SaveOption", "Locations"}, {"Hdn_EmployeeId", id}, {"Hdn_SelectedLocations", Tag & "AA," & Tag & "ZZ,"}}))
         Assert.Equal(Tag & "AA," & Tag & "AB", CStr(DatabaseConnection.Scalar("SELECT Location FROM employees WHERE EmployeeId = @p0", id)))
     End Sub
@@ -172,17 +164,17 @@ Public Class ManagePeopleTests
         Dim form = Function(id As String, code As String, name As String, location As String) New Dictionary(Of String, String) From {
             {"Hdn_MemberId", id}, {"txt_Membercode", code}, {"txt_MemberName", name}, {"txt_Location", location}, {"txt_CardNumber", "55"}, {"txt_EmpDevicePassword", ""},
             {"drp_Role", "Normal User"}, {"drp_VerificationType", "4"}, {"Txt_GroupId", "1"}, {"txt_ExpiryFrom", "2024-01-01"}, {"txt_ExpiryTo", "2025-12-31"}}
-        Assert.Equal("Member Added Successfully.", GridCommand(b, "Dg_Member", "insert", form("0", Tag & "M1", "Gym One", "HQ")))
-        Assert.Equal("Member Added Successfully.", GridCommand(b, "Dg_Member", "insert", form("0", Tag & "M2", "Gym Two", "HQ")))
-        Assert.Equal("Location is mandatory", GridCommand(b, "Dg_Member", "insert", form("0", Tag & "M3", "No Place", " ")))
+        Assert.Equal("Member Added Successfully.", b.GridCommand("Dg_Member", "insert", form("0", Tag & "M1", "Gym One", "HQ")))
+        Assert.Equal("Member Added Successfully.", b.GridCommand("Dg_Member", "insert", form("0", Tag & "M2", "Gym Two", "HQ")))
+        Assert.Equal("Location is mandatory", b.GridCommand("Dg_Member", "insert", form("0", Tag & "M3", "No Place", " ")))
         Dim id2 As String = CStr(DatabaseConnection.Scalar("SELECT MemberId FROM members WHERE MemberCode = @p0", Tag & "M2"))
-        Assert.Equal("Member Updated Successfully.", GridCommand(b, "Dg_Member", "update", form(id2, Tag & "M2", "Gym Two B", "PLANT")))
+        Assert.Equal("Member Updated Successfully.", b.GridCommand("Dg_Member", "update", form(id2, Tag & "M2", "Gym Two B", "PLANT")))
         Dim rows As List(Of String()) = GridRows(b.Get("Manage/Members.aspx"), "Dg_Member").Where(Function(r) r(1).StartsWith(Tag)).ToList()
         Assert.Equal({Tag & "M1", Tag & "M2"}, rows.Select(Function(r) r(1)).ToArray())
         Assert.Equal({"Gym Two B", "PLANT", "55", "Normal User", "Card", "2024-01-01", "2025-12-31"}, rows(1).Skip(2).Take(7).ToArray())
         Dim id1 As String = CStr(DatabaseConnection.Scalar("SELECT MemberId FROM members WHERE MemberCode = @p0", Tag & "M1"))
-        Assert.Equal("Member Deleted Successfully.", GridCommand(b, "Dg_Member", "delete", New Dictionary(Of String, String) From {{"Hdn_MemberId", id1}}))
-        Assert.Equal("Member not found.", GridCommand(b, "Dg_Member", "delete", New Dictionary(Of String, String) From {{"Hdn_MemberId", id1}}))
+        Assert.Equal("Member Deleted Successfully.", b.GridCommand("Dg_Member", "delete", New Dictionary(Of String, String) From {{"Hdn_MemberId", id1}}))
+        Assert.Equal("Member not found.", b.GridCommand("Dg_Member", "delete", New Dictionary(Of String, String) From {{"Hdn_MemberId", id1}}))
         Assert.Equal({Tag & "M2"}, GridRows(b.Get("Manage/Members.aspx"), "Dg_Member").Where(Function(r) r(1).StartsWith(Tag)).Select(Function(r) r(1)).ToArray())
     End Sub
 
@@ -192,13 +184,13 @@ Public Class ManagePeopleTests
         Dim locA As String = AddLocation(b, Tag & "PA")
         AddLocation(b, Tag & "PB")
         b.Get("Manage/Employees.aspx")
-        GridCommand(b, "Dg_Employee", "insert", EmployeeForm("0", Tag & "8", "Dev Patel", locA))
+        b.GridCommand("Dg_Employee", "insert", EmployeeForm("0", Tag & "8", "Dev Patel", locA))
         Dim id As String = EmployeeId(Tag & "8")
-        GridCommand(b, "Dg_Employee", "update", New Dictionary(Of String, String) From {{"Hdn_SaveOption", "Locations"}, {"Hdn_EmployeeId", id}, {"Hdn_SelectedLocations", Tag & "PA," & Tag & "PB,"}})
+        b.GridCommand("Dg_Employee", "update", New Dictionary(Of String, String) From {{"Hdn_SaveOption", "Locations"}, {"Hdn_EmployeeId", id}, {"Hdn_SelectedLocations", Tag & "PA," & Tag & "PB,"}})
         Dim url As String = "Manage/EmployeeTimePeriods.aspx?Id=" & Packed("EmployeeId=" & id)
         b.Get(url)
-        Assert.Equal("Settings Updated Successfully.", GridCommand(b, "Dg_List", "update", New Dictionary(Of String, String) From {{"txt_Code", Tag & "PA"}, {"txt_Tp1", "5"}, {"txt_Tp2", "10"}, {"txt_Tp3", "0"}}))
-        Assert.Equal("Time Period shall be 0-50.", GridCommand(b, "Dg_List", "update", New Dictionary(Of String, String) From {{"txt_Code", Tag & "PB"}, {"txt_Tp1", "51"}, {"txt_Tp2", "0"}, {"txt_Tp3", "0"}}))
+        Assert.Equal("Settings Updated Successfully.", b.GridCommand("Dg_List", "update", New Dictionary(Of String, String) From {{"txt_Code", Tag & "PA"}, {"txt_Tp1", "5"}, {"txt_Tp2", "10"}, {"txt_Tp3", "0"}}))
+        Assert.Equal("Time Period shall be 0-50.", b.GridCommand("Dg_List", "update", New Dictionary(Of String, String) From {{"txt_Code", Tag & "PB"}, {"txt_Tp1", "51"}, {"txt_Tp2", "0"}, {"txt_Tp3", "0"}}))
         Dim rows As List(Of String()) = GridRows(b.Get(url), "Dg_List")
         Assert.Equal({Tag & "PA", Tag & "PA site", "5", "10", "0"}, rows(0).Take(5).ToArray())
         Assert.Equal({Tag & "PB", Tag & "PB site", "0", "0", "0"}, rows(1).Take(5).ToArray())

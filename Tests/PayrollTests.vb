@@ -24,14 +24,6 @@ Public Class PayrollTests
         Return b
     End Function
 
-    ''' <summary>Runs a grid command (insert/delete) as the page's Save/Delete script does; returns the grid's message.</summary>
-    Private Shared Function Grid(b As Browser, command As String, values As Dictionary(Of String, String)) As String
-        values("__EVENTTARGET") = "Dg_List"
-        values("__EVENTARGUMENT") = command
-        b.Post("", values)
-        Return WebUtility.HtmlDecode(Regex.Match(b.Current.Html, "class=""grid-message""[^>]*>(.*?)</div>", RegexOptions.Singleline).Groups(1).Value).Trim()
-    End Function
-
     Private Shared Function V(ParamArray pairs() As String) As Dictionary(Of String, String)
         Dim d As New Dictionary(Of String, String)
         For i As Integer = 0 To pairs.Length - 1 Step 2
@@ -108,21 +100,21 @@ Public Class PayrollTests
     Public Sub PayComponentsAreListedAddedEditedAndDeleted()
         Dim b As Browser = SignIn()
         b.Get("Payroll/PayComponents.aspx")
-        Assert.Equal("Invalid Sort Order.", Grid(b, "insert", V("Hdn_Id", "0", "txt_Name", "PCT Bonus", "drp_Type", "Addition", "txt_SortOrder", "1x")))
-        Assert.Equal("Pay Component Added Successfully.", Grid(b, "insert", V("Hdn_Id", "0", "txt_Name", "PCT Bonus", "drp_Type", "Addition", "txt_SortOrder", "7")))
-        Assert.Equal("Pay Component Added Successfully.", Grid(b, "insert", V("Hdn_Id", "0", "txt_Name", "PCT Loan", "drp_Type", "Deduction", "txt_SortOrder", "8")))
+        Assert.Equal("Invalid Sort Order.", b.GridCommand("Dg_List", "insert", V("Hdn_Id", "0", "txt_Name", "PCT Bonus", "drp_Type", "Addition", "txt_SortOrder", "1x")))
+        Assert.Equal("Pay Component Added Successfully.", b.GridCommand("Dg_List", "insert", V("Hdn_Id", "0", "txt_Name", "PCT Bonus", "drp_Type", "Addition", "txt_SortOrder", "7")))
+        Assert.Equal("Pay Component Added Successfully.", b.GridCommand("Dg_List", "insert", V("Hdn_Id", "0", "txt_Name", "PCT Loan", "drp_Type", "Deduction", "txt_SortOrder", "8")))
         Dim bonus As String = Id("SELECT Id FROM paycomponents WHERE Name = 'PCT Bonus'")
         Dim page As WebPage = b.Get("Payroll/PayComponents.aspx")
         Assert.Contains("<td>PCT Bonus</td><td>Addition</td><td>7</td>", page.Html)
         Assert.Contains("<td>PCT Loan</td><td>Deduction</td><td>8</td>", page.Html)
 
-        Assert.Equal("Pay Component Updated Successfully.", Grid(b, "insert", V("Hdn_Id", bonus, "txt_Name", "PCT Bonus Two", "drp_Type", "Deduction", "txt_SortOrder", "9")))
+        Assert.Equal("Pay Component Updated Successfully.", b.GridCommand("Dg_List", "insert", V("Hdn_Id", bonus, "txt_Name", "PCT Bonus Two", "drp_Type", "Deduction", "txt_SortOrder", "9")))
         Assert.Contains("<td>PCT Bonus Two</td><td>Deduction</td><td>9</td>", b.Get("Payroll/PayComponents.aspx").Html)
-        Assert.Equal("Pay Component Deleted Successfully.", Grid(b, "delete", V("Hdn_Id", bonus)))
+        Assert.Equal("Pay Component Deleted Successfully.", b.GridCommand("Dg_List", "delete", V("Hdn_Id", bonus)))
         page = b.Get("Payroll/PayComponents.aspx")
         Assert.DoesNotContain("PCT Bonus Two", page.Html)
         Assert.Contains("PCT Loan", page.Html)
-        Grid(b, "delete", V("Hdn_Id", Id("SELECT Id FROM paycomponents WHERE Name = 'PCT Loan'")))
+        b.GridCommand("Dg_List", "delete", V("Hdn_Id", Id("SELECT Id FROM paycomponents WHERE Name = 'PCT Loan'")))
     End Sub
 
     <Fact>
@@ -132,9 +124,9 @@ Public Class PayrollTests
         Dim form = Function(idValue As String, name As String, year As Integer, fromDay As String, toDay As String, status As String) _
             V("Hdn_Id", idValue, "txt_Name", name, "drpStatus", status, "drpFDay", fromDay, "drpFMonth", "03", "drpFYear", year.ToString(),
               "drpTDay", toDay, "drpTMonth", "03", "drpTYear", year.ToString(), "drpPDay", "05", "drpPMonth", "04", "drpPYear", year.ToString())
-        Assert.Equal("To Date must not be before From Date.", Grid(b, "insert", form("0", "PCY March", Y, "20", "10", "Open")))
-        Assert.Equal("Pay Cycle Added Successfully.", Grid(b, "insert", form("0", "PCY March", Y, "01", "31", "Open")))
-        Assert.Equal("Pay Cycle Added Successfully.", Grid(b, "insert", form("0", "PCY Old March", Y - 1, "01", "31", "Open")))
+        Assert.Equal("To Date must not be before From Date.", b.GridCommand("Dg_List", "insert", form("0", "PCY March", Y, "20", "10", "Open")))
+        Assert.Equal("Pay Cycle Added Successfully.", b.GridCommand("Dg_List", "insert", form("0", "PCY March", Y, "01", "31", "Open")))
+        Assert.Equal("Pay Cycle Added Successfully.", b.GridCommand("Dg_List", "insert", form("0", "PCY Old March", Y - 1, "01", "31", "Open")))
 
         Dim page As WebPage = b.Get("Payroll/PayCycles.aspx?Year=" & Y)
         Assert.Contains("<td>PCY March</td><td>" & Y & "-03-01</td><td>" & Y & "-03-31</td><td>" & Y & "-04-05</td><td>Open</td>", page.Html)
@@ -146,9 +138,9 @@ Public Class PayrollTests
 
         Dim march As String = Id("SELECT Id FROM paycycles WHERE Name = 'PCY March'")
         b.Get("Payroll/PayCycles.aspx?Year=" & Y)
-        Assert.Equal("Pay Cycle Updated Successfully.", Grid(b, "insert", form(march, "PCY March Two", Y, "02", "30", "Open")))
+        Assert.Equal("Pay Cycle Updated Successfully.", b.GridCommand("Dg_List", "insert", form(march, "PCY March Two", Y, "02", "30", "Open")))
         Assert.Contains("<td>PCY March Two</td><td>" & Y & "-03-02</td><td>" & Y & "-03-30</td>", b.Get("Payroll/PayCycles.aspx?Year=" & Y).Html)
-        Assert.Equal("Pay Cycle Deleted Successfully.", Grid(b, "delete", V("Hdn_Id", march)))
+        Assert.Equal("Pay Cycle Deleted Successfully.", b.GridCommand("Dg_List", "delete", V("Hdn_Id", march)))
         Assert.DoesNotContain("PCY March Two", b.Get("Payroll/PayCycles.aspx?Year=" & Y).Html)
     End Sub
 
@@ -172,8 +164,8 @@ Public Class PayrollTests
 
         b.Get("Payroll/" & RowLink(page, "PS01", "Components"))
         Assert.Contains("<td>PST Basic</td><td>Addition</td><td>1000</td><td>1000</td>", b.Current.Html)
-        Assert.Equal("Invalid Final Value.", Grid(b, "insert", V("Hdn_Id", basic, "txt_FinalValue", "12a", "txt_remarks", "")))
-        Assert.Equal("Updated Successfully.", Grid(b, "insert", V("Hdn_Id", basic, "txt_FinalValue", "1200", "txt_remarks", "raise")))
+        Assert.Equal("Invalid Final Value.", b.GridCommand("Dg_List", "insert", V("Hdn_Id", basic, "txt_FinalValue", "12a", "txt_remarks", "")))
+        Assert.Equal("Updated Successfully.", b.GridCommand("Dg_List", "insert", V("Hdn_Id", basic, "txt_FinalValue", "1200", "txt_remarks", "raise")))
         page = b.Get(b.Current.Url.PathAndQuery.TrimStart("/"c))
         Assert.Contains("<td>PST Basic</td><td>Addition</td><td>1000</td><td>1200</td><td>raise</td>", page.Html)
 
@@ -194,7 +186,7 @@ Public Class PayrollTests
 
         Dim b As Browser = SignIn()
         b.Get("Payroll/PayCycles.aspx?Year=" & Y)
-        Assert.Equal("Pay Cycle Updated Successfully.", Grid(b, "insert", V("Hdn_Id", cycleId, "txt_Name", "PFT May", "drpStatus", "Freezed",
+        Assert.Equal("Pay Cycle Updated Successfully.", b.GridCommand("Dg_List", "insert", V("Hdn_Id", cycleId, "txt_Name", "PFT May", "drpStatus", "Freezed",
             "drpFDay", "01", "drpFMonth", "05", "drpFYear", Y.ToString(), "drpTDay", "31", "drpTMonth", "05", "drpTYear", Y.ToString(),
             "drpPDay", "01", "drpPMonth", "06", "drpPYear", Y.ToString())))
         Dim err As New ErrorObj()
@@ -206,7 +198,7 @@ Public Class PayrollTests
         page = b.Get("Payroll/" & RowLink(page, "PF01", "Components"))
         Assert.Contains("<td>PFT Basic</td><td>Addition</td><td>900</td><td>500</td>", page.Html)
         Assert.DoesNotContain(">Edit<", page.Html)
-        Assert.Equal("The Pay Cycle is freezed.", Grid(b, "insert", V("Hdn_Id", basic, "txt_FinalValue", "1", "txt_remarks", "")))
+        Assert.Equal("The Pay Cycle is freezed.", b.GridCommand("Dg_List", "insert", V("Hdn_Id", basic, "txt_FinalValue", "1", "txt_remarks", "")))
     End Sub
 
     <Fact>
@@ -240,15 +232,15 @@ Public Class PayrollTests
 
         Dim form = Function(idValue As String, employee As String, day As String, remarks As String) _
             V("Hdn_Id", idValue, "txt_EmployeeCode", employee, "drpEDay", day, "drpEMonth", "02", "drpEYear", Y.ToString(), "txt_Remarks", remarks)
-        Assert.Equal("Employee Code SS99 not found.", Grid(b, "insert", form("0", "SS99:Nobody", "01", "")))
-        Assert.Equal("Salary Structure Added Successfully.", Grid(b, "insert", form("0", "SS01:Structure One", "01", "first")))
+        Assert.Equal("Employee Code SS99 not found.", b.GridCommand("Dg_List", "insert", form("0", "SS99:Nobody", "01", "")))
+        Assert.Equal("Salary Structure Added Successfully.", b.GridCommand("Dg_List", "insert", form("0", "SS01:Structure One", "01", "first")))
         Dim page As WebPage = b.Get("Payroll/SalaryStructures.aspx?Location=" & loc & "&Year=" & Y)
         Assert.Contains("<td>SS01</td><td>Structure One</td><td>SS-LOC</td><td>" & Y & "-02-01</td><td>0</td><td>0</td><td>first</td>", page.Html)
 
         page = b.Get("Payroll/" & RowLink(page, "SS01", "Components"))
-        Assert.Equal("Invalid Value.", Grid(b, "insert", V("Hdn_Id", basic, "txt_Value", "abc")))
-        Assert.Equal("Updated Successfully.", Grid(b, "insert", V("Hdn_Id", basic, "txt_Value", "4000")))
-        Assert.Equal("Updated Successfully.", Grid(b, "insert", V("Hdn_Id", pf, "txt_Value", "480")))
+        Assert.Equal("Invalid Value.", b.GridCommand("Dg_List", "insert", V("Hdn_Id", basic, "txt_Value", "abc")))
+        Assert.Equal("Updated Successfully.", b.GridCommand("Dg_List", "insert", V("Hdn_Id", basic, "txt_Value", "4000")))
+        Assert.Equal("Updated Successfully.", b.GridCommand("Dg_List", "insert", V("Hdn_Id", pf, "txt_Value", "480")))
         page = b.Get(page.Url.PathAndQuery.TrimStart("/"c))
         Assert.Contains("<td>SST Basic</td><td>Addition</td><td>4000</td>", page.Html)
         page = b.Post("btnBack")
@@ -256,9 +248,9 @@ Public Class PayrollTests
         Assert.Contains("<td>SS01</td><td>Structure One</td><td>SS-LOC</td><td>" & Y & "-02-01</td><td>4000</td><td>3520</td>", page.Html)
 
         Dim sid As String = Id("SELECT s.Id FROM salarystructures s JOIN employees e ON e.EmployeeId = s.EmployeeId WHERE e.EmployeeCode = 'SS01'")
-        Assert.Equal("Salary Structure Updated Successfully.", Grid(b, "insert", form(sid, "SS01:Structure One", "10", "revised")))
+        Assert.Equal("Salary Structure Updated Successfully.", b.GridCommand("Dg_List", "insert", form(sid, "SS01:Structure One", "10", "revised")))
         Assert.Contains("<td>" & Y & "-02-10</td><td>4000</td><td>3520</td><td>revised</td>", b.Get("Payroll/SalaryStructures.aspx?Location=" & loc & "&Year=" & Y).Html)
-        Assert.Equal("Salary Structures Deleted Successfully.", Grid(b, "delete", V("Hdn_Id", sid)))
+        Assert.Equal("Salary Structures Deleted Successfully.", b.GridCommand("Dg_List", "delete", V("Hdn_Id", sid)))
         Assert.DoesNotContain("SS01", b.Get("Payroll/SalaryStructures.aspx?Location=" & loc & "&Year=" & Y).Html)
     End Sub
 

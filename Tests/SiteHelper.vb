@@ -165,6 +165,14 @@ Public Class Browser
         Return Send(request)
     End Function
 
+    ''' <summary>Runs a grid command (insert/update/delete) as the pages' scripts do, posting the form with these values; returns the grid's message.</summary>
+    Public Function GridCommand(grid As String, command As String, values As Dictionary(Of String, String)) As String
+        values("__EVENTTARGET") = grid
+        values("__EVENTARGUMENT") = command
+        Post("", values)
+        Return WebUtility.HtmlDecode(Regex.Match(Current.Html, "class=""grid-message""[^>]*>(.*?)</div>", RegexOptions.Singleline).Groups(1).Value).Trim()
+    End Function
+
     ''' <summary>Signs in on Default.aspx as a user does: reads the captcha, base64-encodes the password as the page's script does.</summary>
     Public Function SignIn(login As String, password As String, Optional captcha As String = Nothing) As WebPage
         [Get]("Default.aspx")
