@@ -59,11 +59,11 @@ Public Class ReportsTests
         Return b
     End Function
 
-    ''' <summary>Opens the page, posts btnOk with the values and polls Timer1 until the report or a message is shown.</summary>
+    ''' <summary>Opens the page, posts btnOk with the values (Nothing: the form as shown) and polls Timer1 until the report or a message is shown.</summary>
     Private Function Run(page As String, values As Dictionary(Of String, String), Optional b As Browser = Nothing, Optional open As Boolean = True) As WebPage
         b = If(b, SignedIn())
         If open Then b.Get("Reports/" & page)
-        values("drpLocation") = If(values.ContainsKey("drpLocation"), values("drpLocation"), Location)
+        If values IsNot Nothing Then values("drpLocation") = If(values.ContainsKey("drpLocation"), values("drpLocation"), Location)
         Dim result As WebPage = b.Post("btnOk", values)
         For i As Integer = 1 To 150
             If result.Text("Lbl_InvalidError") <> "" OrElse result.Text("Label1") = "Report Generated Successfully." Then Exit For
@@ -101,6 +101,19 @@ Public Class ReportsTests
         Assert.Equal({"RPT1", "RPT2"}, rows.Select(Function(r) r("EmployeeCode")))
         Assert.Equal({"08:55", "19:30", "10:35", "P", "02:35", "08:55, 12:30, 13:30, 19:30"}, {rows(0)("InTime"), rows(0)("OutTime"), rows(0)("Duration"), rows(0)("Status"), rows(0)("OverTime"), rows(0)("Punches")})
         Assert.Equal({"04:30", "½P", "04:30", "", "0.5", "0.5"}, {rows(1)("Duration"), rows(1)("Status"), rows(1)("EarlyBy"), rows(1)("OverTime"), rows(1)("Present"), rows(1)("Absent")})
+    End Sub
+
+    <Fact>
+    Public Sub SelectLocationOpensTheRegisterAtTheChosenLocationAndToday()
+        Dim b As Browser = SignedIn()
+        Assert.Contains("<option selected=""selected"" value=""0"">", Regex.Match(b.Get("Reports/AttendanceRegister.aspx").Html, "id=""drpLocation"".*?</select>", RegexOptions.Singleline).Value)
+        b.Get("Attendance/SelectLocation.aspx")
+        Dim loading As WebPage = b.Post("btn_OK", New Dictionary(Of String, String) From {{"drpLocation", Location}})
+        Dim page As WebPage = b.Get("Attendance/" & Regex.Match(loading.Html, "window.location.href = '([^']*)'").Groups(1).Value)
+        For Each list In {({"drpLocation", Location}), ({"ddlYears", Now.ToString("yyyy")}), ({"ddlMonths", Now.ToString("MM")}), ({"ddlDays", Now.ToString("dd")})}
+            Assert.Contains("<option selected=""selected"" value=""" & list(1) & """>", Regex.Match(page.Html, "id=""" & list(0) & """.*?</select>", RegexOptions.Singleline).Value)
+        Next
+        Assert.Equal({"RPT1", "RPT2"}, ReportRows(Run("", Nothing, b, False), "Employees").Select(Function(r) r("EmployeeCode")))
     End Sub
 
     <Fact>
@@ -155,13 +168,19 @@ Public Class ReportsTests
 
     <Fact>
     Public Sub LeaveSummaryGivesAllottedTakenAndBalance()
-        DatabaseConnection.Execute("UPDATE leavetypes SET LeavesAlloted = 12 WHERE Id = 1")
         Dim company As New Data.Master.Company()
         CompanyManagement.GetCompanyDetails(company, New ErrorObj())
         Dim year As String = If(New Date(2025, 3, 5) >= New Date(2025, CInt(company.AttendanceMonth), 1), "2025", "2024")
+        ' The allotments as Utilities/ImportLeaveLimits.aspx stores them: RPT1 CL 12 and SL 2.5, RPT2 CL 7, no SL.
+        For Each limit As String() In {New String() {"RPT1", "1", "12"}, New String() {"RPT1", "2", "2.5"}, New String() {"RPT2", "1", "7"}}
+            EmployeeManagement.UpdateEmployeeLeaveLimit(New Data.Master.EmployeeLeaveLimit With {.EmployeeId = EmployeeManagement.GetEmployeeIdByCode(limit(0), New ErrorObj()),
+                .LeaveTypeId = limit(1), .Year = year, .AllowedLimit = limit(2)}, New ErrorObj())
+        Next
         Dim rows = ReportRows(Run("LeaveSummary.aspx", New Dictionary(Of String, String) From {{"ddlYears", year}}), "Leave_Summary")
         Assert.Contains("Leave Type: CL" & vbTab & "Leaves Alloted: 12" & vbTab & "Leaves Taken: 1" & vbTab & "Leave Balance: 11", rows(0)("Summary"))
-        Assert.Contains("Leave Type: CL" & vbTab & "Leaves Alloted: 12" & vbTab & "Leaves Taken: 0" & vbTab & "Leave Balance: 12", rows(1)("Summary"))
+        Assert.Contains("Leave Type: SL" & vbTab & "Leaves Alloted: 2.5" & vbTab & "Leaves Taken: 0" & vbTab & "Leave Balance: 2.5", rows(0)("Summary"))
+        Assert.Contains("Leave Type: CL" & vbTab & "Leaves Alloted: 7" & vbTab & "Leaves Taken: 0" & vbTab & "Leave Balance: 7", rows(1)("Summary"))
+        Assert.Contains("Leave Type: SL" & vbTab & "Leaves Alloted: 0" & vbTab & "Leaves Taken: 0" & vbTab & "Leave Balance: 0", rows(1)("Summary"))
     End Sub
 
     <Fact>

@@ -253,17 +253,21 @@ Public Class SelfServiceTests
     <Fact>
     Public Sub OwnAndTeamMembersLeaveBalanceAreShown()
         Team("SSJ")
-        DatabaseConnection.Execute("INSERT IGNORE INTO leavetypes (Code, Description, LeavesAlloted) VALUES ('SSLT', 'Self service leave', 10)")
+        DatabaseConnection.Execute("INSERT IGNORE INTO leavetypes (Code, Description) VALUES ('SSLT', 'Self service leave')")
         Dim company As New Company()
         CompanyManagement.GetCompanyDetails(company, New ErrorObj())
         Dim start As New Date(Y, CInt(company.AttendanceMonth), 1)
         Dim err As New ErrorObj()
+        ' The employee's allotment as Utilities/ImportLeaveLimits.aspx stores it; the manager has none.
+        EmployeeManagement.UpdateEmployeeLeaveLimit(New EmployeeLeaveLimit With {.EmployeeId = EmployeeManagement.GetEmployeeIdByCode("SSJE", err),
+            .LeaveTypeId = CStr(DatabaseConnection.Scalar("SELECT Id FROM leavetypes WHERE Code = 'SSLT'")), .Year = CStr(Y), .AllowedLimit = "10"}, err)
         LeaveManagement.AddUpdateLeave(New Leave With {.Id = "", .EmployeeCode = "SSJE", .FromDate = start.AddMonths(2).ToString("yyyy-MM-dd"), .ToDate = start.AddMonths(2).AddDays(1).ToString("yyyy-MM-dd"),
             .Status = "Approved", .ApprovedByCode = "SSJM", .ApprovedDate = Today, .LeaveTypeId = CStr(DatabaseConnection.Scalar("SELECT Id FROM leavetypes WHERE Code = 'SSLT'")), .Duration = "Full Day"}, "", "", err)
         Assert.Equal("", err.Message)
         Dim row As String = "<tr><td>SSLT</td><td>10</td><td>2</td><td>8</td></tr>"
         Assert.Contains(row, SignIn("SSJE", "epass").Get("ess/Main.aspx?Page=LeaveSummary").Html)
         Dim m As Browser = SignIn("SSJM", "mpass")
+        Assert.Contains("<tr><td>SSLT</td><td>0</td><td>0</td><td>0</td></tr>", m.Get("ess/Main.aspx?Page=LeaveSummary").Html)
         m.Get("ess/Main.aspx?Page=TeamLeaveSummary")
         Assert.DoesNotContain("SSLT", m.Current.Html)
         Click(m, "BtnGo", "ddlEmployees", "SSJE")

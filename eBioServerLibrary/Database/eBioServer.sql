@@ -328,10 +328,6 @@ CREATE TABLE IF NOT EXISTS members (
     MemberDevicePassword VARCHAR(100) NOT NULL DEFAULT ''
 );
 
--- Reports (issue 9): the days of each leave type an employee is allotted per attendance year
--- (the leave summary's Leaves Alloted; no page sets it, 0 until set in the database).
-ALTER TABLE leavetypes ADD COLUMN IF NOT EXISTS LeavesAlloted DECIMAL(6,1) NOT NULL DEFAULT 0;
-
 -- Visitor management (issue 13). A desk signs in with its login and the token the web service
 -- makes from its UUID (a number); LocationId 0 = every location.
 CREATE TABLE IF NOT EXISTS visitordesks (

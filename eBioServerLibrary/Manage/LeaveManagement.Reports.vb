@@ -46,7 +46,7 @@ Namespace Manage
                 Dim values As Object() = {If(LocationId, "0"), "", If(EmployeeCodes, "").Trim(","c), first, first.AddYears(1).AddDays(-1)}
                 DatabaseConnection.Fill(dtEmployees, "SELECT CAST(e.EmployeeId AS CHAR) AS EmployeeId, e.EmployeeCode, e.EmployeeName, e.Department, e.Designation " & employees &
                     " ORDER BY e.EmployeeCode" & SortDirection(SortOrder), values)
-                DatabaseConnection.Fill(dtLeaveTypes, "SELECT Id, Code, LeavesAlloted FROM leavetypes ORDER BY Code")
+                DatabaseConnection.Fill(dtLeaveTypes, "SELECT Id, Code FROM leavetypes ORDER BY Code")
                 DatabaseConnection.Fill(dtLeaves, "SELECT CAST(e.EmployeeId AS CHAR) AS EmployeeId, r.LeaveTypeId, r.FromDate, r.ToDate, r.Duration FROM leaves r JOIN employees e ON e.EmployeeCode = r.EmployeeCode " &
                     "WHERE r.Status = 'Approved' AND r.FromDate <= @p4 AND r.ToDate >= @p3 AND e.EmployeeCode IN (SELECT e.EmployeeCode " & employees & ")", values)
             Catch ex As Exception
@@ -60,9 +60,10 @@ Namespace Manage
         End Sub
 
         ''' <summary>
-        ''' Appends to dtLeaveSummary one row per leave type for the employee: the days allotted a
-        ''' year, the days of approved leave taken within the attendance year (a half day counts 0.5),
-        ''' and the balance.
+        ''' Appends to dtLeaveSummary one row per leave type for the employee: the days allotted in
+        ''' LeaveYear (the employee's leave limit that Utilities/ImportLeaveLimits.aspx stores, 0 when
+        ''' none), the days of approved leave taken within the attendance year (a half day counts
+        ''' 0.5), and the balance.
         ''' </summary>
         Public Shared Sub CalculateLeaveSummary(Company As Company, dtLeaveSummary As DataTable, EmployeeId As String, ds As DataSet, LeaveYear As String)
             Dim first As Date = If(ds.ExtendedProperties.ContainsKey("LeaveYearStart"), CDate(ds.ExtendedProperties("LeaveYearStart")), LeaveYearStart(Company, LeaveYear))
@@ -75,7 +76,7 @@ Namespace Manage
                         taken += days * If(leave("Duration").ToString().Contains("Half"), 0.5, 1)
                     End If
                 Next
-                Dim allotted As Double = CDbl(leaveType("LeavesAlloted"))
+                Dim allotted As Double = Double.Parse(EmployeeManagement.GetEmployeeLeaveLimit(EmployeeId, leaveType("Id"), LeaveYear, New ErrorObj()), CultureInfo.InvariantCulture)
                 dtLeaveSummary.Rows.Add(leaveType("Code").ToString(), allotted.ToString(CultureInfo.InvariantCulture), taken.ToString(CultureInfo.InvariantCulture),
                                         (allotted - taken).ToString(CultureInfo.InvariantCulture))
             Next
