@@ -58,7 +58,12 @@ Partial Public Class Reports_AttendanceRegister
                 ddlYears.Items.Add(New ListItem(strYear + 1, strYear + 1))
                 ddlYears.Items.Add(New ListItem(strYear + 2, strYear + 2))
 
-
+                ' Attendance/SelectLocation opens the register with the location and the date in
+                ' the query string; the location is taken only when it is in the user's list.
+                If drpLocation.Items.FindByValue(Request.QueryString("Location") & "") IsNot Nothing Then drpLocation.SelectedValue = Request.QueryString("Location")
+                If Request.QueryString("Year") IsNot Nothing Then strYear = Request.QueryString("Year")
+                If Request.QueryString("Month") IsNot Nothing Then Month = Request.QueryString("Month")
+                If Request.QueryString("Day") IsNot Nothing Then Day = Request.QueryString("Day")
 
                 ddlYears.SelectedValue = strYear
                 ddlMonths.SelectedValue = Month
