@@ -264,6 +264,15 @@ Public Class DevicePushTests
     End Sub
 
     <Fact>
+    Public Sub EmployeesSavedAtALocationAreListedForIt()
+        Assert.Equal("success", Api("UpdateLocation", "LocationCode", "DP-C", "LocationDescription", "Push tests C"))
+        For Each e In {({"DPS1", "DP-C"}), ({"DPS2", "DP-C"}), ({"DPS3", "DP-B"})}
+            Assert.Equal("success", Api("UpdateEmployee", "EmployeeCode", e(0), "EmployeeName", e(0), "EmployeeLocation", e(1), "EmployeeRole", "Normal User", "EmployeeVerificationType", "1"))
+        Next
+        Assert.Equal("DPS1,DPS2", Api("GetEmployeeCodes", "EmployeeLocation", "DP-C"))
+    End Sub
+
+    <Fact>
     Public Sub UpdateEmployeeExStoresGroupOneWhenNoGroupIsGiven()
         Assert.Equal("success", Api("UpdateEmployeeEx", "EmployeeCode", "DPX1", "EmployeeName", "Xu", "EmployeeLocation", "DP-HQ", "EmployeeRole", "Admin User",
                                     "EmployeeVerificationType", "1", "EmployeeExpiryFrom", "2026-01-01", "EmployeeExpiryTo", "2027-01-01", "EmployeeCardNumber", "44'55", "GroupId", "", "EmployeePhoto", ""))

@@ -126,10 +126,12 @@ Public Class UtilitiesPagesTests
         Assert.Null(DatabaseConnection.Scalar("SELECT EmployeeId FROM employees WHERE EmployeeCode = 'UPA3'"))
     End Sub
 
+    Private Const AccessControlHeader As String = "EmployeeCode,EmployeeName,Base Location,Access Location,Role,Card Number,Verification Type,Expiry From,Expiry To,Group Id,FP Count,Face Count,AI Face Count,Palm Count"
+
     <Fact>
     Public Sub AccessControlEmployeesImportAddThenDeleteFromTheirExportFormat()
         Location("UPC-HQ")
-        Dim header As String = "EmployeeCode,EmployeeName,Base Location,Access Location,Role,Card Number,Verification Type,Expiry From,Expiry To,Group Id,FP Count,Face Count,AI Face Count,Palm Count"
+        Dim header As String = AccessControlHeader
         Dim rows As String = "ID=UPC1,Cal Ray,UPC-HQ,""UPC-HQ"",Admin User,CARD=778,Card,DateTime=2026-01-01 00:00:00,DateTime=2027-01-01 00:00:00,2,0,0,0,0" & vbCrLf &
                              "ID=UPC2,Dee Ray,UPC-HQ,""UPC-HQ"",Normal User,CARD=,Fingerprint,DateTime=2000-01-01 00:00:00,DateTime=3000-01-01 00:00:00,1,0,0,0,0" & vbCrLf
         Dim b As Browser = SignedIn()
@@ -148,6 +150,18 @@ Public Class UtilitiesPagesTests
         b.Get("Utilities/ImportEmployees.aspx")
         Assert.Equal("Imported Successfully", Result(Upload(b, header & vbCrLf & rows, V("drp_Pupose", "Delete"))))
         Assert.Null(DatabaseConnection.Scalar("SELECT EmployeeId FROM employees WHERE EmployeeCode = 'UPC1'"))
+    End Sub
+
+    <Fact>
+    Public Sub AccessControlEmployeesImportRefusesAnUnknownVerificationType()
+        Location("UPV-HQ")
+        Dim b As Browser = SignedIn()
+        b.Get("Utilities/ImportEmployees.aspx")
+        Assert.Equal("Line 2 - Invalid Verification Type Retina.", Result(Upload(b, AccessControlHeader & vbCrLf &
+            "ID=UPV1,Vic Ray,UPV-HQ,""UPV-HQ"",Normal User,CARD=,Retina,,,1,0,0,0,0" & vbCrLf &
+            "ID=UPV2,Val Ray,UPV-HQ,""UPV-HQ"",Normal User,CARD=,Card,,,1,0,0,0,0" & vbCrLf &
+            "ID=UPV3,Vin Ray,UPV-HQ,""UPV-HQ"",Normal User,CARD=,Fingerprint,,,1,0,0,0,0" & vbCrLf, V("drp_Pupose", "Add"))))
+        Assert.Equal(0L, CLng(DatabaseConnection.Scalar("SELECT COUNT(*) FROM employees WHERE EmployeeCode LIKE 'UPV%'")))
     End Sub
 
     <Fact>

@@ -31,11 +31,13 @@ Namespace Manage
         End Sub
 
         ''' <summary>
-        ''' Adds the employee when EmployeeId is "0" or "", else updates it. FromWebService is not used
-        ''' here. CheckOnly validates without saving.
+        ''' Adds the employee when EmployeeId is "0" or "", else updates it. FromWebService: the web
+        ''' service gives one location Code in Location, which is also the base location. CheckOnly
+        ''' validates without saving.
         ''' </summary>
         Public Shared Sub AddUpdateEmployee(Employee As Data.Master.Employee, FromWebService As Boolean, UserLocation As String, UserId As String, ByRef err As ErrorObj, CheckOnly As Boolean)
             Try
+                If FromWebService Then Employee.AttendanceLocation = Employee.Location
                 ' The employee imports give the base location by its Code only.
                 If Employee.AttendanceLocationId = 0 AndAlso If(Employee.AttendanceLocation, "") <> "" Then Employee.AttendanceLocationId = CInt(If(DatabaseConnection.Scalar("SELECT Id FROM locations WHERE Code = @p0", Employee.AttendanceLocation.Trim()), 0))
                 Dim id As Integer = If(Employee.EmployeeId = "", 0, CInt(Employee.EmployeeId))
@@ -46,6 +48,8 @@ Namespace Manage
                     err.Message = "Please enter the Employee Name."
                 ElseIf Not Date.TryParse(Employee.ExpiryFrom, fromDate) OrElse Not Date.TryParse(Employee.ExpiryTo, toDate) OrElse toDate < fromDate Then
                     err.Message = "Invalid Expiry Dates."
+                ElseIf Not Integer.TryParse(If(Employee.VerificationType, "0"), Nothing) Then
+                    err.Message = "Invalid Verification Type " & Employee.VerificationType & "."
                 ElseIf CInt(DatabaseConnection.Scalar("SELECT COUNT(*) FROM employees WHERE EmployeeCode = @p0 AND EmployeeId <> @p1", Employee.EmployeeCode, id)) > 0 Then
                     err.Message = "Employee Code " & Employee.EmployeeCode & " already exists."
                 End If
