@@ -131,24 +131,23 @@ Public Class UtilitiesPagesTests
     <Fact>
     Public Sub AccessControlEmployeesImportAddThenDeleteFromTheirExportFormat()
         Location("UPC-HQ")
-        Dim header As String = AccessControlHeader
         Dim rows As String = "ID=UPC1,Cal Ray,UPC-HQ,""UPC-HQ"",Admin User,CARD=778,Card,DateTime=2026-01-01 00:00:00,DateTime=2027-01-01 00:00:00,2,0,0,0,0" & vbCrLf &
                              "ID=UPC2,Dee Ray,UPC-HQ,""UPC-HQ"",Normal User,CARD=,Fingerprint,DateTime=2000-01-01 00:00:00,DateTime=3000-01-01 00:00:00,1,0,0,0,0" & vbCrLf
         Dim b As Browser = SignedIn()
         b.Get("Utilities/ImportEmployees.aspx")
-        Assert.Equal("Imported Successfully", Result(Upload(b, header & vbCrLf & rows, V("drp_Pupose", "Add"))))
+        Assert.Equal("Imported Successfully", Result(Upload(b, AccessControlHeader & vbCrLf & rows, V("drp_Pupose", "Add"))))
         Assert.Contains("Cal Ray", b.Get("Manage/Employees.aspx?Location=" & CStr(DatabaseConnection.Scalar("SELECT Id FROM locations WHERE Code = 'UPC-HQ'"))).Html)
 
         b.Get("Utilities/ExportEmployees.aspx")
         Dim csv As String = b.Post("btn_OK").Html
-        Assert.StartsWith(header & vbCrLf, csv)
+        Assert.StartsWith(AccessControlHeader & vbCrLf, csv)
         Assert.Contains("ID=UPC1,Cal Ray,UPC-HQ,""UPC-HQ"",Admin User,CARD=778,Card,DateTime=2026-01-01 00:00:00,DateTime=2027-01-01 00:00:00,2,0,0,0,0" & vbCrLf, csv)
 
         b.Get("Utilities/ImportEmployees.aspx")
-        Assert.Equal("Line 4 - Employee UPC9 not found.", Result(Upload(b, header & vbCrLf & rows & "ID=UPC9,Nobody,UPC-HQ,,,,,,,1,0,0,0,0" & vbCrLf, V("drp_Pupose", "Delete"))))
+        Assert.Equal("Line 4 - Employee UPC9 not found.", Result(Upload(b, AccessControlHeader & vbCrLf & rows & "ID=UPC9,Nobody,UPC-HQ,,,,,,,1,0,0,0,0" & vbCrLf, V("drp_Pupose", "Delete"))))
         Assert.NotNull(DatabaseConnection.Scalar("SELECT EmployeeId FROM employees WHERE EmployeeCode = 'UPC1'"))
         b.Get("Utilities/ImportEmployees.aspx")
-        Assert.Equal("Imported Successfully", Result(Upload(b, header & vbCrLf & rows, V("drp_Pupose", "Delete"))))
+        Assert.Equal("Imported Successfully", Result(Upload(b, AccessControlHeader & vbCrLf & rows, V("drp_Pupose", "Delete"))))
         Assert.Null(DatabaseConnection.Scalar("SELECT EmployeeId FROM employees WHERE EmployeeCode = 'UPC1'"))
     End Sub
 

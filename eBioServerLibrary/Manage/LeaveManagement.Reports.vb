@@ -32,10 +32,11 @@ Namespace Manage
         ''' Fills Company and adds to ds dtEmployees (EmployeeId, EmployeeCode, EmployeeName,
         ''' Department, Designation of EmployeeCodes, a comma list, "" = all, with base location
         ''' LocationId, "0" or "" = all), the leave types, the approved leaves of the attendance year
-        ''' LeaveYear (from the company's attendance month and day) and an empty dtLeaveSummary.
+        ''' LeaveYear (from the company's attendance month and day), the employees' leave limits of
+        ''' LeaveYear (Utilities/ImportLeaveLimits.aspx) and an empty dtLeaveSummary.
         ''' </summary>
         Public Shared Sub GetLeaveSummaryDataSet(Company As Company, ds As DataSet, LocationId As String, EmployeeCodes As String, LeaveYear As String, ByRef err As ErrorObj, SortOrder As String)
-            Dim dtEmployees As New DataTable("dtEmployees"), dtLeaveTypes As New DataTable("dtLeaveTypes"), dtLeaves As New DataTable("dtLeaves")
+            Dim dtEmployees As New DataTable("dtEmployees"), dtLeaveTypes As New DataTable("dtLeaveTypes"), dtLeaves As New DataTable("dtLeaves"), dtLeaveLimits As New DataTable("dtLeaveLimits")
             Dim dtSummary As New DataTable("dtLeaveSummary")
             EnsureColumns(dtSummary, "LeaveTypeCode,LeavesAlloted,LeavesTaken,LeavesBalance")
             Try
@@ -49,6 +50,8 @@ Namespace Manage
                 DatabaseConnection.Fill(dtLeaveTypes, "SELECT Id, Code FROM leavetypes ORDER BY Code")
                 DatabaseConnection.Fill(dtLeaves, "SELECT CAST(e.EmployeeId AS CHAR) AS EmployeeId, r.LeaveTypeId, r.FromDate, r.ToDate, r.Duration FROM leaves r JOIN employees e ON e.EmployeeCode = r.EmployeeCode " &
                     "WHERE r.Status = 'Approved' AND r.FromDate <= @p4 AND r.ToDate >= @p3 AND e.EmployeeCode IN (SELECT e.EmployeeCode " & employees & ")", values)
+                DatabaseConnection.Fill(dtLeaveLimits, "SELECT CAST(k.EmployeeId AS CHAR) AS EmployeeId, k.LeaveTypeId, k.AllowedLimit FROM employeeleavelimits k " &
+                    "WHERE k.`Year` = YEAR(@p3) AND k.EmployeeId IN (SELECT e.EmployeeId " & employees & ")", values)
             Catch ex As Exception
                 err.Message = ex.Message
             End Try
@@ -56,6 +59,7 @@ Namespace Manage
             ds.Tables.Add(dtEmployees)
             ds.Tables.Add(dtLeaveTypes)
             ds.Tables.Add(dtLeaves)
+            ds.Tables.Add(dtLeaveLimits)
             ds.Tables.Add(dtSummary)
         End Sub
 
@@ -76,7 +80,10 @@ Namespace Manage
                         taken += days * If(leave("Duration").ToString().Contains("Half"), 0.5, 1)
                     End If
                 Next
-                Dim allotted As Double = Double.Parse(EmployeeManagement.GetEmployeeLeaveLimit(EmployeeId, leaveType("Id"), LeaveYear, New ErrorObj()), CultureInfo.InvariantCulture)
+                Dim allotted As Double = 0
+                For Each limit As DataRow In ds.Tables("dtLeaveLimits").Rows
+                    If limit("EmployeeId").ToString() = CStr(EmployeeId) AndAlso limit("LeaveTypeId").ToString() = leaveType("Id").ToString() Then allotted = CDbl(limit("AllowedLimit"))
+                Next
                 dtLeaveSummary.Rows.Add(leaveType("Code").ToString(), allotted.ToString(CultureInfo.InvariantCulture), taken.ToString(CultureInfo.InvariantCulture),
                                         (allotted - taken).ToString(CultureInfo.InvariantCulture))
             Next
