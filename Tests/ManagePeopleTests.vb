@@ -140,20 +140,28 @@ Public Class ManagePeopleTests
     <Fact>
     Public Sub BiometricsShowWhatADeviceUploaded()
         DatabaseConnection.Execute("INSERT INTO devices (DeviceName, SerialNumber) VALUES (@p0, @p0)", Tag & "SN")
-        Dim upload As String = "FP PIN=" & Tag & "7" & vbTab & "FID=6" & vbTab & "Size=8" & vbTab & "Valid=1" & vbTab & "TMP=AAAABBBB" & vbLf &
-            "FACE PIN=" & Tag & "7" & vbTab & "FID=0" & vbTab & "Size=8" & vbTab & "Valid=1" & vbTab & "TMP=CCCCDDDD" & vbLf
+        DatabaseConnection.Execute("INSERT INTO employees (EmployeeCode, EmployeeName) VALUES (@p0, @p0)", Tag & "7")
+        DatabaseConnection.Execute("INSERT INTO members (MemberCode, MemberName) VALUES (@p0, @p0)", Tag & "8")
+        Dim upload As String = ""
+        For Each code As String In {Tag & "7", Tag & "8"}
+            upload &= "FP PIN=" & code & vbTab & "FID=6" & vbTab & "Size=8" & vbTab & "Valid=1" & vbTab & "TMP=AAAABBBB" & vbLf &
+                "FACE PIN=" & code & vbTab & "FID=0" & vbTab & "Size=8" & vbTab & "Valid=1" & vbTab & "TMP=CCCCDDDD" & vbLf &
+                "BIOPHOTO PIN=" & code & vbTab & "Type=9" & vbTab & "Content=" & Convert.ToBase64String(Encoding.ASCII.GetBytes(code)) & vbLf
+        Next
         Using client As New Net.Http.HttpClient()
             Dim answer As String = client.PostAsync(Site.BaseUrl & "cdata.aspx?SN=" & Tag & "SN&table=OPERLOG&OpStamp=9", New Net.Http.StringContent(upload)).Result.Content.ReadAsStringAsync().Result
             Assert.StartsWith("OK", answer)
         End Using
         Dim b As Browser = SignInAs("admin")
         Dim sessionId As String = b.Get("Manage/Employees.aspx").Value("SessionId")
-        For Each page As String In {"EmployeeBiometrics", "MemberBiometrics"}
-            Dim rows As List(Of String()) = GridRows(b.Get("Manage/" & page & ".aspx?Id=" & Packed("sessionid=" & sessionId & "&EmployeeCode=" & Tag & "7")), "Dg_Employees")
+        For Each shown In {("EmployeeBiometrics", Tag & "7"), ("MemberBiometrics", Tag & "8")}
+            Dim page As WebPage = b.Get("Manage/" & shown.Item1 & ".aspx?Id=" & Packed("sessionid=" & sessionId & "&EmployeeCode=" & shown.Item2))
+            Dim rows As List(Of String()) = GridRows(page, "Dg_Employees")
             Assert.Equal(13, rows.Count)
             Assert.Equal({"Fingerprint 7 (Right Index Finger)", "Present"}, rows(6))
             Assert.Equal({"Face", "Present"}, rows(10))
-            Assert.Equal(11, rows.Where(Function(r) r(1) = "Absent").Count())
+            Assert.Contains("src='data:image/png;base64, " & Convert.ToBase64String(Encoding.ASCII.GetBytes(shown.Item2)) & "'", page.Html)
+            Assert.Equal(10, rows.Where(Function(r) r(1) = "Absent").Count())
         Next
     End Sub
 

@@ -129,7 +129,7 @@ Public Class Manage_EmployeeBiometrics
             dr("Status") = "Absent"
 
             If EmployeeBiometricList.Contains(",AI,") Then
-                AIImageStr = EmployeeManagement.GetEmployeeAIFace(EmployeeCode, objError)
+                AIImageStr = Encryption64.Decrypt(EmployeeManagement.GetEmployeeAIFace(EmployeeCode, objError), "FACE_ENCRYPTION_KEY")
                 dr("Status") = "<img width='150px' height='150px' src='data:image/png;base64, " & AIImageStr & "' />"
             End If
             dtTemp.Rows.Add(dr)

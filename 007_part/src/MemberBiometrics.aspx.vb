@@ -149,7 +149,7 @@ Partial Class Manage_MemberBiometrics
         Row("Status") = "Absent"
 
         If strBiometrics.Contains(",AI,") Then
-            Row("Status") = "<img width='150px' height='150px' src='data:image/png;base64, " & Manage.EmployeeManagement.GetEmployeeAIFace(_Type, _ErrorObj) & "' />"
+            Row("Status") = "<img width='150px' height='150px' src='data:image/png;base64, " & Encryption64.Decrypt(Manage.EmployeeManagement.GetEmployeeAIFace(_Type, _ErrorObj), "FACE_ENCRYPTION_KEY") & "' />"
         End If
 
         dt.Rows.Add(Row)

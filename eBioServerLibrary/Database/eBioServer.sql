@@ -187,7 +187,7 @@ CREATE TABLE IF NOT EXISTS employeelocationsettings (
     PRIMARY KEY (EmployeeId, LocationCode)
 );
 
--- The photo (base64, encrypted) and AI face (base64) of an employee, and the device password.
+-- The photo and AI face (base64, encrypted) of an employee, and the device password.
 ALTER TABLE employees ADD COLUMN IF NOT EXISTS Photo MEDIUMTEXT NULL;
 ALTER TABLE employees ADD COLUMN IF NOT EXISTS AIFace MEDIUMTEXT NULL;
 ALTER TABLE employees ADD COLUMN IF NOT EXISTS EmployeeDevicePassword VARCHAR(100) NOT NULL DEFAULT '';
@@ -327,6 +327,8 @@ CREATE TABLE IF NOT EXISTS members (
     GroupId VARCHAR(25) NOT NULL DEFAULT '1',
     MemberDevicePassword VARCHAR(100) NOT NULL DEFAULT ''
 );
+-- The AI face a device uploads for a member (base64, encrypted), as for employees.
+ALTER TABLE members ADD COLUMN IF NOT EXISTS AIFace MEDIUMTEXT NULL;
 
 -- Visitor management (issue 13). A desk signs in with its login and the token the web service
 -- makes from its UUID (a number); LocationId 0 = every location.

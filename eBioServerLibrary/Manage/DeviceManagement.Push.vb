@@ -166,8 +166,9 @@ Namespace Manage
                         DatabaseConnection.Execute("REPLACE INTO employeebiometrics (EmployeeCode, BiometricType, BiometricIndex, Template, DeviceId, UpdatedDate) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)",
                             code, kind, index, template, Device.DeviceId, now)
                         If tag = "BIOPHOTO" AndAlso kind = "AI" Then
-                            ' The web service reads the AI face back with Decrypt(..., "FACE_ENCRYPTION_KEY").
+                            ' The web service and the biometrics pages read the AI face back with Decrypt(..., "FACE_ENCRYPTION_KEY").
                             DatabaseConnection.Execute("UPDATE employees SET AIFace = @p0 WHERE EmployeeCode = @p1", Utilities.Encryption64.Encrypt(template, "FACE_ENCRYPTION_KEY"), code)
+                            DatabaseConnection.Execute("UPDATE members SET AIFace = @p0 WHERE MemberCode = @p1", Utilities.Encryption64.Encrypt(template, "FACE_ENCRYPTION_KEY"), code)
                         End If
                 End Select
             Next

@@ -50,10 +50,10 @@ Namespace Manage
             End Try
         End Sub
 
-        ''' <summary>The stored AI face of the employee ("" when none), as stored: encrypted with "FACE_ENCRYPTION_KEY".</summary>
+        ''' <summary>The stored AI face of the employee or member ("" when none), as stored: encrypted with "FACE_ENCRYPTION_KEY".</summary>
         Public Shared Function GetEmployeeAIFace(EmployeeCode As String, ByRef err As ErrorObj) As String
             Try
-                Dim face As Object = DatabaseConnection.Scalar("SELECT AIFace FROM employees WHERE EmployeeCode = @p0", If(EmployeeCode, ""))
+                Dim face As Object = DatabaseConnection.Scalar("SELECT AIFace FROM employees WHERE EmployeeCode = @p0 UNION ALL SELECT AIFace FROM members WHERE MemberCode = @p0", If(EmployeeCode, ""))
                 If face Is Nothing Then Return ""
                 Return face.ToString()
             Catch ex As Exception
