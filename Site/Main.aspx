@@ -58,7 +58,6 @@
             <oem:MenuItem ID="MenuItem47" runat="server" Text="Pay Components" NavigateUrl="Payroll/PayComponents.aspx" Target="content" />
             <oem:MenuItem ID="MenuItem52" runat="server" Text="Salary Structures" NavigateUrl="Payroll/SalaryStructures.aspx" Target="content" />
             <oem:MenuItem ID="MenuItem48" runat="server" Text="Pay Cycles" NavigateUrl="Payroll/PayCycles.aspx" Target="content" />
-            <oem:MenuItem ID="MenuItem49" runat="server" Text="Payslips" NavigateUrl="Payroll/Payslips.aspx" Target="content" />
             <oem:MenuItem ID="MenuItem50" runat="server" Text="Export Salary Structures" NavigateUrl="Payroll/ExportSalaryStructures.aspx" Target="content" />
             <oem:MenuItem ID="MenuItem51" runat="server" Text="Export Payslips" NavigateUrl="Payroll/ExportPayslips.aspx" Target="content" />
         </oem:EasyMenu>
