@@ -166,7 +166,7 @@ Public Class AdminTests
     End Sub
 
     <Fact>
-    Public Sub DatabaseSettingsAreShownTestedWithAGoodAndABadPasswordAndSaved()
+    Public Sub DatabaseSettingsAreShownTestedWithTheTypedPortAndAGoodAndABadPasswordAndSaved()
         Dim before As Dictionary(Of String, String) = DatabaseConnection.ReadSettings()
         Dim b As Browser = SignInAs("admin", "admin")
         Dim page As WebPage = b.Get("Admin/DatabaseSettings.aspx")
@@ -176,12 +176,28 @@ Public Class AdminTests
         Assert.Equal(before("Database"), page.Value("Txt_DatabaseName"))
         Assert.Equal(before("Port"), page.Value("Txt_PortNumber"))
         Assert.Equal(before("UserName"), page.Value("Txt_DatabaseUserName"))
-        Assert.Equal("Connection established Successfully.", b.Post("btn_TestDB").Text("Lbl_Error"))
+        Assert.StartsWith("Error:-", b.Post("btn_TestDB", New Dictionary(Of String, String) From {{"Txt_PortNumber", "1"}}).Text("Lbl_Error"))
+        Assert.Equal("Connection established Successfully.", b.Post("btn_TestDB", New Dictionary(Of String, String) From {{"Txt_PortNumber", before("Port")}}).Text("Lbl_Error"))
         Assert.StartsWith("Error:-", b.Post("btn_TestDB", New Dictionary(Of String, String) From {{"Txt_DatabaseCode", "wrong"}}).Text("Lbl_Error"))
         page = b.Post("Btn_Save", New Dictionary(Of String, String) From {{"Txt_DatabaseCode", before("Password")}})
         Assert.Equal("Database Updated Successfully", page.Text("Lbl_Error"))
         Assert.Contains("window.parent.location.href='../LogOut.aspx'", page.Html)
         Assert.Equal(before, DatabaseConnection.ReadSettings())
+    End Sub
+
+    <Fact>
+    Public Sub PermissionTreesOfferTheMembersAndEmployeeTimePeriodsPermissionsThePagesCheck()
+        AddUser("gymdesk", "gymdesk1", "6,ViewMembersAC,EditMembersAC,DeleteMembersAC,EmployeeTimePeriods")
+        AddUser("frontdesk", "frontdesk1", "6,ViewEmployeesAC")
+        Dim admin As Browser = SignInAs("admin", "admin")
+        Dim users2 As WebPage = admin.Get("Admin/Users2.aspx")
+        Dim edit As WebPage = admin.Get("Manage/EditUserPermissions.aspx?Id=" & Utilities.URLEncodeDecode.Encode("Id=" & UserId("gymdesk") & "&sessionid=" & users2.Value("SessionId")))
+        For Each name As String In {"ViewMembersAC", "EditMembersAC", "DeleteMembersAC", "EmployeeTimePeriods"}
+            Assert.Contains("name='" & name & "'", users2.Html)
+            Assert.Contains("name='" & name & "'", edit.Html)
+        Next
+        Assert.EndsWith("/Manage/Members.aspx", SignInAs("gymdesk", "gymdesk1").Get("Manage/Members.aspx").Url.AbsolutePath)
+        Assert.EndsWith("/UserPermissions.aspx", SignInAs("frontdesk", "frontdesk1").Get("Manage/Members.aspx").Url.AbsolutePath)
     End Sub
 
     <Fact>

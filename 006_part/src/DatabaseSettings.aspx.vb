@@ -178,9 +178,9 @@ Public Class DatabaseSettings
         Lbl_Error.Visible = True
 
         Dim Result As String = ""
-        ' An empty result means the connection opened. The authentication selection is passed, not
-        ' the port.
-        Result = eBioServerLibrary.DatabaseConnection.TestSqlDB(Drp_SqlDatabaseType.SelectedItem.Value, Txt_DatabaseServer.Text, Txt_DatabaseName.Text, Drp_AuthenticationType.Text, Txt_DatabaseUserName.Text, Txt_DatabaseCode.Text)
+        ' An empty result means the connection opened. For MySQL the port is passed in the
+        ' authentication argument, as Save does.
+        Result = eBioServerLibrary.DatabaseConnection.TestSqlDB(Drp_SqlDatabaseType.SelectedItem.Value, Txt_DatabaseServer.Text, Txt_DatabaseName.Text, If(Drp_SqlDatabaseType.SelectedItem.Value.Contains("MY SQL"), Txt_PortNumber.Text, Drp_AuthenticationType.Text), Txt_DatabaseUserName.Text, Txt_DatabaseCode.Text)
         If Result <> "" Then
             Lbl_Error.Text = "Error:-" & Result
         Else

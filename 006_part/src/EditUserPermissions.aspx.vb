@@ -178,6 +178,18 @@ Public Class Manage_EditUserPermissions
         strHTML = "<input class='c' type='checkbox' name='EmployeeBiometrics' runat='server'  id='chk_EmployeeBiometrics' onclick='ob_t2c(this)'>Employees Biometrics"
         myTree.Add("EmployeesAC", "EmployeeBiometrics", strHTML)
 
+        strHTML = "<input class='c' type='checkbox' name='EmployeeTimePeriods' runat='server'  id='chk_EmployeeTimePeriods' onclick='ob_t2c(this)'>Employees Time Periods"
+        myTree.Add("EmployeesAC", "EmployeeTimePeriods", strHTML)
+
+        strHTML = "<input class='c' type='checkbox' name='ViewMembersAC' runat='server'  id='chk_ViewMembersAC' onclick='ob_t2c(this)'>View Members"
+        myTree.Add("EmployeesAC", "ViewMembersAC", strHTML)
+
+        strHTML = "<input class='c' type='checkbox' name='EditMembersAC' runat='server'  id='chk_EditMembersAC' onclick='ob_t2c(this)'>Edit Members"
+        myTree.Add("EmployeesAC", "EditMembersAC", strHTML)
+
+        strHTML = "<input class='c' type='checkbox' name='DeleteMembersAC' runat='server'  id='chk_DeleteMembersAC' onclick='ob_t2c(this)'>Delete Members"
+        myTree.Add("EmployeesAC", "DeleteMembersAC", strHTML)
+
         strHTML = "<input class='c' type='checkbox' name='12'  runat='server' id='chk_Devices' onclick='ob_t2c(this)'>Devices"
         myTree.Add("root", "Devices", strHTML, False)
 

@@ -170,6 +170,14 @@ Public Class Admin_Users2
         oTree.Add("EmployeesAC", "DeleteEmployeesAC", s)
         s = "<input class='c' type='checkbox' name='EmployeeBiometrics' runat='server'  id='chk_EmployeeBiometrics' onclick='ob_t2c(this)'>Employees Biometrics"
         oTree.Add("EmployeesAC", "EmployeeBiometrics", s)
+        s = "<input class='c' type='checkbox' name='EmployeeTimePeriods' runat='server'  id='chk_EmployeeTimePeriods' onclick='ob_t2c(this)'>Employees Time Periods"
+        oTree.Add("EmployeesAC", "EmployeeTimePeriods", s)
+        s = "<input class='c' type='checkbox' name='ViewMembersAC' runat='server'  id='chk_ViewMembersAC' onclick='ob_t2c(this)'>View Members"
+        oTree.Add("EmployeesAC", "ViewMembersAC", s)
+        s = "<input class='c' type='checkbox' name='EditMembersAC' runat='server'  id='chk_EditMembersAC' onclick='ob_t2c(this)'>Edit Members"
+        oTree.Add("EmployeesAC", "EditMembersAC", s)
+        s = "<input class='c' type='checkbox' name='DeleteMembersAC' runat='server'  id='chk_DeleteMembersAC' onclick='ob_t2c(this)'>Delete Members"
+        oTree.Add("EmployeesAC", "DeleteMembersAC", s)
 
         s = "<input class='c' type='checkbox' name='12'  runat='server' id='chk_Devices' onclick='ob_t2c(this)'>Devices"
         oTree.Add("root", "Devices", s, False)
