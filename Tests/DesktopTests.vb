@@ -231,6 +231,15 @@ Public Class DesktopTests
         Assert.Equal(1, grid.Rows.Count)
         Assert.Equal("Desk Tester", grid.Rows(0).Cells("EmployeeName").Value)
         Assert.Equal("Normal User", grid.Rows(0).Cells("Role").Value)
+        ' A paint fills Access Locations once; painting again sets no value, which would repaint the row without end.
+        grid.Refresh()
+        Assert.Equal("DT-LOC.........", grid.Rows(0).Cells("AccessLocations").Value)
+        Dim changes As Integer = 0
+        Dim counting As EventHandler = Sub(s, e) changes += 1
+        Dim valueChanged As EventInfo = grid.GetType().GetEvent("CellValueChanged")
+        valueChanged.AddEventHandler(grid, [Delegate].CreateDelegate(valueChanged.EventHandlerType, counting.Target, counting.Method))
+        grid.Refresh()
+        Assert.Equal(0, changes)
 
         SelectRow(grid, "EmployeeCode", "DT-E1")
         Assert.Equal({"Employee Updated Successfully"}, Answering(Sub() Handle(employees, "EditToolStripMenuItem_Click"), Submit("frmEmployee", Sub(d)

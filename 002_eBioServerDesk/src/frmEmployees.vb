@@ -49,10 +49,12 @@ Public Class frmEmployees
                                         ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) _
                                         Handles Dg_Employees.RowPrePaint
         Try
-            ' AccessLocations has no DataPropertyName and is filled here on every paint. Padding
-            ' with dots and cutting to 15 characters always gives 15 characters: "HQ" becomes "HQ"
-            ' plus 13 dots, and longer text is truncated.
-            Me.Dg_Employees.Rows(e.RowIndex).Cells("AccessLocations").Value = (Dg_Employees.Rows(e.RowIndex).Cells("Location").Value & "....................").Substring(0, 15)
+            ' AccessLocations has no DataPropertyName and is filled here when a row is painted; it is
+            ' set only when its text differs, since setting it repaints the row. Padding with dots and
+            ' cutting to 15 characters always gives 15 characters: "HQ" becomes "HQ" plus 13 dots, and
+            ' longer text is truncated.
+            Dim AccessLocationsText As String = (Dg_Employees.Rows(e.RowIndex).Cells("Location").Value & "....................").Substring(0, 15)
+            If Not AccessLocationsText.Equals(Me.Dg_Employees.Rows(e.RowIndex).Cells("AccessLocations").Value) Then Me.Dg_Employees.Rows(e.RowIndex).Cells("AccessLocations").Value = AccessLocationsText
         Catch ex As Exception
 
         End Try
