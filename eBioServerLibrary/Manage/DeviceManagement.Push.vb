@@ -167,8 +167,9 @@ Namespace Manage
                             code, kind, index, template, Device.DeviceId, now)
                         If tag = "BIOPHOTO" AndAlso kind = "AI" Then
                             ' The web service and the biometrics pages read the AI face back with Decrypt(..., "FACE_ENCRYPTION_KEY").
-                            DatabaseConnection.Execute("UPDATE employees SET AIFace = @p0 WHERE EmployeeCode = @p1", Utilities.Encryption64.Encrypt(template, "FACE_ENCRYPTION_KEY"), code)
-                            DatabaseConnection.Execute("UPDATE members SET AIFace = @p0 WHERE MemberCode = @p1", Utilities.Encryption64.Encrypt(template, "FACE_ENCRYPTION_KEY"), code)
+                            Dim face As String = Utilities.Encryption64.Encrypt(template, "FACE_ENCRYPTION_KEY")
+                            DatabaseConnection.Execute("UPDATE employees SET AIFace = @p0 WHERE EmployeeCode = @p1", face, code)
+                            DatabaseConnection.Execute("UPDATE members SET AIFace = @p0 WHERE MemberCode = @p1", face, code)
                         End If
                 End Select
             Next
