@@ -14,7 +14,7 @@ public class Attendance_LoadingPage : System.Web.UI.Page
 
     protected void Page_Load(object sender, EventArgs e)
     {
-        string mstrLinkPage = Request.QueryString["Page"];
+        string mstrLinkPage = Request.QueryString["Page"] ?? string.Empty;
         mstrLinkPage = mstrLinkPage.Replace("{", "?");
         mstrLinkPage = mstrLinkPage.Replace("}", "&");
         mstrLinkPage = mstrLinkPage.Replace("[", "=");
