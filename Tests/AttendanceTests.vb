@@ -320,5 +320,6 @@ Public Class AttendanceTests
         Assert.Equal("../Reports/AttendanceRegister.aspx?Location=" & north & "&Year=" & Now.ToString("yyyy") & "&Month=" & Now.ToString("MM") & "&Day=" & Now.ToString("dd"), target)
         Assert.Equal("/Reports/AttendanceRegister.aspx", New Uri(page.Url, target).AbsolutePath)
         Assert.Contains("window.location.href = '/';", b.Get("Attendance/LoadingPage.aspx?Page=//elsewhere.example/x").Html)
+        Assert.Contains("window.location.href = '/';", b.Get("Attendance/LoadingPage.aspx").Html)
     End Sub
 End Class

@@ -2,7 +2,7 @@ Partial Class Attendance_LoadingPage
     Inherits System.Web.UI.Page
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim strPage As String = Request.QueryString("Page")
+        Dim strPage As String = If(Request.QueryString("Page"), String.Empty)
         ' The target arrives as one query value with {, } and [ standing for ?, & and =, so
         ' "Emp.aspx{id[5" opens "Emp.aspx?id=5".
         strPage = strPage.Replace("{", "?")
