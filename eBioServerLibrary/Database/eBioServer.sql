@@ -94,7 +94,7 @@ CREATE TABLE IF NOT EXISTS employees (
     GroupId VARCHAR(25) NOT NULL DEFAULT '1'
 );
 
--- Device push and web service (issue 5).
+-- Device push and web service.
 -- Commands queued for a device. getrequest.aspx serves the pending ones (SentDate NULL) with the
 -- placeholder UniqueId replaced by DeviceCommandId; devicecmd.aspx stores the device's Return code.
 CREATE TABLE IF NOT EXISTS devicecommands (
@@ -330,7 +330,7 @@ CREATE TABLE IF NOT EXISTS members (
 -- The AI face a device uploads for a member (base64, encrypted), as for employees.
 ALTER TABLE members ADD COLUMN IF NOT EXISTS AIFace MEDIUMTEXT NULL;
 
--- Visitor management (issue 13). A desk signs in with its login and the token the web service
+-- Visitor management. A desk signs in with its login and the token the web service
 -- makes from its UUID (a number); LocationId 0 = every location.
 CREATE TABLE IF NOT EXISTS visitordesks (
     Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
@@ -374,7 +374,7 @@ CREATE TABLE IF NOT EXISTS visitorlogs (
     KEY IX_visitorlogs_indate (InDate)
 );
 
--- Payroll (issue 10). Component values are text, as the CSV exports join them. An open pay cycle
+-- Payroll. Component values are text, as the CSV exports join them. An open pay cycle
 -- has a payslip per employee with a salary structure in effect on its ToDate; payslipcomponents
 -- holds the final values edited on a payslip (and all of them once the cycle is 'Freezed').
 CREATE TABLE IF NOT EXISTS paycomponents (
@@ -424,7 +424,7 @@ CREATE TABLE IF NOT EXISTS payslipcomponents (
     PRIMARY KEY (PayslipId, PayComponentId)
 );
 
--- Device pages (issue 6): access groups of a device (GroupId 0..99), each with a verification
+-- Device pages: access groups of a device (GroupId 0..99), each with a verification
 -- type, whether holidays apply, and up to three of the device's time periods (0 = none).
 CREATE TABLE IF NOT EXISTS devicegroups (
     Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
@@ -439,7 +439,7 @@ CREATE TABLE IF NOT EXISTS devicegroups (
     UNIQUE KEY UK_devicegroups (DeviceId, GroupId)
 );
 
--- Utilities (issue 11): the days of each leave type an employee is allowed per year
+-- Utilities: the days of each leave type an employee is allowed per year
 -- (Utilities/ImportLeaveLimits.aspx and ExportLeaveLimits.aspx).
 CREATE TABLE IF NOT EXISTS employeeleavelimits (
     EmployeeId INT NOT NULL,
