@@ -14,7 +14,7 @@ if [ ! -f "$SETTINGS" ] || ! mariadb-admin --socket="$RUN/mysql.sock" -u root pi
     EBIO_RUN_DIR="$RUN" bash "$ROOT/start-site.sh"
 fi
 
-PROJECT="$ROOT/002_eBioServerDesk/src"
+PROJECT="$ROOT/eBioServerDesk"
 dotnet build "$PROJECT/eBioServerDesk.vbproj" -nologo -v q >"$RUN/desktop-build.log" 2>&1 || { cat "$RUN/desktop-build.log"; exit 1; }
 
 if [ -z "${DISPLAY:-}" ]; then
