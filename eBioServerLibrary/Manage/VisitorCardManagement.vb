@@ -38,18 +38,18 @@ Namespace Manage
                     err.Message = "Please enter the Name."
                 ElseIf Not Date.TryParse(Card.ExpiryFrom, expiryFrom) OrElse Not Date.TryParse(Card.ExpiryTo, expiryTo) OrElse expiryTo < expiryFrom Then
                     err.Message = "Invalid Expiry Dates"
-                ElseIf Not VisitorLocationAllowed(VisitorId(Card.LocationId), UserLocation) OrElse
+                ElseIf Not VisitorLocationAllowed(ParseId(Card.LocationId), UserLocation) OrElse
                         (Card.Id <> 0 AndAlso Not VisitorLocationAllowed(DatabaseConnection.Scalar("SELECT LocationId FROM visitorcards WHERE Id = @p0", Card.Id), UserLocation)) Then
                     err.Message = "No Permission."
-                ElseIf DatabaseConnection.Scalar("SELECT Id FROM locations WHERE Id = @p0", VisitorId(Card.LocationId)) Is Nothing Then
+                ElseIf DatabaseConnection.Scalar("SELECT Id FROM locations WHERE Id = @p0", ParseId(Card.LocationId)) Is Nothing Then
                     err.Message = "Please select Base Location"
                 ElseIf If(Card.CardNumber, "") <> "" AndAlso CInt(DatabaseConnection.Scalar("SELECT COUNT(*) FROM visitorcards WHERE CardNumber = @p0 AND Id <> @p1", Card.CardNumber, Card.Id)) > 0 Then
                     err.Message = "Card Number " & Card.CardNumber & " already exists."
                 ElseIf Card.Id = 0 Then
                     DatabaseConnection.Execute("INSERT INTO visitorcards (Name, CardNumber, LocationId, Location, ExpiryFrom, ExpiryTo) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)",
-                        Card.Name.Trim(), If(Card.CardNumber, ""), VisitorId(Card.LocationId), If(Card.Location, ""), expiryFrom.Date, expiryTo.Date)
+                        Card.Name.Trim(), If(Card.CardNumber, ""), ParseId(Card.LocationId), If(Card.Location, ""), expiryFrom.Date, expiryTo.Date)
                 ElseIf DatabaseConnection.Execute("UPDATE visitorcards SET Name = @p0, CardNumber = @p1, LocationId = @p2, Location = @p3, ExpiryFrom = @p4, ExpiryTo = @p5 WHERE Id = @p6",
-                        Card.Name.Trim(), If(Card.CardNumber, ""), VisitorId(Card.LocationId), If(Card.Location, ""), expiryFrom.Date, expiryTo.Date, Card.Id) = 0 Then
+                        Card.Name.Trim(), If(Card.CardNumber, ""), ParseId(Card.LocationId), If(Card.Location, ""), expiryFrom.Date, expiryTo.Date, Card.Id) = 0 Then
                     err.Message = "VisitorCard not found."
                 End If
             Catch ex As Exception

@@ -11,7 +11,7 @@ Namespace Manage
         End Function
 
         ''' <summary>The number in text, or -1 when it is not a whole number of 0 or more.</summary>
-        Friend Function VisitorId(text As Object) As Integer
+        Friend Function ParseId(text As Object) As Integer
             Dim n As Integer
             If Integer.TryParse(Convert.ToString(text).Trim(), n) AndAlso n >= 0 Then Return n
             Return -1

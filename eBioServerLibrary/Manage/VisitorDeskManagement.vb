@@ -35,7 +35,7 @@ Namespace Manage
 
         Public Shared Function IsCorrectPassword(VisitorDeskId As String, EncPassword As String, ByRef err As ErrorObj) As Boolean
             Try
-                Return CInt(DatabaseConnection.Scalar("SELECT COUNT(*) FROM visitordesks WHERE Id = @p0 AND Password = @p1", VisitorId(VisitorDeskId), If(EncPassword, ""))) > 0
+                Return CInt(DatabaseConnection.Scalar("SELECT COUNT(*) FROM visitordesks WHERE Id = @p0 AND Password = @p1", ParseId(VisitorDeskId), If(EncPassword, ""))) > 0
             Catch ex As Exception
                 err.Message = ex.Message
                 Return False
@@ -44,7 +44,7 @@ Namespace Manage
 
         Public Shared Sub ChangePassword(VisitorDeskId As String, EncPassword As String, ByRef err As ErrorObj)
             Try
-                If DatabaseConnection.Execute("UPDATE visitordesks SET Password = @p0 WHERE Id = @p1", If(EncPassword, ""), VisitorId(VisitorDeskId)) = 0 Then
+                If DatabaseConnection.Execute("UPDATE visitordesks SET Password = @p0 WHERE Id = @p1", If(EncPassword, ""), ParseId(VisitorDeskId)) = 0 Then
                     err.Message = "Visitor Desk not found."
                 End If
             Catch ex As Exception
@@ -87,7 +87,7 @@ Namespace Manage
                     err.Message = "Please enter the Login Name."
                 ElseIf Desk.Id = 0 AndAlso Desk.Password = "" Then
                     err.Message = "Please enter the Password."
-                ElseIf VisitorId(Desk.LocationId) <> 0 AndAlso DatabaseConnection.Scalar("SELECT Id FROM locations WHERE Id = @p0", VisitorId(Desk.LocationId)) Is Nothing Then
+                ElseIf ParseId(Desk.LocationId) <> 0 AndAlso DatabaseConnection.Scalar("SELECT Id FROM locations WHERE Id = @p0", ParseId(Desk.LocationId)) Is Nothing Then
                     err.Message = "Location not found."
                 ElseIf CInt(DatabaseConnection.Scalar("SELECT COUNT(*) FROM visitordesks WHERE UUID = @p0 AND Id <> @p1", Desk.UUID, Desk.Id)) > 0 Then
                     err.Message = "UUID " & Desk.UUID & " already exists."
@@ -95,9 +95,9 @@ Namespace Manage
                     err.Message = "Login Name " & Desk.LoginName & " already exists."
                 ElseIf Desk.Id = 0 Then
                     DatabaseConnection.Execute("INSERT INTO visitordesks (UUID, Name, LocationId, LoginName, Password) VALUES (@p0, @p1, @p2, @p3, @p4)",
-                        Desk.UUID, Desk.Name, VisitorId(Desk.LocationId), Desk.LoginName, Desk.Password)
+                        Desk.UUID, Desk.Name, ParseId(Desk.LocationId), Desk.LoginName, Desk.Password)
                 ElseIf DatabaseConnection.Execute("UPDATE visitordesks SET UUID = @p0, Name = @p1, LocationId = @p2, LoginName = @p3, Password = IF(@p4 = '', Password, @p4) WHERE Id = @p5",
-                        Desk.UUID, Desk.Name, VisitorId(Desk.LocationId), Desk.LoginName, Desk.Password, Desk.Id) = 0 Then
+                        Desk.UUID, Desk.Name, ParseId(Desk.LocationId), Desk.LoginName, Desk.Password, Desk.Id) = 0 Then
                     err.Message = "Visitor Desk not found."
                 End If
             Catch ex As Exception

@@ -53,7 +53,7 @@ Namespace Manage
                 DatabaseConnection.Fill(dt, "SELECT v.Company, v.ContactNumber, v.Designation, v.Email, v.Name, IFNULL(v.Photo, '') AS Photo, v.Purpose, v.Remarks, v.Status, " &
                     "CAST(IFNULL(c.Id, 0) AS CHAR) AS VisitorCardId, v.InDate, v.OutDate, NULLIF(v.ToMeetCode, '') AS EmployeeCode, IFNULL(e.EmployeeName, '') AS EmployeeName " &
                     "FROM visitorlogs v LEFT JOIN visitorcards c ON c.Id = v.VisitorCardId LEFT JOIN employees e ON e.EmployeeCode = v.ToMeetCode AND v.ToMeetCode <> '' " &
-                    "WHERE v.Id = @p0", VisitorId(Id))
+                    "WHERE v.Id = @p0", ParseId(Id))
             Catch ex As Exception
             End Try
         End Sub
@@ -61,7 +61,7 @@ Namespace Manage
         ''' <summary>The visit's photo (a data URL), or "" when there is none.</summary>
         Public Shared Function GetVisitorLogPhoto(Id As String) As String
             Try
-                Return Convert.ToString(DatabaseConnection.Scalar("SELECT IFNULL(Photo, '') FROM visitorlogs WHERE Id = @p0", VisitorId(Id)))
+                Return Convert.ToString(DatabaseConnection.Scalar("SELECT IFNULL(Photo, '') FROM visitorlogs WHERE Id = @p0", ParseId(Id)))
             Catch ex As Exception
                 Return ""
             End Try
@@ -74,7 +74,7 @@ Namespace Manage
             If Log.Status <> "IN" AndAlso Log.Status <> "OUT" Then Return "Please select the Status."
             If Not TryDate(Log.InDate, formats, inDate) Then Return "Invalid In Date."
             If Not TryDate(Log.OutDate, formats, outDate) Then Return "Invalid Out Date."
-            If VisitorId(Log.VisitorCardId) < 0 Then Return "Invalid Visitor Card."
+            If ParseId(Log.VisitorCardId) < 0 Then Return "Invalid Visitor Card."
             Return ""
         End Function
 
@@ -88,7 +88,7 @@ Namespace Manage
                 Else
                     DatabaseConnection.Execute("INSERT INTO visitorlogs (LocationId, VisitorDeskId, VisitorCardId, Name, Company, Designation, ContactNumber, Email, Purpose, ToMeetCode, Remarks, Status, InDate, OutDate, Photo) " &
                         "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14)",
-                        Math.Max(VisitorId(Log.LocationId), 0), Math.Max(VisitorId(Log.VisitorDeskId), 0), VisitorId(Log.VisitorCardId), Log.Name.Trim(), If(Log.Company, ""), If(Log.Designation, ""),
+                        Math.Max(ParseId(Log.LocationId), 0), Math.Max(ParseId(Log.VisitorDeskId), 0), ParseId(Log.VisitorCardId), Log.Name.Trim(), If(Log.Company, ""), If(Log.Designation, ""),
                         If(Log.ContactNumber, ""), If(Log.Email, ""), If(Log.Purpose, ""), If(Log.ToMeetCode, "").Trim(), If(Log.Remarks, ""), Log.Status, inDate, outDate, If(Log.Photo, ""))
                 End If
             Catch ex As Exception
@@ -105,8 +105,8 @@ Namespace Manage
                     err.Message = message
                 ElseIf DatabaseConnection.Execute("UPDATE visitorlogs SET VisitorCardId = @p0, Name = @p1, Company = @p2, Designation = @p3, ContactNumber = @p4, Email = @p5, Purpose = @p6, " &
                         "ToMeetCode = @p7, Remarks = @p8, Status = @p9, InDate = @p10, OutDate = @p11, Photo = @p12 WHERE Id = @p13",
-                        VisitorId(Log.VisitorCardId), Log.Name.Trim(), If(Log.Company, ""), If(Log.Designation, ""), If(Log.ContactNumber, ""), If(Log.Email, ""), If(Log.Purpose, ""),
-                        If(Log.ToMeetCode, "").Trim(), If(Log.Remarks, ""), Log.Status, inDate, outDate, If(Log.Photo, ""), VisitorId(Log.Id)) = 0 Then
+                        ParseId(Log.VisitorCardId), Log.Name.Trim(), If(Log.Company, ""), If(Log.Designation, ""), If(Log.ContactNumber, ""), If(Log.Email, ""), If(Log.Purpose, ""),
+                        If(Log.ToMeetCode, "").Trim(), If(Log.Remarks, ""), Log.Status, inDate, outDate, If(Log.Photo, ""), ParseId(Log.Id)) = 0 Then
                     err.Message = "Visitor Log not found."
                 End If
             Catch ex As Exception
