@@ -61,7 +61,7 @@ Namespace Manage
             ' The shift: the schedule's code for the day, else the employee's default shift.
             Dim shiftCode As String = If(Employee.DefaultShiftCode, "")
             For Each row As DataRow In ds.Tables("dtShiftSchedule").Rows
-                If row("EmployeeId").ToString() = CStr(Employee.EmployeeId) AndAlso CDate(row("ShiftDate")).Date = day Then shiftCode = row("ShiftCode").ToString()
+                If row("EmployeeId").ToString() = Employee.EmployeeId AndAlso CDate(row("ShiftDate")).Date = day Then shiftCode = row("ShiftCode").ToString()
             Next
             Dim begin As TimeSpan = Minutes(Company.WorkBeginTime, 9 * 60), finish As TimeSpan = Minutes(Company.WorkEndTime, 18 * 60)
             Dim fullDay As TimeSpan = Minutes(Company.FullDayDuration, 8 * 60)
@@ -122,7 +122,7 @@ Namespace Manage
                 (String.Equals(Employee.WeeklyOff2, weekday, StringComparison.OrdinalIgnoreCase) AndAlso
                  (If(Employee.WeeklyOffDays, "").Trim(","c, " "c) = "" OrElse Employee.WeeklyOffDays.Split(","c).Any(Function(w) w.Trim() = weekOfMonth)))
             Dim holiday As Boolean = ds.Tables("dtHolidays").Rows.Cast(Of DataRow)().Any(Function(h) CDate(h("Date")).Date = day AndAlso
-                (CInt(h("LocationId")) = 0 OrElse CInt(h("LocationId")) = CInt(Employee.AttendanceLocationId)))
+                (CInt(h("LocationId")) = 0 OrElse CInt(h("LocationId")) = Employee.AttendanceLocationId))
             Dim leave As Double = 0, leaveType As String = ""
             For Each row As DataRow In ds.Tables("dtLeaves").Rows
                 If row("EmployeeCode").ToString() = Employee.EmployeeCode AndAlso CDate(row("FromDate")).Date <= day AndAlso CDate(row("ToDate")).Date >= day AndAlso leave = 0 Then

@@ -179,7 +179,7 @@ Namespace Manage
                 DatabaseConnection.Fill(dt, "SELECT o.OPLogId, o.DeviceId, o.OPLogDate, d.DeviceName, d.SerialNumber, IFNULL(loc.Code, '') AS Location, o.OPCode, o.Operator, " &
                     "o.Obj1, o.Obj2, o.Obj3, o.Obj4 FROM deviceoplogs o JOIN devices d ON d.DeviceId = o.DeviceId LEFT JOIN locations loc ON loc.Id = d.LocationId " &
                     "WHERE o.OPLogDate >= @p0 AND o.OPLogDate < @p1 AND (@p2 = '0' OR d.LocationId = @p2) AND (@p3 = '' OR FIND_IN_SET(loc.Code, @p3)) ORDER BY o.OPLogDate",
-                    CDate(FromDate), CDate(ToDate), CStr(LocationId), If(UserLocation, ""))
+                    CDate(FromDate), CDate(ToDate), LocationId, If(UserLocation, ""))
                 If Not dt.Columns.Contains("Description") Then dt.Columns.Add("Description")
                 For Each r As DataRow In dt.Rows
                     Dim operands As String = String.Join(" ", {r("Obj1"), r("Obj2"), r("Obj3"), r("Obj4")}.Select(Function(o) o.ToString()).Where(Function(s) s <> "" AndAlso s <> "0"))

@@ -34,7 +34,7 @@ Namespace Manage
         Public Shared Sub GetDeviceLogsByLogId(ByRef dt As DataTable, LocationId As String, UserLocation As String, UserId As String, LogId As String, LogCount As String, ByRef err As ErrorObj)
             Try
                 DatabaseConnection.Fill(dt, "SELECT " & LogColumns & "WHERE l.DeviceLogId >= @p0 AND (@p1 = '0' OR d.LocationId = @p1) AND (@p2 = '' OR FIND_IN_SET(loc.Code, @p2)) " &
-                    "ORDER BY l.DeviceLogId LIMIT @p3", CLng(LogId), CStr(LocationId), If(UserLocation, ""), CInt(LogCount))
+                    "ORDER BY l.DeviceLogId LIMIT @p3", CLng(LogId), LocationId, If(UserLocation, ""), CInt(LogCount))
             Catch ex As Exception
                 err.Message = ex.Message
             End Try
@@ -48,7 +48,7 @@ Namespace Manage
             Try
                 DatabaseConnection.Fill(dt, "SELECT " & LogColumns & "WHERE l.LogDate >= @p0 AND l.LogDate < @p1 AND (@p2 = '0' OR d.LocationId = @p2) AND (@p3 = '' OR FIND_IN_SET(loc.Code, @p3)) " &
                     "AND (e.EmployeeId IS NULL OR (e.Location <> '' AND NOT FIND_IN_SET(IFNULL(loc.Code, ''), REPLACE(e.Location, ', ', ',')))) ORDER BY l.LogDate",
-                    CDate(FromDate), CDate(ToDate), CStr(LocationId), If(UserLocation, ""))
+                    CDate(FromDate), CDate(ToDate), LocationId, If(UserLocation, ""))
             Catch ex As Exception
                 err.Message = ex.Message
             End Try

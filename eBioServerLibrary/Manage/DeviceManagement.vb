@@ -21,7 +21,7 @@ Namespace Manage
                 DatabaseConnection.Fill(dt, "SELECT d.DeviceId, d.DeviceName, d.SerialNumber, d.SerialNumber AS SerialNumber1, d.DeviceDirection, d.DeviceType, d.TimeZone, " &
                     "d.DeviceActivationCode AS ActivationCode, CAST(d.LocationId AS CHAR) AS LocationId, IFNULL(loc.Code, '') AS Location, d.IsAttendanceDevice, d.TransactionStamp, d.OpStamp AS OPStamp, d.LastPing " &
                     "FROM devices d LEFT JOIN locations loc ON loc.Id = d.LocationId WHERE (@p0 = '0' OR d.LocationId = @p0) AND (@p1 = '' OR FIND_IN_SET(loc.Code, @p1)) ORDER BY d.DeviceName",
-                    CStr(LocationId), If(UserLocation, ""))
+                    LocationId, If(UserLocation, ""))
             Catch ex As Exception
                 err.Message = ex.Message
                 If dt.Columns.Count = 0 Then
@@ -72,7 +72,7 @@ Namespace Manage
         Public Shared Sub GetDeviceLogs(ByRef dt As DataTable, LocationId As String, UserLocation As String, UserId As String, FromDate As String, ToDate As String, ByRef err As ErrorObj)
             Try
                 DatabaseConnection.Fill(dt, "SELECT " & LogColumns & "WHERE l.LogDate >= @p0 AND l.LogDate < @p1 AND (@p2 = '0' OR d.LocationId = @p2) AND (@p3 = '' OR FIND_IN_SET(loc.Code, @p3)) ORDER BY l.LogDate",
-                    CDate(FromDate), CDate(ToDate), CStr(LocationId), If(UserLocation, ""))
+                    CDate(FromDate), CDate(ToDate), LocationId, If(UserLocation, ""))
             Catch ex As Exception
                 err.Message = ex.Message
             End Try

@@ -82,7 +82,7 @@ Namespace Manage
         Public Shared Sub GetEmployeeCodes(ByRef dt As DataTable, LocationId As String, UserLocation As String, UserId As String, ByRef err As ErrorObj)
             Try
                 DatabaseConnection.Fill(dt, "SELECT e.EmployeeCode FROM employees e LEFT JOIN locations loc ON loc.Id = e.AttendanceLocationId " &
-                    "WHERE (@p0 = '0' OR e.AttendanceLocationId = @p0) AND (@p1 = '' OR FIND_IN_SET(loc.Code, @p1)) ORDER BY e.EmployeeCode", CStr(LocationId), If(UserLocation, ""))
+                    "WHERE (@p0 = '0' OR e.AttendanceLocationId = @p0) AND (@p1 = '' OR FIND_IN_SET(loc.Code, @p1)) ORDER BY e.EmployeeCode", LocationId, If(UserLocation, ""))
             Catch ex As Exception
                 err.Message = ex.Message
                 If Not dt.Columns.Contains("EmployeeCode") Then dt.Columns.Add("EmployeeCode")

@@ -75,14 +75,14 @@ Namespace Manage
             For Each leaveType As DataRow In ds.Tables("dtLeaveTypes").Rows
                 Dim taken As Double = 0
                 For Each leave As DataRow In ds.Tables("dtLeaves").Rows
-                    If leave("EmployeeId").ToString() = CStr(EmployeeId) AndAlso leave("LeaveTypeId").ToString() = leaveType("Id").ToString() Then
+                    If leave("EmployeeId").ToString() = EmployeeId AndAlso leave("LeaveTypeId").ToString() = leaveType("Id").ToString() Then
                         Dim days As Integer = (If(CDate(leave("ToDate")) < last, CDate(leave("ToDate")), last) - If(CDate(leave("FromDate")) > first, CDate(leave("FromDate")), first)).Days + 1
                         taken += days * If(leave("Duration").ToString().Contains("Half"), 0.5, 1)
                     End If
                 Next
                 Dim allotted As Double = 0
                 For Each limit As DataRow In ds.Tables("dtLeaveLimits").Rows
-                    If limit("EmployeeId").ToString() = CStr(EmployeeId) AndAlso limit("LeaveTypeId").ToString() = leaveType("Id").ToString() Then allotted = CDbl(limit("AllowedLimit"))
+                    If limit("EmployeeId").ToString() = EmployeeId AndAlso limit("LeaveTypeId").ToString() = leaveType("Id").ToString() Then allotted = CDbl(limit("AllowedLimit"))
                 Next
                 dtLeaveSummary.Rows.Add(leaveType("Code").ToString(), allotted.ToString(CultureInfo.InvariantCulture), taken.ToString(CultureInfo.InvariantCulture),
                                         (allotted - taken).ToString(CultureInfo.InvariantCulture))
