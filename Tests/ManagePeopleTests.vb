@@ -118,7 +118,7 @@ Public Class ManagePeopleTests
         Assert.Equal("Access Locations updated Successfully.", b.GridCommand("Dg_Employee", "update",
             New Dictionary(Of String, String) From {{"Hdn_SaveOption", "Locations"}, {"Hdn_EmployeeId", id}, {"Hdn_SelectedLocations", Tag & "AA," & Tag & "AB,"}}))
         Assert.Equal(Tag & "AA," & Tag & "AB", CStr(DatabaseConnection.Scalar("SELECT Location FROM employees WHERE EmployeeId = @p0", id)))
-        ' A code that is no location: the page reported success before, whatever happened.
+        ' A code that is no location is refused, and the stored access locations stay.
         Assert.Equal("Location " & Tag & "ZZ not found.", b.GridCommand("Dg_Employee", "update",
             New Dictionary(Of String, String) From {{"Hdn_SaveOption", "Locations"}, {"Hdn_EmployeeId", id}, {"Hdn_SelectedLocations", Tag & "AA," & Tag & "ZZ,"}}))
         Assert.Equal(Tag & "AA," & Tag & "AB", CStr(DatabaseConnection.Scalar("SELECT Location FROM employees WHERE EmployeeId = @p0", id)))

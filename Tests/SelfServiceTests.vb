@@ -51,12 +51,12 @@ Public Class SelfServiceTests
     End Function
 
     ''' <summary>The full form name of the control with this ID inside the loaded section.</summary>
-    Private Shared Function N(b As Browser, id As String) As String
+    Private Shared Function Field(b As Browser, id As String) As String
         Return Regex.Match(b.Current.Html, "name=""([^""]*\$" & id & ")""").Groups(1).Value
     End Function
 
     ''' <summary>The text of the element whose client id ends with this ID.</summary>
-    Private Shared Function T(b As Browser, id As String) As String
+    Private Shared Function Inner(b As Browser, id As String) As String
         Return b.Current.Text(Regex.Match(b.Current.Html, "id=""([^""]*_" & id & ")""").Groups(1).Value)
     End Function
 
@@ -64,9 +64,9 @@ Public Class SelfServiceTests
     Private Shared Function Click(b As Browser, button As String, ParamArray values() As String) As WebPage
         Dim fields As New Dictionary(Of String, String)
         For i As Integer = 0 To values.Length - 1 Step 2
-            fields(N(b, values(i))) = values(i + 1)
+            fields(Field(b, values(i))) = values(i + 1)
         Next
-        Return b.Post(N(b, button), fields)
+        Return b.Post(Field(b, button), fields)
     End Function
 
     ''' <summary>Opens the first link of the list to this section.</summary>
@@ -104,7 +104,7 @@ Public Class SelfServiceTests
         b.Get("ess/Main.aspx?Page=Attendance")
         Assert.Matches("<td  style='text-align:left;'>SSCE</td><td>SSC&nbsp;Employee</td><td>SSDAY</td><td>09:00&minus;17:00</td><td>.*Late/Early", b.Current.Html)
         Click(b, "BtnGo", "ddlDays", "31", "ddlMonths", "02")
-        Assert.Equal("Invalid Date", T(b, "lblError"))
+        Assert.Equal("Invalid Date", Inner(b, "lblError"))
         Assert.DoesNotContain("SSCE", b.Current.Html)
     End Sub
 
@@ -144,17 +144,17 @@ Public Class SelfServiceTests
         Dim lt As String = CStr(DatabaseConnection.Scalar("SELECT Id FROM leavetypes WHERE Code = 'CL'"))
         Dim form As String() = {"ddlFromDays", "20", "ddlFromMonths", "03", "ddlFromYears", CStr(Y), "ddlToDays", "18", "ddlToMonths", "03", "ddlToYears", CStr(Y), "drpLeaveType", lt, "drpDuration", "Half Day", "txt_Remarks", "trip"}
         Click(b, "btnApply", form)
-        Assert.Equal("To Date must not be before From Date.", T(b, "lblError"))
+        Assert.Equal("To Date must not be before From Date.", Inner(b, "lblError"))
         form(7) = "22"
         Click(b, "btnApply", form)
-        Assert.Equal("Leave applied successfully.", T(b, "lblSuccess"))
+        Assert.Equal("Leave applied successfully.", Inner(b, "lblSuccess"))
         Click(b, "btnBack")
         Assert.Contains("<td style='text-align:left;'>20&nbsp;Mar&nbsp;" & Y & "</td><td>3</td><td>½&nbsp;CL</td><td><span class='badge bg-secondary'>Pending</span></td>", b.Current.Html)
         Open(b, "ViewLeave")
         Assert.Equal("22 Mar " & Y, b.Current.Text("essToDate"))
         Assert.Equal("trip", b.Current.Text("essRemarks"))
         Click(b, "btnDelete")
-        Assert.Equal("Leave Deleted Successfully.", T(b, "lblSuccess"))
+        Assert.Equal("Leave Deleted Successfully.", Inner(b, "lblSuccess"))
         Assert.Equal(0, CInt(DatabaseConnection.Scalar("SELECT COUNT(*) FROM leaves WHERE EmployeeCode = 'SSFE'")))
     End Sub
 
@@ -174,11 +174,11 @@ Public Class SelfServiceTests
         Assert.Contains("<td >SSGE</td><td >SSG Employee</td><td>1</td><td>CL</td><td><span class='badge bg-secondary'>Pending</span>", b.Current.Html)
         Open(b, "EditLeave")
         Click(b, "btnApprove", "txt_Remarks", "enjoy")
-        Assert.Equal("Leave Approved Successfully.", T(b, "lblSuccess"))
+        Assert.Equal("Leave Approved Successfully.", Inner(b, "lblSuccess"))
         Click(b, "btnBack")
         Open(b, "EditLeave")
         Click(b, "btnReject")
-        Assert.Equal("Leave Rejected Successfully.", T(b, "lblSuccess"))
+        Assert.Equal("Leave Rejected Successfully.", Inner(b, "lblSuccess"))
         Dim e As Browser = SignIn("SSGE", "epass")
         e.Get("ess/Main.aspx?Page=Leaves")
         Assert.Contains("05&nbsp;Apr&nbsp;" & Y & "</td><td>1</td><td>CL</td><td><span class='badge bg-primary'>Approved</span>", e.Current.Html)
@@ -195,25 +195,25 @@ Public Class SelfServiceTests
         b.Get("ess/Main.aspx?Page=CompOffs")
         Click(b, "btnApply")
         Click(b, "btnApply", "ddlFromDays", "31", "ddlFromMonths", "02", "ddlFromYears", CStr(Y))
-        Assert.Equal("Invalid Date " & Y & "-02-31.", T(b, "lblError"))
+        Assert.Equal("Invalid Date " & Y & "-02-31.", Inner(b, "lblError"))
         For Each d As String In {"07", "08"}
             b.Get("ess/Main.aspx?Page=CompOffs")
             Click(b, "btnApply")
             Click(b, "btnApply", "ddlFromDays", d, "ddlFromMonths", "05", "ddlFromYears", CStr(Y), "drpDuration", "Half Day")
-            Assert.Equal("Comp Off applied successfully.", T(b, "lblSuccess"))
+            Assert.Equal("Comp Off applied successfully.", Inner(b, "lblSuccess"))
         Next
         Click(b, "btnBack")
         Assert.Contains("<td>07&nbsp;May&nbsp;" & Y & "</td><td>Half&nbsp;Day</td><td><span class='badge bg-secondary'>Pending</span>", b.Current.Html)
         Open(b, "ViewCompOff")
         Click(b, "btnDelete")
-        Assert.Equal("Comp Off Deleted Successfully.", T(b, "lblSuccess"))
+        Assert.Equal("Comp Off Deleted Successfully.", Inner(b, "lblSuccess"))
         Dim m As Browser = SignIn("SSHM", "mpass")
         m.Get("ess/Main.aspx?Page=TeamCompOffs")
         Assert.DoesNotContain("07&nbsp;May", m.Current.Html)
         Assert.Contains("<td >SSHE</td><td >SSH Employee</td><td>Half&nbsp;Day</td><td><span class='badge bg-secondary'>Pending</span>", m.Current.Html)
         Open(m, "EditCompOff")
         Click(m, "btnApprove")
-        Assert.Equal("Comp Off Approved Successfully.", T(m, "lblSuccess"))
+        Assert.Equal("Comp Off Approved Successfully.", Inner(m, "lblSuccess"))
         b.Get("ess/Main.aspx?Page=CompOffs")
         Open(b, "ViewCompOff")
         Assert.Equal("Approved", b.Current.Text("essStatus"))
@@ -227,25 +227,25 @@ Public Class SelfServiceTests
         b.Get("ess/Main.aspx?Page=OutDuties")
         Click(b, "btnApply")
         Click(b, "btnApply", "ddlFromDays", "09", "ddlFromMonths", "06", "ddlFromYears", CStr(Y), "txtDuration", "")
-        Assert.Equal("Please enter the Duration.", T(b, "lblError"))
+        Assert.Equal("Please enter the Duration.", Inner(b, "lblError"))
         For Each d As String In {"09", "10"}
             b.Get("ess/Main.aspx?Page=OutDuties")
             Click(b, "btnApply")
             Click(b, "btnApply", "ddlFromDays", d, "ddlFromMonths", "06", "ddlFromYears", CStr(Y), "txtDuration", "04:00")
-            Assert.Equal("Out Duty applied successfully.", T(b, "lblSuccess"))
+            Assert.Equal("Out Duty applied successfully.", Inner(b, "lblSuccess"))
         Next
         Click(b, "btnBack")
         Assert.Contains("<td>09&nbsp;Jun&nbsp;" & Y & "</td><td>04:00</td><td><span class='badge bg-secondary'>Pending</span>", b.Current.Html)
         Open(b, "ViewOutDuty")
         Click(b, "btnDelete")
-        Assert.Equal("Out Duty Deleted Successfully.", T(b, "lblSuccess"))
+        Assert.Equal("Out Duty Deleted Successfully.", Inner(b, "lblSuccess"))
         Dim m As Browser = SignIn("SSIM", "mpass")
         Assert.Equal("1", m.Current.Text("essOutDuties"))
         m.Get("ess/Main.aspx?Page=TeamOutDuties")
         Assert.Contains("<td >SSIE</td><td >SSI Employee</td><td>04:00</td><td><span class='badge bg-secondary'>Pending</span>", m.Current.Html)
         Open(m, "EditOutDuty")
         Click(m, "btnReject", "txt_Remarks", "not needed")
-        Assert.Equal("Out Duty Rejected Successfully.", T(m, "lblSuccess"))
+        Assert.Equal("Out Duty Rejected Successfully.", Inner(m, "lblSuccess"))
         b.Get("ess/Main.aspx?Page=OutDuties")
         Assert.Contains("<td>10&nbsp;Jun&nbsp;" & Y & "</td><td>04:00</td><td><span class='badge bg-danger'>Rejected</span>", b.Current.Html)
     End Sub
