@@ -2,7 +2,7 @@ Imports System.Web.UI
 Imports System.Web.UI.WebControls
 Imports System.Web.Services
 Imports System.Web
-Imports briroToServerLibrary
+Imports eBioServerLibrary
 
 Partial Public Class UserPermissions
     Inherits System.Web.UI.Page

@@ -89,7 +89,6 @@ Partial Class Utilities_ImportEmployeesShiftSchedule
 				Exit Sub
 			End If
 
-            ' FC-171
             Dim MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(fleup_Employee.PostedFile.InputStream)
 
             'Set the Parser Properties
@@ -100,7 +99,6 @@ Partial Class Utilities_ImportEmployeesShiftSchedule
 
             Try
                 While Not MyReader.EndOfData
-                    ' FC-171
                     Schedule = New Data.Master.ShiftSchedule
 
                     ' LineNumber is the number of the next line to read, so 1 means the header is
@@ -112,7 +110,6 @@ Partial Class Utilities_ImportEmployeesShiftSchedule
                         End If
                         Continue While
                     End If
-                    ' FC-171
                     'Process the fields in the current line
                     Dim RowLine As Long = MyReader.LineNumber
                     Dim Fields As String() = MyReader.ReadFields()
@@ -157,7 +154,6 @@ Partial Class Utilities_ImportEmployeesShiftSchedule
                     Schedule.Day31 = Fields(31).Replace("'", "").Trim
 
 
-                    ' FC-171
                     If (eBioServerLibrary.Manage.EmployeeManagement.IsEmployeeAccessible(Schedule.EmployeeCode, CType(Session("LoginUser"), Data.Admin.User).Location, CType(Session("LoginUser"), Data.Admin.User).UserId, Err) = False) Then
                         ' RowLine is the row's line, kept before the read: LineNumber has
                         ' moved past the row by now, and is -1 after the last one.
