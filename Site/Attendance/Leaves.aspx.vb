@@ -44,7 +44,7 @@ Partial Class Attendance_Leaves
             End If
 
             If Not Request.QueryString("Location") Is Nothing Then
-                drpLocation.SelectedValue = CType(Request.QueryString("Location"), String)
+                drpLocation.SelectedValue = Request.QueryString("Location")
             Else
                 drpLocation.SelectedValue = "0"
             End If
@@ -94,7 +94,7 @@ Partial Class Attendance_Leaves
                 CurrentYear = CType(Request.QueryString("Year"), Integer)
             End If
             If Not Request.QueryString("Status") Is Nothing Then
-                ddlStatus.SelectedValue = CType(Request.QueryString("Status"), String)
+                ddlStatus.SelectedValue = Request.QueryString("Status")
             End If
 
 

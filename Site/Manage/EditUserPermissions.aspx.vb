@@ -74,7 +74,7 @@ Public Class Manage_EditUserPermissions
             End If
 
             For Each row In dtLocations.Rows
-                Me.lst_Locations.Items.Add(New ListItem(CType(row, Object)("Code"), CType(row, Object)("Id")))
+                Me.lst_Locations.Items.Add(New ListItem(row("Code"), row("Id")))
             Next
             LoadPermission()
             getUserPermissions()

@@ -78,7 +78,7 @@ Partial Class Reports_PeriodWise
                 ' The default start is this month's AttendanceDay. With AttendanceDay 26 and today
                 ' the 10th, the 26th of this month is later than now, so the range starts on the
                 ' 26th of the previous month.
-                Dim fromdate As DateTime = CStr(CurrYear) + "-" + CStr(CurrMonth) + "-" + objCompany.AttendanceDay
+                Dim fromdate As DateTime = CStr(CurrYear) + "-" + CurrMonth + "-" + objCompany.AttendanceDay
                 If fromdate > Now Then fromdate = fromdate.AddMonths(-1)
 
                 Dim FromYear As Integer = fromdate.Year

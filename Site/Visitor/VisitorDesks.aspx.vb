@@ -67,7 +67,7 @@ Public Class Visitor_VisitorDesks
             End If
             drpBaseLocation.SelectedValue = "0"
             If Request.QueryString("Location") IsNot Nothing Then
-                drpLocation.SelectedValue = CType(Request.QueryString("Location"), String)
+                drpLocation.SelectedValue = Request.QueryString("Location")
             Else
                 drpLocation.SelectedValue = "0"
             End If
