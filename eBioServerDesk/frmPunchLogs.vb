@@ -25,19 +25,19 @@ Public Class frmPunchLogs
         ' CopyToDataTable throws on an empty row set, so the match count is checked first. Quotes
         ' are stripped because they would end the Select string literal.
         If Tb.Select("EmployeeCode like '%" + txtCode.Text.Replace("'", "") + "%' and DeviceName like '%" + txtDeviceName.Text.Replace("'", "") + "%' and Location like '%" + txtLocation.Text.Replace("'", "") + "%'", "LogDate Desc").Length > 0 Then
-            Dim dxx As DataTable = Tb.Select("EmployeeCode like '%" + txtCode.Text.Replace("'", "") + "%' and DeviceName like '%" + txtDeviceName.Text.Replace("'", "") + "%' and Location like '%" + txtLocation.Text.Replace("'", "") + "%'", "LogDate Desc").CopyToDataTable()
+            Dim dtFiltered As DataTable = Tb.Select("EmployeeCode like '%" + txtCode.Text.Replace("'", "") + "%' and DeviceName like '%" + txtDeviceName.Text.Replace("'", "") + "%' and Location like '%" + txtLocation.Text.Replace("'", "") + "%'", "LogDate Desc").CopyToDataTable()
 
             ' Populate Direction column with Device Direction
-            For Each rowx As DataRow In dxx.Rows
+            For Each row As DataRow In dtFiltered.Rows
                 Try
                     ' A DBNull value throws here; the empty Catch leaves Direction unchanged.
-                    If rowx!DeviceDirection <> "DEVICE" Then
-                        rowx!Direction = rowx!DeviceDirection
+                    If row!DeviceDirection <> "DEVICE" Then
+                        row!Direction = row!DeviceDirection
                     End If
                 Catch
                 End Try
             Next
-            Dg_PunnchLogs.DataSource = dxx
+            Dg_PunnchLogs.DataSource = dtFiltered
         Else
             Dg_PunnchLogs.DataSource = Nothing
         End If

@@ -153,9 +153,9 @@ Public Class DatabaseSettings
         data(0) = "Windows Authentication"
         data(1) = "Sql Server Authentication"
 
-        Dim relatedPersonDetail As String() = data
+        Dim authenticationTypes As String() = data
 
-        Drp_AuthenticationType.DataSource = relatedPersonDetail
+        Drp_AuthenticationType.DataSource = authenticationTypes
 
         Drp_AuthenticationType.DataBind()
     End Sub

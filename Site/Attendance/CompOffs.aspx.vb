@@ -213,9 +213,9 @@ Public Class Attendance_CompOff
     Public Sub DeleteRecord(ByVal sender As Object, ByVal e As GridRecordEventArgs)
 
         Dim Err As New ErrorObj
-        Dim LocationId As Integer
-        LocationId = Hdn_Id.Value
-        CompOffManagement.DeleteCompOff(LocationId, Err)
+        Dim CompOffId As Integer
+        CompOffId = Hdn_Id.Value
+        CompOffManagement.DeleteCompOff(CompOffId, Err)
         If Err.Message <> "" Then
             e.Record("Error") = Err.Message
         Else

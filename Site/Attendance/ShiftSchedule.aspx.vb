@@ -158,7 +158,7 @@ Partial Class Attendance_ShiftSchedule
 
     Public Sub AddOrUpdateShiftDetails(ByVal e As Obout.Grid.GridRecordEventArgs)
         Dim objShiftSchedule As ShiftSchedule = New ShiftSchedule
-        Dim objErrMsg As String
+        Dim strAction As String
 
         Dim objError As ErrorObj = New ErrorObj
         objShiftSchedule.EmployeeId = Hdn_Id.Value
@@ -196,7 +196,7 @@ Partial Class Attendance_ShiftSchedule
         objShiftSchedule.Day30 = txt_Day30.Text.Replace("'", "")
         objShiftSchedule.Day31 = txt_Day31.Text.Replace("'", "")
 
-        objErrMsg = "Updated"
+        strAction = "Updated"
         'last parameter set to false not to commit the trans inside sp
         ShiftManagement.UpdateShiftSchedule(objShiftSchedule, objError, False)
 
@@ -204,7 +204,7 @@ Partial Class Attendance_ShiftSchedule
             e.Record("Error") = objError.Message
             Exit Sub
         Else
-            e.Record("Error") = "Shifts " & objErrMsg & " Successfully."
+            e.Record("Error") = "Shifts " & strAction & " Successfully."
         End If
 
     End Sub

@@ -12,14 +12,14 @@ Partial Class Manage_MemberBiometrics
         If Not ((URLEncodeDecode.GetQueryString(URLEncodeDecode.Decode(Request.QueryString("Id")), "sessionid")) = Session.SessionID) Then
             Response.Redirect("~/LogOut.aspx")
         End If
-        Dim _Type As String
+        Dim _EmployeeCode As String
         Dim _ErrorObj As New Data.Common.ErrorObj
 
-        _Type = (URLEncodeDecode.GetQueryString(URLEncodeDecode.Decode(Request.QueryString("Id")), "EmployeeCode"))
+        _EmployeeCode = (URLEncodeDecode.GetQueryString(URLEncodeDecode.Decode(Request.QueryString("Id")), "EmployeeCode"))
 
         Dim strBiometrics As String
 
-        strBiometrics = Manage.EmployeeManagement.GetEmployeeBiometricList(_Type, _ErrorObj)
+        strBiometrics = Manage.EmployeeManagement.GetEmployeeBiometricList(_EmployeeCode, _ErrorObj)
 
         If _ErrorObj.Message <> "" Then
             Return
@@ -149,7 +149,7 @@ Partial Class Manage_MemberBiometrics
         Row("Status") = "Absent"
 
         If strBiometrics.Contains(",AI,") Then
-            Row("Status") = "<img width='150px' height='150px' src='data:image/png;base64, " & Encryption64.Decrypt(Manage.EmployeeManagement.GetEmployeeAIFace(_Type, _ErrorObj), "FACE_ENCRYPTION_KEY") & "' />"
+            Row("Status") = "<img width='150px' height='150px' src='data:image/png;base64, " & Encryption64.Decrypt(Manage.EmployeeManagement.GetEmployeeAIFace(_EmployeeCode, _ErrorObj), "FACE_ENCRYPTION_KEY") & "' />"
         End If
 
         dt.Rows.Add(Row)

@@ -102,14 +102,14 @@ Public Shared Function SearchEmployees(ByVal prefixText As String, ByVal count A
   End Function
   Protected Sub btn_OK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_OK.Click
     Dim dtEmployeeTemp, dtSalaryStructure As DataTable
-    Dim employeeId As String = ""
+    Dim employeeCode As String = ""
     Dim strCsv As StringBuilder
     Dim locationId As String = drpLocation.SelectedValue
     Dim AttendanceDate As Date
     If txt_EmployeeCode.Text.Trim <> "" And txt_EmployeeCode.Text.Trim <> " " Then
       ' Removes apostrophes and keeps the text before the first colon, which is the employee code.
       ' Text typed without a colon is used whole.
-      employeeId = txt_EmployeeCode.Text.Replace("'", "").Split(":")(0)
+      employeeCode = txt_EmployeeCode.Text.Replace("'", "").Split(":")(0)
     End If
     Try
       ' The "yyyy-M-d" string is converted to Date implicitly. An impossible day, such as the 31st
@@ -120,36 +120,36 @@ Public Shared Function SearchEmployees(ByVal prefixText As String, ByVal count A
       Exit Sub
     End Try
     Dim ErrorObj As New eBioServerLibrary.Data.Common.ErrorObj
-    Dim strToMonths As String
+    Dim csvRow As String
     dtEmployeeTemp = New DataTable()
     strCsv = New StringBuilder()
     Dim header As String = "Employee Code,Employee Name,Location,Effective Date,"
     Dim dtPayComponent As New DataTable
     eBioServerLibrary.Manage.PayComponentManagement.GetPayComponents(dtPayComponent, ErrorObj, " asc")
-    ' The header columns follow the order of the pay-component rows. The loop at 129 walks the
+    ' The header columns follow the order of the pay-component rows. The component loop below walks the
     ' same table, so each value lands under its header.
     For Each item As Object In dtPayComponent.Rows
       header = header + item("Name") + ","
     Next
     header = header + "Gross Salary, Net Salary, Remarks"
     strCsv.AppendLine(header)
-    eBioServerLibrary.Manage.EmployeeManagement.GetAttendanceEmployees(dtEmployeeTemp, employeeId, locationId, CType(Me.Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location, CType(Me.Session("LoginUser"), eBioServerLibrary.Data.Admin.User).UserId, ErrorObj, " asc")
+    eBioServerLibrary.Manage.EmployeeManagement.GetAttendanceEmployees(dtEmployeeTemp, employeeCode, locationId, CType(Me.Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location, CType(Me.Session("LoginUser"), eBioServerLibrary.Data.Admin.User).UserId, ErrorObj, " asc")
     For Each item As Object In dtEmployeeTemp.Rows
       dtSalaryStructure = New DataTable
       eBioServerLibrary.Manage.SalaryStructureManagement.GetSalaryStructureByEmployeeId(dtSalaryStructure, AttendanceDate.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture), item("EmployeeId"), ErrorObj)
-      strToMonths = item("EmployeeCode") + "," + item("EmployeeName") + "," + item("AttendanceLocation") + ","
+      csvRow = item("EmployeeCode") + "," + item("EmployeeName") + "," + item("AttendanceLocation") + ","
       ' An employee with no structure for the date still gets a row, with only code, name and
       ' location filled in.
       If dtSalaryStructure.Rows.Count > 0 Then
-        strToMonths &= CDate(dtSalaryStructure.Rows(0)("EffectiveDate")).ToString("dd MMM yyyy", CultureInfo.InvariantCulture) & ","
+        csvRow &= CDate(dtSalaryStructure.Rows(0)("EffectiveDate")).ToString("dd MMM yyyy", CultureInfo.InvariantCulture) & ","
         For Each itemComponent As Object In dtPayComponent.Rows
           ' The salary-structure table has one column per pay component, named by that component's
           ' Id.
-          strToMonths = strToMonths + dtSalaryStructure.Rows(0)(itemComponent("Id").ToString()) + ","
+          csvRow = csvRow + dtSalaryStructure.Rows(0)(itemComponent("Id").ToString()) + ","
         Next
-        strToMonths = strToMonths + dtSalaryStructure.Rows(0)("GrossSalary") + "," + dtSalaryStructure.Rows(0)("NetSalary") + "," + dtSalaryStructure.Rows(0)("Remarks")
+        csvRow = csvRow + dtSalaryStructure.Rows(0)("GrossSalary") + "," + dtSalaryStructure.Rows(0)("NetSalary") + "," + dtSalaryStructure.Rows(0)("Remarks")
       End If
-        strCsv.AppendLine(strToMonths)
+        strCsv.AppendLine(csvRow)
     Next
     Response.AddHeader("Content-Disposition", "attachment; filename=SalaryStructures.csv")
     Response.ContentType = "application/vnd.ms-excel"

@@ -115,11 +115,11 @@ Partial Class Payroll_PayCycles
         End If
     End Sub
     Private Sub PopulateDatagrid()
-        Dim Cyc As New eBioServerLibrary.Data.Common.ErrorObj
+        Dim Err As New eBioServerLibrary.Data.Common.ErrorObj
         Dim Cycles As New DataView
-        eBioServerLibrary.Manage.PayCycleManagement.GetPayCycles(Cycles, ddlYears.SelectedValue.Replace("'", ""), Cyc, " asc")
+        eBioServerLibrary.Manage.PayCycleManagement.GetPayCycles(Cycles, ddlYears.SelectedValue.Replace("'", ""), Err, " asc")
         If Not (Cycles.Table Is Nothing) Then
-            If Cyc.Message = "" Then
+            If Err.Message = "" Then
                 Dg_List.DataSource = Cycles.ToTable
                 Dg_List.DataBind()
             End If

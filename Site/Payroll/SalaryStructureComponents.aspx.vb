@@ -10,8 +10,8 @@ Partial Class Payroll_SalaryStructureComponents
 
     Protected Sub btnBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBack.Click
         Dim LocCode As String = URLEncodeDecode.GetQueryString(URLEncodeDecode.Decode(Request.QueryString("Id")), "Location")
-        Dim Struct As String = URLEncodeDecode.GetQueryString(URLEncodeDecode.Decode(Request.QueryString("Id")), "Year")
-        Response.Redirect("SalaryStructures.aspx?Location=" + LocCode + "&Year=" + Struct)
+        Dim StructureYear As String = URLEncodeDecode.GetQueryString(URLEncodeDecode.Decode(Request.QueryString("Id")), "Year")
+        Response.Redirect("SalaryStructures.aspx?Location=" + LocCode + "&Year=" + StructureYear)
     End Sub
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

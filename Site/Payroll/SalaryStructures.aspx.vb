@@ -131,12 +131,12 @@ Partial Class Payroll_SalaryStructures
     End Sub
     Private Sub PopulateDatagrid()
         Dim objErrorObj As New ErrorObj
-        Dim objHolidays As New DataView
-        SalaryStructureManagement.GetSalaryStructures(objHolidays, drpLocation.SelectedValue, CType(Session("LoginUser"), User).Location, CType(Session("LoginUser"), User).UserId, ddlYears.SelectedValue.Replace("'", ""), objErrorObj, " asc")
-        If (Not (objHolidays.Table Is Nothing)) Then
+        Dim dvSalaryStructures As New DataView
+        SalaryStructureManagement.GetSalaryStructures(dvSalaryStructures, drpLocation.SelectedValue, CType(Session("LoginUser"), User).Location, CType(Session("LoginUser"), User).UserId, ddlYears.SelectedValue.Replace("'", ""), objErrorObj, " asc")
+        If (Not (dvSalaryStructures.Table Is Nothing)) Then
             If objErrorObj.Message <> "" Then
             Else
-                Dg_List.DataSource = objHolidays.ToTable
+                Dg_List.DataSource = dvSalaryStructures.ToTable
                 Dg_List.DataBind()
             End If
         End If

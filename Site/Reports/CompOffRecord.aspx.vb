@@ -161,11 +161,11 @@ Partial Class Reports_CompOffRecord
         Try
             ' Spaces and apostrophes are removed from both filter values before they are passed
             ' on.
-            Dim DeptCode As String = txt_Employeecode.Text.Replace(" ", "").Replace("'", "")
-            Dim CompCode As String = drp_Status.Text.Replace(" ", "").Replace("'", "")
+            Dim EmpCode As String = txt_Employeecode.Text.Replace(" ", "").Replace("'", "")
+            Dim Status As String = drp_Status.Text.Replace(" ", "").Replace("'", "")
             Dim errObj As New ErrorObj
             Dim ds As New DataSet
-            CompOffManagement.GetCompOffDataSet(oCompany, ds, drpLocation.SelectedValue, CompCode, DeptCode, FromDate, ToDate, errObj, " asc")
+            CompOffManagement.GetCompOffDataSet(oCompany, ds, drpLocation.SelectedValue, Status, EmpCode, FromDate, ToDate, errObj, " asc")
             Dim dtcompoff As DataTable = ds.Tables("dtCompOffs")
             For i As Integer = 0 To dtcompoff.Rows.Count - 1
                 Dim oRow As DailyReportDS.RecordsRow = dt.NewRecordsRow()

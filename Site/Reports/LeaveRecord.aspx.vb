@@ -31,7 +31,7 @@ Partial Public Class Reports_LeaveRecord
                 Dim StartMonth As String
                 Dim StartyYear As Integer
 
-                Dim FullDataTable As DateTime
+                Dim AttendanceYearStart As DateTime
 
                 Dim dt As New DataTable
 
@@ -62,16 +62,16 @@ Partial Public Class Reports_LeaveRecord
                 ' after today, it steps back one year, so the default From date is the latest such
                 ' date on or before today. For example, attendance month 4, day 1 with today in
                 ' month 3 gives April 1 of last year.
-                FullDataTable = StartyYear & "-" & cc.AttendanceMonth & "-" & cc.AttendanceDay
+                AttendanceYearStart = StartyYear & "-" & cc.AttendanceMonth & "-" & cc.AttendanceDay
 
-                If FullDataTable > Now Then
-                    FullDataTable = FullDataTable.AddYears(-1)
+                If AttendanceYearStart > Now Then
+                    AttendanceYearStart = AttendanceYearStart.AddYears(-1)
                 End If
 
 
-                Dim yr As Integer = FullDataTable.Year
-                Dim mnth As String = FullDataTable.Month
-                Dim dy As String = FullDataTable.Day
+                Dim yr As Integer = AttendanceYearStart.Year
+                Dim mnth As String = AttendanceYearStart.Month
+                Dim dy As String = AttendanceYearStart.Day
 
                 ' Pads single-digit months and days, e.g. 7 becomes "07", before they are used as
                 ' list values.
@@ -81,10 +81,10 @@ Partial Public Class Reports_LeaveRecord
                 If Now.Day < 10 Then
                     StartDate = "0" & StartDate
                 End If
-                If FullDataTable.Month < 10 Then
+                If AttendanceYearStart.Month < 10 Then
                     mnth = "0" & mnth
                 End If
-                If FullDataTable.Day < 10 Then
+                If AttendanceYearStart.Day < 10 Then
                     dy = "0" & dy
                 End If
                 ' From years span three before to two after the attendance year. To years span the

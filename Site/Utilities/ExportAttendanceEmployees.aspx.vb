@@ -56,18 +56,18 @@ Partial Class Utilities_ExportAttendanceEmployees
         EmployeeManagement.GetAttendanceEmployeeDetailsWithFilterExperession(ViewEmployees, drpLocation.SelectedValue, CType(Session("LoginUser"), User).Location, CType(Session("LoginUser"), User).UserId, "", ErrorObj, " asc")
         Dim ResString As String = "EmployeeCode,EmployeeName,Location,Department,Designation,Default Shift Code,Weekly Off 1,Weekly Off 2,Weekly Off 2 Weeks,All Attendance Punch,Reporting To,Work Status,Is Overtime Applicable,Password" & vbCrLf
         Dim Row As Object
-        Dim CompName As String
+        Dim WeeklyOffDays As String
         For Each Row In ViewEmployees.Table.Rows
-            CompName = ""
+            WeeklyOffDays = ""
             If Row("WeeklyOffDays").ToString <> "" Then
                 ' This drops the last character of WeeklyOffDays, so "1,3," becomes "1,3". The
                 ' result is quoted below so its commas stay in one CSV field.
-                CompName = Row("WeeklyOffDays").ToString.Substring(0, Row("WeeklyOffDays").ToString.Length - 1)
+                WeeklyOffDays = Row("WeeklyOffDays").ToString.Substring(0, Row("WeeklyOffDays").ToString.Length - 1)
             End If
 
             ' The employee code is written with an "ID=" prefix and ReportingTo is quoted with a
             ' "Codes=" prefix. The Password column is always left empty.
-            ResString = ResString + "ID=" + Row("EmployeeCode") + "," + Row("EmployeeName") + "," + Row("AttendanceLocation") + "," + Row("Department") + "," + Row("Designation") + "," + Row("DefaultShiftCode") + "," + Row("WeeklyOff1") + "," + Row("WeeklyOff2") + ",""" + CompName + """," + Row("AllPunchConsideration") + ",""Codes=" + Row("ReportingTo") + """," + Row("WorkStatus") + "," + Row("OverTimeApplicable") + "," + "" & vbCrLf
+            ResString = ResString + "ID=" + Row("EmployeeCode") + "," + Row("EmployeeName") + "," + Row("AttendanceLocation") + "," + Row("Department") + "," + Row("Designation") + "," + Row("DefaultShiftCode") + "," + Row("WeeklyOff1") + "," + Row("WeeklyOff2") + ",""" + WeeklyOffDays + """," + Row("AllPunchConsideration") + ",""Codes=" + Row("ReportingTo") + """," + Row("WorkStatus") + "," + Row("OverTimeApplicable") + "," + "" & vbCrLf
 
         Next
 

@@ -33,9 +33,8 @@ Partial Class ess_Attendance
         Dim msg As String
         Dim FromDateTemp As String = ""
         Dim ToDateTemp As String = ""
-        Dim EncValues As String = ""
 
-        msg = GetDates(FromDateTemp, EncValues)
+        msg = GetDates(FromDateTemp, ToDateTemp)
 
         If msg <> "" Then
             lblError.Text = msg
@@ -59,7 +58,7 @@ Partial Class ess_Attendance
 
                 Err = New ErrorObj
                 Dim ds As New DataSet
-                AttendanceManagement.GetAttendanceDataSet(Company, ds, "0", "", "", dr("EmployeeCode"), FromDateTemp, EncValues, Err, " asc")
+                AttendanceManagement.GetAttendanceDataSet(Company, ds, "0", "", "", dr("EmployeeCode"), FromDateTemp, ToDateTemp, Err, " asc")
 
                 dtEmployee = ds.Tables("dtEmployees")
                 Atn = ds.Tables("dtAttendance")

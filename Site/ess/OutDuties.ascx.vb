@@ -56,9 +56,9 @@ Public Class ess_OutDuties
         Dim transactionData As New DataTable
         ' Results follow the year and status selected when this runs.
         Manage.OutDutyManagement.GetEmployeeOutDuties(transactionData, Session("EmployeeId"), ddlYears.SelectedValue, ddlStatus.SelectedValue, ErrObj, " asc")
-        Dim btnApprove As String = "<span class='badge bg-primary'>Approved</span>"
-        Dim btnReject As String = "<span class='badge bg-danger'>Rejected</span>"
-        Dim btnPending As String = "<span class='badge bg-secondary'>Pending</span>"
+        Dim statusApproved As String = "<span class='badge bg-primary'>Approved</span>"
+        Dim statusRejected As String = "<span class='badge bg-danger'>Rejected</span>"
+        Dim statusPending As String = "<span class='badge bg-secondary'>Pending</span>"
         For Each obj In transactionData.Rows
             ' The row Id and the current session id are encoded together into a single Id
             ' parameter.
@@ -68,7 +68,7 @@ Public Class ess_OutDuties
             row += "<td>" + Server.HtmlEncode(obj("Duration").ToString()).Replace(" ", "&nbsp;") + "</td>"
             ' The status is encoded first; only the exact words Approved, Rejected and Pending
             ' become badges, and any other status shows as plain text.
-            row += "<td>" + Server.HtmlEncode(obj("Status").ToString()).Replace("Approved", btnApprove).Replace("Rejected", btnReject).Replace("Pending", btnPending) + "</td>"
+            row += "<td>" + Server.HtmlEncode(obj("Status").ToString()).Replace("Approved", statusApproved).Replace("Rejected", statusRejected).Replace("Pending", statusPending) + "</td>"
             ' The link carries the current Status and Year so the list can be rebuilt with the
             ' same filters.
             row += "<td><a  class='card-link' href='?Page=ViewOutDuty&Status=" + ddlStatus.SelectedValue + "&Year=" + ddlYears.SelectedValue + "&" + link + "' style='display:inline-block;'>View</a></td>"

@@ -49,15 +49,15 @@ Public Class ess_Punches
     Public Sub DisplayLogs()
         lblError.Text = ""
         ltlRows.Text = ""
-        Dim Status As String
+        Dim msg As String
         Dim ToDate As String = ""
         Dim FromDate As String = ""
         ' An empty return means FromDate and ToDate were both filled; any other text is shown as
         ' the error and no rows are listed.
-        Status = GetDates(FromDate, ToDate)
+        msg = GetDates(FromDate, ToDate)
 
-        If Status <> "" Then
-            lblError.Text = Status
+        If msg <> "" Then
+            lblError.Text = msg
         Else
             Dim ErrObj As New ErrorObj
             Dim LogsDataTable As New DataTable

@@ -12,7 +12,7 @@ Partial Class vms_AddLog
         ' across postbacks.
         If Not IsPostBack Then
 
-            Dim dateNow As Integer = Now.Year
+            Dim yearNow As Integer = Now.Year
             Dim monthNow As String = Now.Month
             Dim dayNow As String = Now.Day
             Dim hourNow As String = Now.Hour
@@ -35,17 +35,17 @@ Partial Class vms_AddLog
 
             ' The year lists hold only the previous, current and next year, so any date shown or
             ' edited must fall in that range.
-            ddlFromYears.Items.Add(New ListItem(dateNow - 1, dateNow - 1))
-            ddlFromYears.Items.Add(New ListItem(dateNow, dateNow))
-            ddlFromYears.Items.Add(New ListItem(dateNow + 1, dateNow + 1))
-            ddlFromYears.SelectedValue = dateNow
+            ddlFromYears.Items.Add(New ListItem(yearNow - 1, yearNow - 1))
+            ddlFromYears.Items.Add(New ListItem(yearNow, yearNow))
+            ddlFromYears.Items.Add(New ListItem(yearNow + 1, yearNow + 1))
+            ddlFromYears.SelectedValue = yearNow
             ddlFromMonths.SelectedValue = monthNow
             ddlFromDays.SelectedValue = dayNow
 
-            ddlToYears.Items.Add(New ListItem(dateNow - 1, dateNow - 1))
-            ddlToYears.Items.Add(New ListItem(dateNow, dateNow))
-            ddlToYears.Items.Add(New ListItem(dateNow + 1, dateNow + 1))
-            ddlToYears.SelectedValue = dateNow
+            ddlToYears.Items.Add(New ListItem(yearNow - 1, yearNow - 1))
+            ddlToYears.Items.Add(New ListItem(yearNow, yearNow))
+            ddlToYears.Items.Add(New ListItem(yearNow + 1, yearNow + 1))
+            ddlToYears.SelectedValue = yearNow
             ddlToMonths.SelectedValue = monthNow
             ddlToDays.SelectedValue = dayNow
 

@@ -35,7 +35,7 @@ Public Class vms_Dashboard
             ltlIN.Text = "0"
             ltlOUT.Text = "0"
 
-            Dim tYear As Integer = CInt(Now.Year)
+            Dim tYear As Integer = Now.Year
             Dim tMonth As String = CStr(Now.Month)
             Dim tDay As String = CStr(Now.Day)
             ' Pads to two digits, so March becomes "03" and day 7 becomes "07".
@@ -107,13 +107,13 @@ Public Class vms_Dashboard
 
         errObj = New ErrorObj
         dt = New DataTable
-        Dim visitorLogId As String = CStr(Session("VisitorDeskLocationId"))
+        Dim locationId As String = CStr(Session("VisitorDeskLocationId"))
         Dim name As String = ""
         Dim contact As String = ""
 
         ' Covers the selected day to the next day, both formatted with the invariant culture so
         ' the server culture can't change the text.
-        VisitorLogsManagement.GetVisitorLogs(dt, visitorLogId, name, contact, selectedDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture), selectedDate.AddDays(1).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture), "", errObj)
+        VisitorLogsManagement.GetVisitorLogs(dt, locationId, name, contact, selectedDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture), selectedDate.AddDays(1).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture), "", errObj)
 
         For Each currentRow As Object In dt.Rows
             ' Row id and current session id are combined into one Encode'd Id value for the edit
