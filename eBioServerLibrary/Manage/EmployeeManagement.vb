@@ -18,7 +18,7 @@ Namespace Manage
                     "e.EmployeeRFIDNumber, CAST(e.VerificationType AS CHAR) AS VerificationType, IFNULL(v.Name, '') AS VerificationTypeName, e.ExpiryFrom, e.ExpiryTo, e.GroupId " &
                     "FROM employees e LEFT JOIN locations loc ON loc.Id = e.AttendanceLocationId LEFT JOIN verificationtypes v ON v.Id = e.VerificationType " &
                     "WHERE (@p0 = '0' OR e.AttendanceLocationId = @p0) AND (@p1 = '' OR FIND_IN_SET(loc.Code, @p1)) ORDER BY e.EmployeeCode" &
-                    If(Trim(SortOrder).ToLower() = "desc", " DESC", " ASC"), LocationId, If(UserLocation, ""))
+                    SortDirection(SortOrder), LocationId, If(UserLocation, ""))
             Catch ex As Exception
                 err.Message = ex.Message
                 If dt.Columns.Count = 0 Then

@@ -12,7 +12,7 @@ Namespace Manage
         Public Shared Sub GetLocationsByUserId(ByRef dt As DataTable, UserLocation As String, UserId As String, ByRef err As ErrorObj, SortOrder As String)
             Try
                 DatabaseConnection.Fill(dt, "SELECT CAST(Id AS CHAR) AS Id, Code, Description FROM locations WHERE @p0 = '' OR FIND_IN_SET(Code, @p0) ORDER BY Code" &
-                    If(Trim(SortOrder).ToLower() = "desc", " DESC", " ASC"), If(UserLocation, ""))
+                    SortDirection(SortOrder), If(UserLocation, ""))
             Catch ex As Exception
                 err.Message = ex.Message
                 For Each name As String In {"Id", "Code", "Description"}

@@ -16,7 +16,7 @@ Namespace Manage
                 DatabaseConnection.Fill(dt, "SELECT CAST(m.MemberId AS CHAR) AS MemberId, m.MemberCode, m.MemberName, m.Location, m.Role, m.MemberRFIDNumber, " &
                     "CAST(m.VerificationType AS CHAR) AS VerificationType, IFNULL(v.Name, '') AS VerificationTypeName, DATE_FORMAT(m.ExpiryFrom, '%Y-%m-%d') AS ExpiryFrom, " &
                     "DATE_FORMAT(m.ExpiryTo, '%Y-%m-%d') AS ExpiryTo, m.GroupId FROM members m LEFT JOIN verificationtypes v ON v.Id = m.VerificationType " &
-                    "WHERE @p0 = '' OR FIND_IN_SET(m.Location, @p0) ORDER BY m.MemberCode" & If(Trim(SortOrder).ToLower() = "desc", " DESC", " ASC"), If(UserLocation, ""))
+                    "WHERE @p0 = '' OR FIND_IN_SET(m.Location, @p0) ORDER BY m.MemberCode" & SortDirection(SortOrder), If(UserLocation, ""))
             Catch ex As Exception
                 err.Message = ex.Message
                 If dt.Columns.Count = 0 Then

@@ -23,7 +23,7 @@ Namespace Manage
             Catch ex As Exception
                 err.Message = ex.Message
             End Try
-            VisitorColumns(dt, CardColumns)
+            EnsureColumns(dt, CardColumns)
             dv = New DataView(dt)
         End Sub
 

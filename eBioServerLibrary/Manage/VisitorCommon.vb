@@ -16,12 +16,5 @@ Namespace Manage
             If Integer.TryParse(Convert.ToString(text).Trim(), n) AndAlso n >= 0 Then Return n
             Return -1
         End Function
-
-        ''' <summary>Adds the named columns that dt lacks, so callers can bind or add rows after an error.</summary>
-        Friend Sub VisitorColumns(dt As DataTable, names As String)
-            For Each name As String In names.Split(","c)
-                If Not dt.Columns.Contains(name) Then dt.Columns.Add(name)
-            Next
-        End Sub
     End Module
 End Namespace

@@ -67,7 +67,7 @@ Namespace Manage
             Catch ex As Exception
                 err.Message = ex.Message
             End Try
-            VisitorColumns(dt, "Id,UUID,Name,Location,LocationId,LoginName")
+            EnsureColumns(dt, "Id,UUID,Name,Location,LocationId,LoginName")
             dv = New DataView(dt)
         End Sub
 

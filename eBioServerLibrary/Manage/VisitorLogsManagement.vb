@@ -38,7 +38,7 @@ Namespace Manage
             Catch ex As Exception
                 err.Message = ex.Message
             End Try
-            VisitorColumns(dt, LogColumns)
+            EnsureColumns(dt, LogColumns)
         End Sub
 
         ''' <summary>
