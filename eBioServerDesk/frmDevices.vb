@@ -20,12 +20,17 @@ Public Class frmDevices
         LevelCodeList = ""
 
         DeviceManagement.GetDevices(dvLoadDevices, "0", "", "", objErrorObj)
+        If objErrorObj.Message <> "" Then
+            MessageBox.Show(objErrorObj.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
 
         Dg_Devices.AutoGenerateColumns = False
 
-        ' Single quotes are stripped so the text cannot break the RowFilter expression. An empty
+        ' Single quotes are stripped and wildcard and bracket characters are enclosed in brackets
+        ' so the text cannot break the RowFilter expression. An empty
         ' box gives '%%', which keeps every row.
-        dvLoadDevices.RowFilter = "DeviceName like '%" & txtDeviceName.Text.Replace("'", "") & "%' and Location like '%" & txtLocation.Text.Replace("'", "") & "%'"
+        dvLoadDevices.RowFilter = "DeviceName like '%" & EscapeLikeValue(txtDeviceName.Text.Replace("'", "")) & "%' and Location like '%" & EscapeLikeValue(txtLocation.Text.Replace("'", "")) & "%'"
         objTable = dvLoadDevices.ToTable
         ' The grid's Status column binds to this added column by name.
         objTable.Columns.Add("Status")
@@ -78,6 +83,10 @@ Public Class frmDevices
         Dg_Devices.DataSource = objTable
 
     End Sub
+
+    Private Function EscapeLikeValue(value As String) As String
+        Return System.Text.RegularExpressions.Regex.Replace(value, "[\[\]*%]", "[$0]")
+    End Function
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ''''''' filtering '''''''''''''''''
