@@ -27,11 +27,11 @@ Public Class frmEmployees
         ' Single quotes are stripped because they would end the string literal in the filter
         ' expression.
         dt.RowFilter = "EmployeeCode like '%" & _
-                      txtCode.Text.Replace("'", "") & _
+                      EscapeLikeValue(txtCode.Text.Replace("'", "")) & _
                       "%' and EmployeeName like '%" & _
-                      txtName.Text.Replace("'", "") & _
+                      EscapeLikeValue(txtName.Text.Replace("'", "")) & _
                       "%' and Location like '%" & _
-                      txtLocation.Text.Replace("'", "") & _
+                      EscapeLikeValue(txtLocation.Text.Replace("'", "")) & _
                       "%'"
 
         ' ToTable copies only the rows that pass the filter, so the grid is bound to a snapshot,
@@ -40,6 +40,10 @@ Public Class frmEmployees
 
 
     End Sub
+
+    Private Function EscapeLikeValue(ByVal value As String) As String
+        Return System.Text.RegularExpressions.Regex.Replace(value, "[\[\]*%]", "[$0]")
+    End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         PopulateDataGrid()
