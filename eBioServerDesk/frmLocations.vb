@@ -23,6 +23,7 @@ Public Class frmLocations
         objfrmLocation.Id = "0"
         objfrmLocation.txtCode.Enabled = True
         objfrmLocation.ShowDialog()
+        objfrmLocation.Dispose()
         ' Reloads after the dialog closes, whatever the outcome, so the grid shows server state.
         LoadGrid()
     End Sub
@@ -66,6 +67,7 @@ Public Class frmLocations
         End Try
 
         objfrmLocation.ShowDialog()
+        objfrmLocation.Dispose()
         LoadGrid()
         ' Reloading rebinds the grid, so the row with the same Id is found and selected again.
         Dim RowIdentifier As Integer = 0
