@@ -21,6 +21,11 @@ Public Class frmPunchLogs
         Dim Err As New eBioServerLibrary.Data.Common.ErrorObj
         Dim Tb As New DataTable
         eBioServerLibrary.Manage.DeviceManagement.GetDeviceLogs(Tb, "0", "", "", FromDate, ToDate, Err)
+        If Err.Message <> "" Then
+            Dg_PunnchLogs.DataSource = Nothing
+            MessageBox.Show(Err.Message)
+            Return
+        End If
 
         ' CopyToDataTable throws on an empty row set, so the match count is checked first. Quotes
         ' are stripped because they would end the Select string literal.
