@@ -75,12 +75,15 @@ Partial Class Attendance_Company
                     Dim ratio As Double = (Math.Min((CLng(150) / CType(objImage.Width, Double)), (CLng(60) / CType(objImage.Height, Double))))
                     Dim width As Integer = CInt(objImage.Width * ratio)
                     Dim height As Integer = CInt(objImage.Height * ratio)
-                    objImage = New Bitmap(objImage, New Size(width, height))
+                    Dim objResized As Image = New Bitmap(objImage, New Size(width, height))
+                    objImage.Dispose()
+                    objImage = objResized
                 End If
                 Using thumbStream As MemoryStream = New MemoryStream()
                     objImage.Save(thumbStream, ImageFormat.Bmp)
-                    pic = thumbStream.GetBuffer()
+                    pic = thumbStream.ToArray()
                 End Using
+                objImage.Dispose()
             
                 ' The new logo exists only in imgLogo.ImageUrl as a data URL. Btn_Save reads it
                 ' back from there, so it is stored only when Save is clicked.
