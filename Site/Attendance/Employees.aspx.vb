@@ -10,13 +10,6 @@ Imports eBioServerLibrary.Manage
 Partial Class Attendance_Employees
     Inherits System.Web.UI.Page
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Try
-            If Request.Form(hidSourceID.UniqueID) <> "" Then
-                Exit Sub
-            End If
-        Catch ex As Exception
-        End Try
-
         If Not Session("AuthToken") Is Nothing AndAlso Not Request.Cookies("AuthToken") Is Nothing Then
             If Not Session("AuthToken").ToString.Equals(Request.Cookies("AuthToken").Value) Then
                 Response.Redirect("~/LogOut.aspx")
@@ -26,6 +19,14 @@ Partial Class Attendance_Employees
         End If
 
         CheckPermission()
+
+        Try
+            If Request.Form(hidSourceID.UniqueID) <> "" Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+        End Try
+
         ' Put user code to initialize the page here
         If Not IsPostBack Then
             Dim objErr As New ErrorObj
@@ -39,6 +40,7 @@ Partial Class Attendance_Employees
             dt.Rows.Add(dr)
 
             If objErr.Message <> "" Then
+                ClientScript.RegisterStartupScript(Me.GetType(), "LocationError", "alert('" + System.Web.HttpUtility.JavaScriptStringEncode(objErr.Message) + "');", True)
             Else
                 drpBaseLocation.DataTextField = "Code"
                 drpBaseLocation.DataValueField = "Id"
@@ -53,7 +55,7 @@ Partial Class Attendance_Employees
 
             drpBaseLocation.SelectedValue = "0"
 
-            If Not Request.QueryString("Location") Is Nothing Then
+            If Not Request.QueryString("Location") Is Nothing AndAlso Not drpLocation.Items.FindByValue(Request.QueryString("Location")) Is Nothing Then
                 drpLocation.SelectedValue = Request.QueryString("Location")
             Else
                 drpLocation.SelectedValue = "0"
@@ -126,6 +128,10 @@ Partial Class Attendance_Employees
         AddOrUpdateEmployeeDetails(e)
     End Sub
     Public Sub AddOrUpdateEmployeeDetails(e As Obout.Grid.GridRecordEventArgs)
+        If Not CType(Session("LoginUser"), User).PermissionList.Contains("EditEmployeesAT") Then
+            e.Record("Error") = "You do not have permission to edit employees."
+            Return
+        End If
         Dim emp As New Employee
         Dim objErr As New ErrorObj
         Dim strMessage As String
@@ -177,6 +183,10 @@ Partial Class Attendance_Employees
     End Sub
 
     Public Sub DeleteRecord(sender As Object, e As Obout.Grid.GridRecordEventArgs)
+        If Not CType(Session("LoginUser"), User).PermissionList.Contains("DeleteEmployeesAT") Then
+            e.Record("Error") = "You do not have permission to delete employees."
+            Exit Sub
+        End If
         Dim objErr As New ErrorObj
         Dim empCode As String
         Dim employeeId As Integer
