@@ -44,7 +44,7 @@ Partial Class Attendance_Holidays
 
             drpBaseLocation.SelectedValue = "0"
 
-            If Not Request.QueryString("Location") Is Nothing Then
+            If Not Request.QueryString("Location") Is Nothing AndAlso drpLocation.Items.FindByValue(Request.QueryString("Location")) IsNot Nothing Then
                 drpLocation.SelectedValue = Request.QueryString("Location")
             Else
                 drpLocation.SelectedValue = "0"
@@ -65,7 +65,7 @@ Partial Class Attendance_Holidays
             drpYear.Items.Add(New ListItem(Cyear, Cyear))
             drpYear.Items.Add(New ListItem(Cyear + 1, Cyear + 1))
             drpYear.Items.Add(New ListItem(Cyear + 2, Cyear + 2))
-            If Not Request.QueryString("Year") Is Nothing Then
+            If Not Request.QueryString("Year") Is Nothing AndAlso ddlYears.Items.FindByValue(Request.QueryString("Year")) IsNot Nothing Then
                 Cyear = CInt(Request.QueryString("Year"))
             End If
             drpYear.SelectedValue = Cyear
@@ -127,6 +127,10 @@ Partial Class Attendance_Holidays
         Dim lObj_Holiday As New eBioServerLibrary.Data.Master.Holiday
         Dim Dim_ErrorObj As New eBioServerLibrary.Data.Common.ErrorObj
         Dim lStr_text As String
+        If Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("EditHolidays") Then
+            e.Record("Error") = "No Permission."
+            Exit Sub
+        End If
 
         lObj_Holiday.Id = Hdn_Id.Value()
         lObj_Holiday.Name = Trim(txt_Name.Text).Replace("'", "")
@@ -153,6 +157,10 @@ Partial Class Attendance_Holidays
     Public Sub DeleteRecord(ByVal sender As Object, ByVal e As Obout.Grid.GridRecordEventArgs)
         Dim Dim_ErrorObj As New eBioServerLibrary.Data.Common.ErrorObj
         Dim lInt_HolidayId As Integer
+        If Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("DeleteHolidays") Then
+            e.Record("Error") = "No Permission."
+            Exit Sub
+        End If
         lInt_HolidayId = Hdn_Id.Value
         Call eBioServerLibrary.Manage.HolidayManagement.DeleteHoliday(lInt_HolidayId, CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location, Dim_ErrorObj)
         If (Dim_ErrorObj.Message <> "") Then
