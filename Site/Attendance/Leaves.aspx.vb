@@ -7,15 +7,6 @@ Partial Class Attendance_Leaves
 
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Try
-            ' try to get the postback id
-            Dim sourceId As String = Request.Form(hidSourceID.UniqueID)
-            If sourceId <> "" Then
-                Exit Sub
-            End If
-        Catch ex As Exception
-        End Try
-
         'Session Verfication
         If Session("AuthToken") IsNot Nothing AndAlso Request.Cookies("AuthToken") IsNot Nothing Then
             If Not Session("AuthToken").ToString.Equals(Request.Cookies("AuthToken").Value) Then
@@ -26,6 +17,15 @@ Partial Class Attendance_Leaves
         End If
 
         CheckPermission()
+        Try
+            ' try to get the postback id
+            Dim sourceId As String = Request.Form(hidSourceID.UniqueID)
+            If sourceId <> "" Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+        End Try
+
         If Not IsPostBack Then
             Dim ErrorObj As New eBioServerLibrary.Data.Common.ErrorObj
 
@@ -211,6 +211,10 @@ Partial Class Attendance_Leaves
     End Sub
 
     Public Sub DeleteRecord(ByVal sender As Object, ByVal e As GridRecordEventArgs)
+        If (DirectCast(Session("LoginUser"), eBioServerLibrary.Data.Admin.User)).PermissionList.Contains("DeleteLeaveRocords") = False Then
+            e.Record.Item("Error") = "You do not have permission to delete leaves."
+            Exit Sub
+        End If
         Dim ErrorObj As New eBioServerLibrary.Data.Common.ErrorObj
         Dim LeaveId As Integer
         LeaveId = Hdn_Id.Value
