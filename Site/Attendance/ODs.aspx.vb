@@ -42,7 +42,7 @@ Partial Class Attendance_ODs
             newRowLocations("Code") = "-- All Locations --"
             tmpTable.Rows.Add(newRowLocations)
             If Not Err.Message = "" Then
-
+                lblError.Text = Err.Message
             Else
                 drpLocation.DataTextField = "Code"
                 drpLocation.DataValueField = "Id"
@@ -187,6 +187,10 @@ Partial Class Attendance_ODs
         If objOutDuty.Id = 0 Then
             strStatus = "Added"
         End If
+        If strStatus = "Updated" AndAlso Not (CType(Session("LoginUser"), Data.Admin.User).PermissionList.Contains("EditOutDutyRocords")) Then
+            e.Record("Error") = "You do not have permission to edit out duty records."
+            Exit Sub
+        End If
         eBioServerLibrary.Manage.OutDutyManagement.AddUpdateOutDuty(objOutDuty, CType(Session("LoginUser"), Data.Admin.User).Location, CType(Session("LoginUser"), Data.Admin.User).UserId, Err)
 
         If Not Err.Message = "" Then
@@ -200,6 +204,10 @@ Partial Class Attendance_ODs
 
 
     Sub DeleteRecord(ByVal sender As Object, ByVal e As Obout.Grid.GridRecordEventArgs)
+        If Not (CType(Session("LoginUser"), Data.Admin.User).PermissionList.Contains("DeleteOutDutyRocords")) Then
+            e.Record("Error") = "You do not have permission to delete out duty records."
+            Exit Sub
+        End If
         Dim Err As New eBioServerLibrary.Data.Common.ErrorObj
         Dim intId As Integer
         intId = Hdn_Id.Value
