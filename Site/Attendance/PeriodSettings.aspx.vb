@@ -62,10 +62,11 @@ Partial Class Attendance_PeriodSettings
         eBioServerLibrary.Manage.PeriodSettingsManagement.SavePeriodSettings(PeriodSettings, Err)
         ' An empty error message means the save succeeded.
         If Err.Message <> "" Then
+            Me.Lbl_Error.ForeColor = System.Drawing.Color.Red
             Me.Lbl_Error.Visible = True
             Me.Lbl_Error.Text = "Error:-" + Err.Message
         Else
-            ' The same label reports both outcomes, and only success turns it blue.
+            ' The same label reports both outcomes: success turns it blue, an error turns it red.
             Me.Lbl_Error.ForeColor = System.Drawing.Color.Blue
             Me.Lbl_Error.Visible = True
             Me.Lbl_Error.Text = "Period Settings Updated Successfully"
@@ -78,6 +79,12 @@ Partial Class Attendance_PeriodSettings
         Dim Err As New eBioServerLibrary.Data.Common.ErrorObj
 
         eBioServerLibrary.Manage.PeriodSettingsManagement.GetPeriodSettings(PeriodSettings, Err)
+        If Err.Message <> "" Then
+            Me.Lbl_Error.ForeColor = System.Drawing.Color.Red
+            Me.Lbl_Error.Visible = True
+            Me.Lbl_Error.Text = "Error:-" + Err.Message
+            Me.Btn_Save.Enabled = False
+        End If
         Me.txtPeriod1Name.Text = PeriodSettings.Period1Name
         Me.txtPeriod1BeginTime.Text = PeriodSettings.Period1BeginTime
         Me.txtPeriod1EndTime.Text = PeriodSettings.Period1EndTime
