@@ -68,7 +68,7 @@ Partial Class Attendance_ShiftSchedule
             ddlYears.Items.Add(New ListItem(aStrCurrentYear + 1, aStrCurrentYear + 1))
             ddlYears.Items.Add(New ListItem(aStrCurrentYear + 2, aStrCurrentYear + 2))
 
-            If Request.QueryString("Year") IsNot Nothing Then aStrCurrentYear = Request.QueryString("Year")
+            If Request.QueryString("Year") IsNot Nothing AndAlso ddlYears.Items.FindByValue(Request.QueryString("Year")) IsNot Nothing Then aStrCurrentYear = Request.QueryString("Year")
 
             ddlYears.SelectedValue = aStrCurrentYear
 
@@ -153,6 +153,10 @@ Partial Class Attendance_ShiftSchedule
     End Sub
 
     Public Sub InsertRecord(ByVal sender As Object, ByVal e As Obout.Grid.GridRecordEventArgs)
+        If Not CType(Session("LoginUser"), User).PermissionList.Contains("EditShiftSchedule") Then
+            e.Record("Error") = "No Permission."
+            Exit Sub
+        End If
         AddOrUpdateShiftDetails(e)
     End Sub
 
