@@ -144,6 +144,11 @@ Partial Class Attendance_Shifts
         AD_Man = "Updated"
         If shift.Id = 0 Then AD_Man = "Added"
 
+        If Not DirectCast(Session("LoginUser"), User).PermissionList.Contains("EditShiftTypes") Then
+            e.Record("Error") = "No Permission."
+            Exit Sub
+        End If
+
         If DirectCast(Session("LoginUser"), User).Location <> "" Then
             If shift.LocationId = "0" Then
                 e.Record("Error") = "No Permission."
@@ -164,6 +169,10 @@ Partial Class Attendance_Shifts
 
         Dim recid As Integer
         Dim ErrObj As New ErrorObj
+        If Not DirectCast(Session("LoginUser"), User).PermissionList.Contains("DeleteShiftTypes") Then
+            e.Record("Error") = "No Permission."
+            Exit Sub
+        End If
         recid = Hdn_Id.Value
         ShiftTypeManagement.DeleteShiftType(recid, DirectCast(Session("LoginUser"), User).Location, ErrObj)
         If ErrObj.Message <> "" Then
