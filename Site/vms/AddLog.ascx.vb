@@ -118,13 +118,17 @@ Partial Class vms_AddLog
 
         ' Invariant two-digit formatting yields values like "07" that match the padded list items.
         ddlFromMonths.SelectedValue = CDate(tb.Rows(0)("InDate")).ToString("MM", CultureInfo.InvariantCulture)
-        ddlFromYears.SelectedValue = CDate(tb.Rows(0)("InDate")).ToString("yyyy", CultureInfo.InvariantCulture)
+        Dim inYear As String = CDate(tb.Rows(0)("InDate")).ToString("yyyy", CultureInfo.InvariantCulture)
+        If ddlFromYears.Items.FindByValue(inYear) Is Nothing Then ddlFromYears.Items.Add(New ListItem(inYear, inYear))
+        ddlFromYears.SelectedValue = inYear
         ddlFromDays.SelectedValue = CDate(tb.Rows(0)("InDate")).ToString("dd", CultureInfo.InvariantCulture)
         ddlInHour.SelectedValue = CDate(tb.Rows(0)("InDate")).ToString("HH", CultureInfo.InvariantCulture)
         ddlInMinute.SelectedValue = CDate(tb.Rows(0)("InDate")).ToString("mm", CultureInfo.InvariantCulture)
 
         ddlToMonths.SelectedValue = CDate(tb.Rows(0)("OutDate")).ToString("MM", CultureInfo.InvariantCulture)
-        ddlToYears.SelectedValue = CDate(tb.Rows(0)("OutDate")).ToString("yyyy", CultureInfo.InvariantCulture)
+        Dim outYear As String = CDate(tb.Rows(0)("OutDate")).ToString("yyyy", CultureInfo.InvariantCulture)
+        If ddlToYears.Items.FindByValue(outYear) Is Nothing Then ddlToYears.Items.Add(New ListItem(outYear, outYear))
+        ddlToYears.SelectedValue = outYear
         ddlToDays.SelectedValue = CDate(tb.Rows(0)("OutDate")).ToString("dd", CultureInfo.InvariantCulture)
         ddlOutHour.SelectedValue = CDate(tb.Rows(0)("OutDate")).ToString("HH", CultureInfo.InvariantCulture)
         ddlOutMinute.SelectedValue = CDate(tb.Rows(0)("OutDate")).ToString("mm", CultureInfo.InvariantCulture)
@@ -187,7 +191,7 @@ Partial Class vms_AddLog
             ' Expects a data URL of the form "prefix,base64"; any decode or image failure falls to
             ' the catch and returns the input unchanged.
             bytes = Convert.FromBase64String(srcImage.Split(",")(1))
-            Dim srcStream As New MemoryStream(bytes)
+            Using srcStream As New MemoryStream(bytes)
             bmp = System.Drawing.Image.FromStream(srcStream)
 
             If bmp.Width > 150 Or bmp.Height > 200 Then
@@ -196,13 +200,17 @@ Partial Class vms_AddLog
                 Dim ratio As Double = Math.Min((150) / bmp.Width, (200) / bmp.Height)
                 Dim width As Integer = bmp.Width * ratio
                 Dim height As Integer = bmp.Height * ratio
-                bmp = New System.Drawing.Bitmap(bmp, New System.Drawing.Size(width, height))
+                Dim resized As System.Drawing.Image = New System.Drawing.Bitmap(bmp, New System.Drawing.Size(width, height))
+                bmp.Dispose()
+                bmp = resized
             End If
 
 
             Using ms As New System.IO.MemoryStream()
                 bmp.Save(ms, System.Drawing.Imaging.ImageFormat.Bmp)
-                bytes = ms.GetBuffer
+                bytes = ms.ToArray
+            End Using
+            bmp.Dispose()
             End Using
 
             Return "data:image/jpeg;base64," & Convert.ToBase64String(bytes)
