@@ -51,6 +51,7 @@ Public Class vms_Default
                 uuid = Request.Cookies("VMSUUID")("UUID")
             End If
         Catch ex As Exception
+            System.Diagnostics.Trace.TraceError(ex.ToString())
         End Try
 
         If uuid = "" Then
@@ -63,7 +64,7 @@ Public Class vms_Default
             blnError = True
         End If
 
-        If txtPassword.Text = "" Or txtLoginName.Text.Trim = " " Then
+        If txtPassword.Text = "" Or txtPassword.Text.Trim = "" Then
             blnError = True
         End If
 
