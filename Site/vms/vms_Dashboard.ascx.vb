@@ -45,7 +45,7 @@ Public Class vms_Dashboard
             If Now.Day < 10 Then
                 tDay = "0" + tDay
             End If
-            ' Only the years tYear-1 to tYear+1 are offered.
+            ' The years tYear-1 to tYear+1 are offered, plus any other year given in the query.
             ddlYears.Items.Add(New ListItem(CStr(tYear - 1), CStr(tYear - 1)))
             ddlYears.Items.Add(New ListItem(CStr(tYear), CStr(tYear)))
             ddlYears.Items.Add(New ListItem(CStr(tYear + 1), CStr(tYear + 1)))
@@ -61,6 +61,9 @@ Public Class vms_Dashboard
                 ddlMonths.SelectedValue = Request.QueryString("Month")
             End If
             If Request.QueryString("Year") IsNot Nothing Then
+                If ddlYears.Items.FindByValue(Request.QueryString("Year")) Is Nothing Then
+                    ddlYears.Items.Add(New ListItem(Request.QueryString("Year"), Request.QueryString("Year")))
+                End If
                 ddlYears.SelectedValue = Request.QueryString("Year")
             End If
         End If
