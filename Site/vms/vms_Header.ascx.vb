@@ -9,7 +9,7 @@ Public Class vms_Header
     ''' unchanged.
     ''' </summary>
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim currentPage As String = Request.QueryString("Page").ToString().ToLower()
+        Dim currentPage As String = If(Request.QueryString("Page"), String.Empty).ToLower()
         If currentPage = "dashboard" Then
             ltlHeader.Text = "Dashboard"
         ElseIf currentPage = "addeditlog" Then
