@@ -117,8 +117,11 @@ Public Class DatabaseSettings
         Else
             ' Clear the current selection first, since a DropDownList allows only one selected
             ' item. The stored provider must match an item's display text.
-            Drp_SqlDatabaseType.SelectedItem.Selected = False
-            Drp_SqlDatabaseType.Items.FindByText(DBProvider).Selected = True
+            Dim ProviderItem As ListItem = Drp_SqlDatabaseType.Items.FindByText(DBProvider)
+            If ProviderItem IsNot Nothing Then
+                Drp_SqlDatabaseType.SelectedItem.Selected = False
+                ProviderItem.Selected = True
+            End If
             Lbl_Error.Visible = False
             Lbl_Error.Text = ""
             Txt_DatabaseServer.Text = DatabaseSourceName
