@@ -88,6 +88,8 @@ Public Class Manage_EditUserPermissions
         Dim dvPermission As DataView = New DataView
         UserManagement.GetUserDetails(dvPermission, err, Me.Hdn_EditUserId.Value)
         If (Not err.Message = "") Then
+            Me.Label1.Text = err.Message
+            Me.btnSave.Enabled = False
 
         Else
             For Each row As DataRow In dvPermission.Table.Rows
