@@ -118,7 +118,7 @@ Public Class Admin_Users2
         Dim sLocation = CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location
         eBioServerLibrary.Manage.UserManagement.GetUsers(dt, sLocation, ores)
         If ores.Message <> "" Then
-
+            Lbl_InvalidError.Text = ores.Message
         Else
             grid_SystemUsers.DataSource = dt
             grid_SystemUsers.DataBind()
@@ -537,6 +537,11 @@ Public Class Admin_Users2
     Public Sub DeleteRecord(sender As Object, e As GridRecordEventArgs)
         Dim ores As New eBioServerLibrary.Data.Common.ErrorObj
         Dim id As Integer
+
+        If CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("DeleteUsers") = False Then
+            e.Record("Error") = "You don't have permission to delete users."
+            Exit Sub
+        End If
 
         id = Hdn_UserId.Value
 
