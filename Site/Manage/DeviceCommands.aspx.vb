@@ -62,7 +62,7 @@ Partial Class Manage_DeviceCommands
         DeviceManagement.GetDeviceCommands(ObjView, CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location, CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).UserId, ErrObj)
 
         If ErrObj.Message <> "" Then
-
+            ShowMessage(ErrObj.Message)
             Exit Sub
         End If
 
@@ -81,6 +81,11 @@ Partial Class Manage_DeviceCommands
                 DeviceCommandId = CInt(rec("DeviceCommandId"))
                 ErrorObj = New eBioServerLibrary.Data.Common.ErrorObj
                 DeviceManagement.DeleteDeviceCommandById(DeviceCommandId, ErrorObj)
+                If ErrorObj.Message <> "" Then
+                    ShowMessage(ErrorObj.Message)
+                    PopulateDatagrid()
+                    Exit Sub
+                End If
             Next
             ShowMessage("Device Command Deleted Successfully. ")
             PopulateDatagrid()
