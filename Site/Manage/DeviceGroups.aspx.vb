@@ -70,8 +70,8 @@ Partial Class Manage_DeviceGroups
             ' Implicit String-to-Int32 conversion throws on empty or non-numeric text, and the
             ' Catch then reports the range message.
             GroupId = Trim(txt_GroupId.Text).Replace("'", "")
-            ' Values 0 through 99 pass this check.
-            If GroupId < 0 Or GroupId > 99 Then
+            ' Values 1 through 99 pass this check.
+            If GroupId < 1 Or GroupId > 99 Then
                 e.Record("Error") = "Error: GroupId shall be in 1-99 range"
                 Exit Sub
             End If

@@ -424,7 +424,7 @@ CREATE TABLE IF NOT EXISTS payslipcomponents (
     PRIMARY KEY (PayslipId, PayComponentId)
 );
 
--- Device pages: access groups of a device (GroupId 0..99), each with a verification
+-- Device pages: access groups of a device (GroupId 1..99), each with a verification
 -- type, whether holidays apply, and up to three of the device's time periods (0 = none).
 CREATE TABLE IF NOT EXISTS devicegroups (
     Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
