@@ -34,6 +34,11 @@ Partial Class Manage_EmployeeQR
             Dim stream As New MemoryStream
             oBitmap.Save(stream, ImageFormat.Bmp)
             Dim bytes = stream.ToArray()
+            stream.Dispose()
+            oBitmap.Dispose()
+            QRCode.Dispose()
+            QRCodeData.Dispose()
+            QRCodeGen.Dispose()
 
             imgLogo.ImageUrl = "data:image/bmp;base64," + System.Convert.ToBase64String(bytes)
 
