@@ -116,6 +116,11 @@ Partial Class Manage_Locations
 
         _Id = Hdn_Id.Value
 
+        If Not CType((CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User)).PermissionList, List(Of String)).Contains("DeleteLocations") Then
+            e.Record("Error") = "No Permission."
+            Return
+        End If
+
         If (CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User)).Location <> "" Then
             e.Record("Error") = "No Permission."
             Return
