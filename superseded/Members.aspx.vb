@@ -97,6 +97,11 @@ Partial Class Manage_Members
         Dim employee As New eBioServerLibrary.Data.Master.Member
         Dim errorObj As New eBioServerLibrary.Data.Common.ErrorObj
 
+        If Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("EditMembersAC") Then
+            e.Record("Error") = "Permission denied"
+            Exit Sub
+        End If
+
         employee.MemberId = Hdn_MemberId.Value
 
 
@@ -144,6 +149,10 @@ Partial Class Manage_Members
             e.Record("Error") = "Location is mandatory"
             Exit Sub
         End If
+        If employee.MemberId <> 0 AndAlso Not IsMemberInUserLocation(CInt(employee.MemberId)) Then
+            e.Record("Error") = "Invalid Location"
+            Exit Sub
+        End If
 
         eBioServerLibrary.Manage.MemberManagement.AddUpdateMember(employee, errorObj, False)
         If errorObj.Message <> "" Then
@@ -156,8 +165,20 @@ Partial Class Manage_Members
     Public Sub DeleteRecord(ByVal sender As Object, ByVal e As Obout.Grid.GridRecordEventArgs)
         Dim memberCodeValue As String
         Dim errorObj As New eBioServerLibrary.Data.Common.ErrorObj
+        If Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("DeleteMembersAC") Then
+            e.Record("Error") = "Permission denied"
+            Exit Sub
+        End If
         Dim memberId As Integer = CInt(Hdn_MemberId.Value)
+        If Not IsMemberInUserLocation(memberId) Then
+            e.Record("Error") = "Invalid Location"
+            Exit Sub
+        End If
         memberCodeValue = eBioServerLibrary.Manage.MemberManagement.GetMemberCodeById(CStr(memberId), errorObj)
+        If errorObj.Message <> "" Then
+            e.Record("Error") = errorObj.Message
+            Exit Sub
+        End If
 
         Manage.MemberManagement.DeleteMember(memberCodeValue, errorObj)
         If errorObj.Message <> "" Then
@@ -166,4 +187,17 @@ Partial Class Manage_Members
         End If
         e.Record("Error") = "Member Deleted Successfully. "
     End Sub
+
+    Private Function IsMemberInUserLocation(ByVal memberId As Integer) As Boolean
+        Dim location As String = CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location
+        If location = "" Then Return True
+        Dim memList As New DataView
+        Dim errorObj As New Common.ErrorObj
+        eBioServerLibrary.Manage.MemberManagement.GetMemberDetailsWithFilterExperession(memList, location, errorObj, " asc")
+        If errorObj.Message <> "" OrElse memList.Table Is Nothing Then Return False
+        For Each row As System.Data.DataRow In memList.Table.Rows
+            If CInt(row("MemberID")) = memberId Then Return True
+        Next
+        Return False
+    End Function
 End Class
