@@ -110,14 +110,18 @@ Partial Class Visitor_VisitorLogs
         VisitorLogsManagement.GetVisitorLogs(ds, drpLocation.SelectedValue, CType(Session("LoginUser"), User).Location, CType(Session("LoginUser"), User).UserId, fromDT, toDT, "", ErrObj)
         Dg_List.DataSource = ds
         Dg_List.DataBind()
+        If ErrObj.Message <> "" Then
+            Dim errMsg As String = "<script language=JavaScript> alert('Unable to load visitor logs.'); </script>"
+            Page.RegisterStartupScript("regJSval", errMsg)
+        End If
     End Sub
     Private Function GetDates(ByRef FromDate As String, ByRef ToDate As String) As String
         Try
-            FromDate = CDate(txtYear.Text + "-" + ddlMonth.SelectedValue + "-" + ddlFromDate.SelectedValue).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InstalledUICulture)
+            FromDate = CDate(txtYear.Text + "-" + ddlMonth.SelectedValue + "-" + ddlFromDate.SelectedValue).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
             ' The end date is one day past the chosen to-day, for example to-day 10 gives day 11.
             ' A day the month lacks, such as 31 in a 30-day month, fails and returns "Invalid
             ' Dates".
-            ToDate = CDate(txtYear.Text + "-" + ddlMonth.SelectedValue + "-" + ddlToDate.SelectedValue).AddDays(1).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InstalledUICulture)
+            ToDate = CDate(txtYear.Text + "-" + ddlMonth.SelectedValue + "-" + ddlToDate.SelectedValue).AddDays(1).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
         Catch ex As Exception
             Return "Invalid Dates"
         End Try
