@@ -26,6 +26,7 @@ Partial Public Class Reports_AttendanceRegister
                 dtLocation.Rows.Add(drlocation)
                 ' The list is bound only when the location lookup reported no error message.
                 If objError.Message <> "" Then
+                    Lbl_InvalidError.Text = objError.Message
                 Else
                     drpLocation.DataTextField = "Code"
                     drpLocation.DataValueField = "Id"
@@ -104,6 +105,7 @@ Partial Public Class Reports_AttendanceRegister
         ' From and to are the same date, so each employee gets exactly one attendance day.
         Dim FrmDate As String = ddlYears.SelectedValue & "-" & ddlMonths.SelectedValue & "-" & ddlDays.SelectedValue
         Dim TDate As String = ddlYears.SelectedValue & "-" & ddlMonths.SelectedValue & "-" & ddlDays.SelectedValue
+        Session("Date" & hiddenThreadId.Text) = FrmDate
         ' The worker reads txt_Employeecode, drpLocation and Session itself, so their values come
         ' from the request that started it.
         Dim thread As Threading.Thread = New Threading.Thread(Sub() CalculateProcess(hiddenThreadId.Text, FrmDate, TDate))
@@ -124,6 +126,7 @@ Partial Public Class Reports_AttendanceRegister
             Dim objError As New eBioServerLibrary.Data.Common.ErrorObj
             Dim ds1 As New DataSet
             eBioServerLibrary.Manage.AttendanceManagement.GetAttendanceDataSet(objCompany, ds1, drpLocation.SelectedValue, CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location, (CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).UserId), EmployeeCode, FromDate, ToDate, objError, " asc")
+            If objError.Message <> "" Then Throw New Exception(objError.Message)
             Dim dtEmployees As Data.DataTable = ds1.Tables("dtEmployees")
             Dim dtAttendance As Data.DataTable = ds1.Tables("dtAttendance")
 
@@ -174,9 +177,10 @@ Partial Public Class Reports_AttendanceRegister
                 b = b + 1
             End While
         Catch ex As Exception
+            Session("Error" & ThreadName) = ex.Message
         End Try
-        ' These lines run even if the calculation threw, because the exception is swallowed. An
-        ' empty pointer therefore signals completion whether or not the table is complete.
+        ' These lines run even if the calculation threw; the error is recorded first, so an
+        ' empty pointer signals completion and the tick checks for a recorded error.
         Session("Company" & ThreadName) = objCompany
         Session("dt" & ThreadName) = ds
         Session("Pointer" & ThreadName) = ""
@@ -212,6 +216,9 @@ Partial Public Class Reports_AttendanceRegister
                 Exit Sub
             End If
             If Session("Pointer" & hiddenThreadId.Text).ToString() = "" Then
+                If Session("Error" & hiddenThreadId.Text) IsNot Nothing Then
+                    Throw New Exception(Session("Error" & hiddenThreadId.Text).ToString())
+                End If
                 tblReport.Visible = True
                 btnOk.Enabled = True
                 Label1.Text = "Report Generated Successfully."
@@ -240,9 +247,8 @@ Partial Public Class Reports_AttendanceRegister
                 Dim CompanyName As Microsoft.Reporting.WebForms.ReportParameter = New Microsoft.Reporting.WebForms.ReportParameter("CompanyName", objCompany.Name & " - " & drpLocation.SelectedItem.Text)
                 parameters.Add(CompanyName)
 
-                ' The heading date is read from the dropdowns again at tick time, not taken from
-                ' the worker's input.
-                Dim AttendanceDate As Microsoft.Reporting.WebForms.ReportParameter = New Microsoft.Reporting.WebForms.ReportParameter("AttendanceDate", CDate(ddlYears.SelectedValue & "-" & ddlMonths.SelectedValue & "-" & ddlDays.SelectedValue).ToString("dd-MMM-yyyy"))
+                ' The heading date is the date the run was started with, as given to the worker.
+                Dim AttendanceDate As Microsoft.Reporting.WebForms.ReportParameter = New Microsoft.Reporting.WebForms.ReportParameter("AttendanceDate", CDate(Session("Date" & hiddenThreadId.Text)).ToString("dd-MMM-yyyy"))
                 parameters.Add(AttendanceDate)
 
                 Dim AttendanceFooter As Microsoft.Reporting.WebForms.ReportParameter = New Microsoft.Reporting.WebForms.ReportParameter("Footer", "Report taken by " & CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Login & " on " & Now.ToString("dd-MMM-yyyy HH:mm"))
@@ -261,6 +267,7 @@ Partial Public Class Reports_AttendanceRegister
                 Session("Pointer" & hiddenThreadId.Text) = Nothing
                 Session("dt" & hiddenThreadId.Text) = Nothing
                 Session("Company" & hiddenThreadId.Text) = Nothing
+                Session("Date" & hiddenThreadId.Text) = Nothing
             Else
                 ' While the run is in progress, the last progress message is shown.
                 Label1.Text = Session("Pointer" & hiddenThreadId.Text)
@@ -268,6 +275,10 @@ Partial Public Class Reports_AttendanceRegister
             End If
 
         Catch ex As Exception
+            Timer1.Enabled = False
+            btnOk.Enabled = True
+            tblReport.Visible = False
+            Label1.Text = "Report could not be generated."
         End Try
     End Sub
 End Class
