@@ -143,6 +143,7 @@ Partial Class Reports_CompOffRecord
         ' Polls every 200 ms for the background result.
         Timer1.Interval = 200
         Timer1.Enabled = True
+        Session("Range" & hiddenThreadId.Text) = FromDate.ToString("dd-MMM-yyyy") & " - " & ToDate.ToString("dd-MMM-yyyy")
         Dim oThread As New Thread(Sub() CalculateProcess(hiddenThreadId.Text, ddlFromYears.SelectedValue & "-" & ddlFromMonths.SelectedValue & "-" & ddlFromDays.SelectedValue, ddlToYears.SelectedValue & "-" & ddlToMonths.SelectedValue & "-" & ddlToDays.SelectedValue))
         oThread.Start()
         Session(hiddenThreadId.Text) = oThread
@@ -158,6 +159,7 @@ Partial Class Reports_CompOffRecord
     Private Sub CalculateProcess(ByVal ThreadName As String, ByVal FromDate As String, ByVal ToDate As String)
         Dim dt As New DailyReportDS.RecordsDataTable
         Dim oCompany As New eBioServerLibrary.Data.Master.Company
+        Dim ErrMsg As String = Nothing
         Try
             ' Spaces and apostrophes are removed from both filter values before they are passed
             ' on.
@@ -166,6 +168,7 @@ Partial Class Reports_CompOffRecord
             Dim errObj As New ErrorObj
             Dim ds As New DataSet
             CompOffManagement.GetCompOffDataSet(oCompany, ds, drpLocation.SelectedValue, Status, EmpCode, FromDate, ToDate, errObj, " asc")
+            If errObj.Message <> "" Then Throw New Exception(errObj.Message)
             Dim dtcompoff As DataTable = ds.Tables("dtCompOffs")
             For i As Integer = 0 To dtcompoff.Rows.Count - 1
                 Dim oRow As DailyReportDS.RecordsRow = dt.NewRecordsRow()
@@ -182,8 +185,9 @@ Partial Class Reports_CompOffRecord
                 dt.Rows.Add(oRow)
             Next
         Catch ex As Exception
-
+            ErrMsg = ex.Message
         End Try
+        Session("Error" & ThreadName) = ErrMsg
         ' "Pointer" is written last; its empty value tells Timer1_Tick that the company and table
         ' are already stored.
         Session("Company" & ThreadName) = oCompany
@@ -222,6 +226,9 @@ Partial Class Reports_CompOffRecord
                 Exit Sub
             End If
             If Session("Pointer" & hiddenThreadId.Text).ToString = "" Then
+                If Not Session("Error" & hiddenThreadId.Text) Is Nothing Then
+                    Throw New Exception(Session("Error" & hiddenThreadId.Text).ToString)
+                End If
                 tblReport.Visible = True
                 btnOk.Enabled = True
                 Label1.Text = "Report Generated Successfully."
@@ -257,9 +264,9 @@ Partial Class Reports_CompOffRecord
                 paramList.Add(p2)
                 Dim p4 As New ReportParameter("CompanyName", oCompany.Name & " - " & drpLocation.SelectedItem.Text)
                 paramList.Add(p4)
-                ' The range is read again from the dropdowns at tick time, not from the values the
+                ' The range is the one stored when the run started, matching the values the
                 ' thread used.
-                Dim p5 As New ReportParameter("AttendanceDate", CDate(ddlFromYears.SelectedValue & "-" & ddlFromMonths.SelectedValue & "-" & ddlFromDays.SelectedValue).ToString("dd-MMM-yyyy") & " - " & CDate(ddlToYears.SelectedValue & "-" & ddlToMonths.SelectedValue & "-" & ddlToDays.SelectedValue).ToString("dd-MMM-yyyy"))
+                Dim p5 As New ReportParameter("AttendanceDate", CStr(Session("Range" & hiddenThreadId.Text)))
                 paramList.Add(p5)
                 Dim p3 As New ReportParameter("Footer", "Report taken by " & CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Login & " on " & Now.ToString("dd-MMM-yyyy HH:mm"))
                 paramList.Add(p3)
@@ -279,11 +286,22 @@ Partial Class Reports_CompOffRecord
                 Session("Pointer" & hiddenThreadId.Text) = Nothing
                 Session("dt" & hiddenThreadId.Text) = Nothing
                 Session("Company" & hiddenThreadId.Text) = Nothing
+                Session("Range" & hiddenThreadId.Text) = Nothing
             Else
                 ' Any non-empty Pointer value is shown as progress text.
                 Label1.Text = Session("Pointer" & hiddenThreadId.Text)
             End If
         Catch ex As Exception
+            Timer1.Enabled = False
+            tblReport.Visible = False
+            btnOk.Enabled = True
+            Label1.Text = "Report could not be generated."
+            Session(hiddenThreadId.Text) = Nothing
+            Session("Pointer" & hiddenThreadId.Text) = Nothing
+            Session("dt" & hiddenThreadId.Text) = Nothing
+            Session("Company" & hiddenThreadId.Text) = Nothing
+            Session("Range" & hiddenThreadId.Text) = Nothing
+            Session("Error" & hiddenThreadId.Text) = Nothing
         End Try
     End Sub
 
