@@ -7,6 +7,9 @@ Imports Microsoft.Reporting.WebForms
 Partial Class Reports_DailyAttendance
     Inherits System.Web.UI.Page
 
+    ' Guards the run's Session entries shared between the background thread and timer postbacks.
+    Private Shared ReadOnly ReportSessionLock As New Object
+
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The session token must match the cookie of the same name. Otherwise the user is sent to
         ' log out.
@@ -71,6 +74,7 @@ Partial Class Reports_DailyAttendance
 
     Protected Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOk.Click
         Label1.Text = ""
+        Lbl_InvalidError.Text = ""
         tblReport.Visible = False
 
 
@@ -107,15 +111,16 @@ Partial Class Reports_DailyAttendance
         ' only through Session entries keyed by this id, which Timer1_Tick polls.
         Dim t1 As Thread = New Thread(Sub() CalculateProcess(hiddenThreadId.Text, drpReportType.SelectedValue, FromDate, ToDate))
 
-        t1.Start()
-
         ' The thread object is kept in Session under the same id until the report is shown.
         Session(hiddenThreadId.Text) = t1
+        t1.Start()
+
         btnOk.Enabled = False
     End Sub
     Private Sub CalculateProcess(ThreadName As String, ReportType As String, FromDate As String, ToDate As String)
         Dim DailyDT As New DailyReportDS.DailyReportDataTable
         Dim Company As New eBioServerLibrary.Data.Master.Company
+        Dim CalculationFailed As Boolean = False
         Try
             ' Spaces and apostrophes are stripped from the employee code before it is passed on.
             Dim TargetEmployeeCode As String = txt_Employeecode.Text.Replace(" ", "").Replace("'", "")
@@ -123,6 +128,7 @@ Partial Class Reports_DailyAttendance
             Dim dsAttendance As New DataSet
 
             eBioServerLibrary.Manage.AttendanceManagement.GetAttendanceDataSet(Company, dsAttendance, drpLocation.SelectedValue, CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location, CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).UserId, TargetEmployeeCode, FromDate, ToDate, Error_Obj, " asc")
+            If Error_Obj.Message <> "" Then Throw New Exception(Error_Obj.Message)
             Dim dtEmployees As DataTable = dsAttendance.Tables.Item("dtEmployees")
             Dim dtAttendance As DataTable = dsAttendance.Tables.Item("dtAttendance")
             Dim Employee As New eBioServerLibrary.Data.Master.Employee
@@ -131,7 +137,9 @@ Partial Class Reports_DailyAttendance
 
                 ' A non-empty Pointer value means work is in progress, and the timer shows it as
                 ' is. The count starts at 0, so the first employee reads "0 of N".
-                Session("Pointer" & ThreadName) = "Calculating Attendance " & i & " of " & dtEmployees.Rows.Count & " Employees"
+                SyncLock ReportSessionLock
+                    Session("Pointer" & ThreadName) = "Calculating Attendance " & i & " of " & dtEmployees.Rows.Count & " Employees"
+                End SyncLock
                 Employee.EmployeeId = dtEmployees.Rows(i).Item("EmployeeId")
                 Employee.EmployeeCode = dtEmployees.Rows(i).Item("EmployeeCode")
                 Employee.EmployeeName = dtEmployees.Rows(i).Item("EmployeeName")
@@ -215,21 +223,25 @@ Partial Class Reports_DailyAttendance
 
             Next
         Catch ex As Exception
-
+            CalculationFailed = True
         End Try
 
         ' Company and the table are stored before Pointer is set to "". Timer1_Tick treats "" as
         ' finished, so this order keeps it from reading results that are not there yet. The catch
-        ' above swallows every error, so these lines always run and polling always ends.
-        Session("Company" & ThreadName) = Company
-        Session("dt" & ThreadName) = DailyDT
-        Session("Pointer" & ThreadName) = ""
+        ' above records any error without rethrowing, so these lines always run and polling always ends.
+        SyncLock ReportSessionLock
+            Session("Company" & ThreadName) = Company
+            Session("dt" & ThreadName) = DailyDT
+            Session("Failed" & ThreadName) = CalculationFailed
+            Session("Pointer" & ThreadName) = ""
+        End SyncLock
 
     End Sub
     Function convertMinutesToHHMM(minutes As String, Optional DisplayZero As Boolean = False) As String
         If ((minutes = "") And DisplayZero = True) Then
             Return "00:00"
         End If
+        If minutes = "" Then Return ""
         Dim Tspan As String = ""
 
         ' 1440 minutes is one day. The "hh" format alone would drop whole days, so the days are
@@ -248,11 +260,13 @@ Partial Class Reports_DailyAttendance
     End Function
     Protected Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Try
+            SyncLock ReportSessionLock
             ' Nothing means the worker has not written its first progress text yet, so the tick
             ' waits for the next one.
             If (Session("Pointer" & hiddenThreadId.Text) Is Nothing) Then Exit Sub
 
             If (Session("Pointer" & hiddenThreadId.Text).ToString = "") Then
+                If CBool(Session("Failed" & hiddenThreadId.Text)) Then Throw New Exception()
                 tblReport.Visible = True
                 btnOk.Enabled = True
                 Label1.Text = "Report Generated Successfully."
@@ -326,12 +340,17 @@ Partial Class Reports_DailyAttendance
                 Session("Pointer" & hiddenThreadId.Text) = Nothing
                 Session("dt" & hiddenThreadId.Text) = Nothing
                 Session("Company" & hiddenThreadId.Text) = Nothing
+                Session("Failed" & hiddenThreadId.Text) = Nothing
             Else
                 ' While work is in progress, the label shows the worker's latest progress text.
                 Label1.Text = Session("Pointer" & hiddenThreadId.Text)
             End If
+            End SyncLock
         Catch ex As Exception
-
+            Timer1.Enabled = False
+            tblReport.Visible = False
+            btnOk.Enabled = True
+            Label1.Text = "Report could not be generated."
         End Try
     End Sub
 End Class
