@@ -5,6 +5,9 @@ Imports eBioServerLibrary.Data
 Partial Public Class Reports_LeaveRecord
     Inherits System.Web.UI.Page
 
+    ' Guards the run's Session entries shared between the background thread and timer postbacks.
+    Private Shared ReadOnly ReportSessionLock As New Object
+
     ''' <summary>
     ''' On first load only, it checks that the session token matches the cookie, checks the Reports
     ''' permission, then fills the location list and default date range.
@@ -157,7 +160,9 @@ Partial Public Class Reports_LeaveRecord
         Dim thr As System.Threading.Thread = New System.Threading.Thread(Sub() Me.CalculateProcess(Me.hiddenThreadId.Text, "" & ddlFromYears.SelectedValue & "-" & ddlFromMonths.SelectedValue & "-" & ddlFromDays.SelectedValue, "" & ddlToYears.SelectedValue & "-" & ddlToMonths.SelectedValue & "-" & ddlToDays.SelectedValue))
         thr.Start()
         ' Keeps the thread in Session under the run id until the finished report clears it.
-        Session(hiddenThreadId.Text) = thr
+        SyncLock ReportSessionLock
+            Session(hiddenThreadId.Text) = thr
+        End SyncLock
         btnOk.Enabled = False
     End Sub
 
@@ -169,9 +174,10 @@ Partial Public Class Reports_LeaveRecord
 
         Dim dt As New DailyReportDS.RecordsDataTable
         Dim company As New Master.Company
+        Dim Failed As Boolean = False
 
-        ' Any exception is swallowed here. The rows copied so far, possibly none, are still
-        ' published and marked done below.
+        ' Any exception is recorded here. The rows copied so far, possibly none, are still
+        ' published and marked done below, together with the error flag.
         Try
             Dim dttmp As DataTable
             ' Spaces and single quotes are removed from the employee code and status before they
@@ -184,6 +190,7 @@ Partial Public Class Reports_LeaveRecord
             Dim i As Integer
 
             LeaveManagement.GetLeavesDataSet(company, ds, drpLocation.SelectedValue, Status, EmpCode, FromDate, ToDate, Err, " asc")
+            If Err.Message <> "" Then Throw New Exception(Err.Message)
             dttmp = ds.Tables("dtLeaves")
             For i = 0 To dttmp.Rows.Count - 1
                 Dim r As DataRow
@@ -208,13 +215,16 @@ Partial Public Class Reports_LeaveRecord
             Next
 
         Catch ex As Exception
-
+            Failed = True
         End Try
         ' Pointer is written last because Timer1_Tick treats an empty Pointer as the signal that
         ' Company and dt are ready to read.
-        Session("Company" & ThreadName) = company
-        Session("dt" & ThreadName) = dt
-        Session("Pointer" & ThreadName) = ""
+        SyncLock ReportSessionLock
+            If Failed Then Session("Error" & ThreadName) = "1"
+            Session("Company" & ThreadName) = company
+            Session("dt" & ThreadName) = dt
+            Session("Pointer" & ThreadName) = ""
+        End SyncLock
     End Sub
 
     ''' <summary>
@@ -222,11 +232,13 @@ Partial Public Class Reports_LeaveRecord
     ''' Pointer means the data is ready, and any other value is shown as status text.
     ''' </summary>
     Protected Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        SyncLock ReportSessionLock
         Try
             If Session("Pointer" & hiddenThreadId.Text) Is Nothing Then
                 Return
             End If
             If Session("Pointer" & hiddenThreadId.Text).ToString = "" Then
+                If Session("Error" & hiddenThreadId.Text) IsNot Nothing Then Throw New Exception()
                 tblReport.Visible = True
                 btnOk.Enabled = True
                 Label1.Text = "Report Generated Successfully."
@@ -289,7 +301,12 @@ Partial Public Class Reports_LeaveRecord
                 Label1.Text = Session("Pointer" & hiddenThreadId.Text)
             End If
         Catch ex As Exception
+            Timer1.Enabled = False
+            btnOk.Enabled = True
+            tblReport.Visible = False
+            Label1.Text = "Report could not be generated."
         End Try
+        End SyncLock
     End Sub
 
 End Class
