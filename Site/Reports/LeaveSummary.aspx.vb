@@ -34,7 +34,8 @@ Partial Public Class Reports_LeaveSummary
                 drw("Code") = "-- Select Location --"
                 dt.Rows.Add(drw)
                 If Result.Message <> "" Then
-
+                    Lbl_InvalidError.Text = Result.Message
+                    btnOk.Enabled = False
                 Else
                     drpLocation.DataTextField = "Code"
                     drpLocation.DataValueField = "Id"
@@ -62,6 +63,7 @@ Partial Public Class Reports_LeaveSummary
 
     Protected Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOk.Click
         Label1.Text = ""
+        Lbl_InvalidError.Text = ""
         If drpLocation.SelectedValue = "0" Then
             Lbl_InvalidError.Text = "Please Select Location"
             Exit Sub
@@ -94,6 +96,9 @@ Partial Public Class Reports_LeaveSummary
             Dim ErrObj As New Data.Common.ErrorObj()
             Dim ds As New DataSet
             Manage.LeaveManagement.GetLeaveSummaryDataSet(Cls_Company, ds, drpLocation.SelectedValue, EmployeeCodes, LeaveYear, ErrObj, " asc")
+            If ErrObj.Message <> "" Then
+                Throw New Exception(ErrObj.Message)
+            End If
 
             Dim dtEmp As DataTable = ds.Tables("dtEmployees")
             Dim dtLeaveSummary As DataTable = ds.Tables("dtLeaveSummary")
@@ -130,7 +135,7 @@ Partial Public Class Reports_LeaveSummary
 
 
         Catch ex As Exception
-
+            Session("Error" & ThreadName) = True
         End Try
         ' These run even after a failure inside the Try, so the timer always sees an end state.
         Session("Company" & ThreadName) = Cls_Company
@@ -142,8 +147,8 @@ Partial Public Class Reports_LeaveSummary
     End Sub
 
     Public Function convertMinutesToHHMM(minutes As String, Optional DisplayZero As Boolean = False) As String
-        If minutes = "" And DisplayZero = True Then
-            Return "00:00"
+        If minutes = "" Then
+            Return If(DisplayZero, "00:00", "")
         End If
         Dim strReturn As String = ""
         ' A value of 1440 minutes or more adds a day field, so 1500 gives "01:01:00" and 90 gives
@@ -167,9 +172,9 @@ Partial Public Class Reports_LeaveSummary
             ' Nothing means no run has started or the last result was already shown.
             If Session("Pointer" & hiddenThreadId.Text) Is Nothing Then Exit Sub
             If Session("Pointer" & hiddenThreadId.Text).ToString = "" Then
-                tblReport.Visible = True
+                tblReport.Visible = Session("Error" & hiddenThreadId.Text) Is Nothing
                 btnOk.Enabled = True
-                Label1.Text = "Report Generated Successfully."
+                Label1.Text = If(Session("Error" & hiddenThreadId.Text) Is Nothing, "Report Generated Successfully.", "Report could not be generated.")
 
                 Dim Cls_Company As Data.Master.Company = CType(Session("Company" & hiddenThreadId.Text), Data.Master.Company)
                 Dim dt As DailyReportDS.LeaveSummaryDataTable = CType(Session("dt" & hiddenThreadId.Text), DailyReportDS.LeaveSummaryDataTable)
@@ -218,6 +223,7 @@ Partial Public Class Reports_LeaveSummary
                 Session("Pointer" & hiddenThreadId.Text) = Nothing
                 Session("dt" & hiddenThreadId.Text) = Nothing
                 Session("Company" & hiddenThreadId.Text) = Nothing
+                Session("Error" & hiddenThreadId.Text) = Nothing
             Else
                 Label1.Text = Session("Pointer" & hiddenThreadId.Text)
             End If
