@@ -45,12 +45,14 @@ Partial Public Class Reports_MonthlyAttendance
             Dim objcmp As New Data.Master.Company
             Manage.CompanyManagement.GetCompanyDetails(objcmp, err)
 
-            ' The default from-date is the company's AttendanceDay in the current month, or in the
+            ' The default from-date is the company's AttendanceDay (or the month's last day, if the
+            ' month is shorter) in the current month, or in the
             ' previous month if that day has not come yet. For example, on the 10th with
             ' AttendanceDay 21, it is the 21st of last month.
-            Dim OCurrentDate As Date = CDate(currYear & "-" & currMonth & "-" & objcmp.AttendanceDay)
+            Dim OCurrentDate As Date = New Date(currYear, CInt(currMonth), Math.Min(CInt(objcmp.AttendanceDay), Date.DaysInMonth(currYear, CInt(currMonth))))
             If OCurrentDate > Now Then
-                OCurrentDate = OCurrentDate.AddMonths(-1)
+                OCurrentDate = New Date(currYear, CInt(currMonth), 1).AddMonths(-1)
+                OCurrentDate = OCurrentDate.AddDays(Math.Min(CInt(objcmp.AttendanceDay), Date.DaysInMonth(OCurrentDate.Year, OCurrentDate.Month)) - 1)
             End If
             Dim prevYear As Integer = OCurrentDate.Year
             Dim prevMonth As String = OCurrentDate.Month
@@ -129,7 +131,7 @@ Partial Public Class Reports_MonthlyAttendance
         End If
         tblReport.Visible = False
         ' This random number keys every session entry for one run: the thread itself, and
-        ' "Pointer", "dt", "dtDays" and "Company" each followed by the number. Timer1_Tick reads
+        ' "Pointer", "dt", "dtDays", "Company" and "Error" each followed by the number. Timer1_Tick reads
         ' them back through this label.
         hiddenThreadId.Text = New Random().Next(1000000)
         ' The progress is polled every 200 ms until the tick sees the empty Pointer.
@@ -159,6 +161,7 @@ Partial Public Class Reports_MonthlyAttendance
             Dim ds As New DataSet
 
             Manage.AttendanceManagement.GetAttendanceDataSet(ObjCmp, ds, drpLocation.SelectedValue, CType(Session("LoginUser"), Data.Admin.User).Location, CType(Session("LoginUser"), Data.Admin.User).UserId, EmpCode, FromDate, ToDate, err, " asc")
+            If err.Message <> "" Then Throw New Exception(err.Message)
 
             Dim dtEmployees As DataTable = ds.Tables("dtEmployees")
             Dim dtAttendance As DataTable = ds.Tables("dtAttendance")
@@ -314,6 +317,7 @@ Partial Public Class Reports_MonthlyAttendance
             End While
             dtDays.Rows.Add(Days)
         Catch Ex As Exception
+            Session("Error" & ThreadName) = True
 
         End Try
         Session("Company" & ThreadName) = ObjCmp
@@ -359,9 +363,9 @@ Partial Public Class Reports_MonthlyAttendance
             End If
             ' An empty Pointer means the background work has finished and the report can be bound.
             If Session("Pointer" & hiddenThreadId.Text).ToString = "" Then
-                tblReport.Visible = True
+                tblReport.Visible = Session("Error" & hiddenThreadId.Text) Is Nothing
                 btnOk.Enabled = True
-                Label1.Text = "Report Generated Successfully."
+                Label1.Text = If(Session("Error" & hiddenThreadId.Text) Is Nothing, "Report Generated Successfully.", "Report could not be generated.")
                 Dim ObjCmp As Data.Master.Company = CType(Session("Company" & hiddenThreadId.Text), Data.Master.Company)
                 Dim companyLogo As String = ""
                 Dim dt As DailyReportDS.MonthlyReportDataTable = CType(Session("dt" & hiddenThreadId.Text), DailyReportDS.MonthlyReportDataTable)
@@ -424,6 +428,7 @@ Partial Public Class Reports_MonthlyAttendance
                 Session("dt" & hiddenThreadId.Text) = Nothing
                 Session("dtDays" & hiddenThreadId.Text) = Nothing
                 Session("Company" & hiddenThreadId.Text) = Nothing
+                Session("Error" & hiddenThreadId.Text) = Nothing
             Else
                 ' While the work is still running, the label shows the thread's latest progress
                 ' text.
