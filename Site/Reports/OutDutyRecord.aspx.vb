@@ -3,6 +3,7 @@ Imports System.Drawing
 Imports System.Web.Services
 Imports System.Web.Script.Services
 Imports System.Web.UI.WebControls
+Imports System.Web.SessionState
 Imports eBioServerLibrary.Manage.CompanyManagement
 Imports eBioServerLibrary.Manage.LocationManagement
 Imports eBioServerLibrary.Manage.OutDutyManagement
@@ -16,6 +17,12 @@ Imports Microsoft.Reporting.WebForms
 
 Partial Class Reports_OutDutyRecord
     Inherits System.Web.UI.Page
+
+    Private Shared ReadOnly _sessionLock As New Object
+    Private _sessionState As HttpSessionState
+    Private _empCode As String
+    Private _status As String
+    Private _locationId As String
 
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -137,9 +144,14 @@ Partial Class Reports_OutDutyRecord
             Timer1.Enabled = True
             Dim FromDate As String = ddlFromYears.SelectedValue & "-" & ddlFromMonths.SelectedValue & "-" & ddlFromDays.SelectedValue
             Dim ToDate As String = ddlToYears.SelectedValue & "-" & ddlToMonths.SelectedValue & "-" & ddlToDays.SelectedValue
-            Dim newThread As Thread = New Thread(Sub() CalculateProcess(hiddenThreadId.Text, FromDate, ToDate))
-            newThread.Start()
+            _sessionState = Session
+            _empCode = txt_Employeecode.Text
+            _status = drp_Status.Text
+            _locationId = drpLocation.SelectedValue
+            Dim threadId As String = hiddenThreadId.Text
+            Dim newThread As Thread = New Thread(Sub() CalculateProcess(threadId, FromDate, ToDate))
             Session(hiddenThreadId.Text) = newThread
+            newThread.Start()
             btnOk.Enabled = False
         End If
     End Sub
@@ -147,15 +159,17 @@ Partial Class Reports_OutDutyRecord
     Private Sub CalculateProcess(ByVal ThreadName As String, ByVal FromDate As String, ByVal ToDate As String)
         Dim dt As New DailyReportDS.RecordsDataTable
         Dim cmpny As New Company
+        Dim errorText As String = Nothing
         Try
             ' Spaces and apostrophes are stripped from the employee code and status before they
             ' are passed on.
-            Dim empCode As String = txt_Employeecode.Text.Replace(" ", "").Replace("'", "")
-            Dim status As String = drp_Status.Text.Replace(" ", "").Replace("'", "")
+            Dim empCode As String = _empCode.Replace(" ", "").Replace("'", "")
+            Dim status As String = _status.Replace(" ", "").Replace("'", "")
             Dim _Err As New ErrorObj
 
             Dim ds As New DataSet
-            GetOutDutyDataSet(cmpny, ds, drpLocation.SelectedValue, status, empCode, FromDate, ToDate, _Err, " asc")
+            GetOutDutyDataSet(cmpny, ds, _locationId, status, empCode, FromDate, ToDate, _Err, " asc")
+            If _Err.Message <> "" Then errorText = _Err.Message
             Dim dtOutDuties As DataTable = ds.Tables("dtOutDuties")
             For i As Integer = 0 To dtOutDuties.Rows.Count - 1
                 Dim newTR As DataRow = dt.NewRecordsRow()
@@ -171,17 +185,20 @@ Partial Class Reports_OutDutyRecord
             Next
 
         Catch ex As Exception
-
+            errorText = ex.Message
         End Try
 
-        ' These entries are written even when the loop throws, so the report shows whatever rows
-        ' were added before the failure.
-        Session("Company" & ThreadName) = cmpny
-        Session("dt" & ThreadName) = dt
+        ' These entries are written even when the loop throws; the error entry makes Timer1_Tick
+        ' report the failure instead of the rows added before it.
+        SyncLock _sessionLock
+            _sessionState("Company" & ThreadName) = cmpny
+            _sessionState("dt" & ThreadName) = dt
+            _sessionState("Error" & ThreadName) = errorText
 
-        ' The empty "Pointer" entry marks completion. It is written after the company and table
-        ' entries so Timer1_Tick finds both in place.
-        Session("Pointer" & ThreadName) = ""
+            ' The empty "Pointer" entry marks completion. It is written after the company and table
+            ' entries so Timer1_Tick finds both in place.
+            _sessionState("Pointer" & ThreadName) = ""
+        End SyncLock
 
     End Sub
 
@@ -209,12 +226,16 @@ Partial Class Reports_OutDutyRecord
 
     Protected Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Try
+            SyncLock _sessionLock
             ' No entry means the background run has not finished yet.
             If Session("Pointer" & hiddenThreadId.Text) Is Nothing Then 'Nothing Process is happened
                 Return
             End If
             ' An empty entry means done; any other text is shown as progress.
             If Session("Pointer" & hiddenThreadId.Text).ToString = "" Then
+                If Session("Error" & hiddenThreadId.Text) IsNot Nothing Then
+                    Throw New Exception(CStr(Session("Error" & hiddenThreadId.Text)))
+                End If
                 tblReport.Visible = True
                 btnOk.Enabled = True
                 Label1.Text = "Report Generated Successfully."
@@ -274,8 +295,12 @@ Partial Class Reports_OutDutyRecord
             Else
                 Label1.Text = Session("Pointer" & hiddenThreadId.Text)
             End If
+            End SyncLock
         Catch ex As Exception
-
+            Timer1.Enabled = False
+            btnOk.Enabled = True
+            tblReport.Visible = False
+            Label1.Text = "Report could not be generated."
         End Try
     End Sub
 
