@@ -8,6 +8,11 @@ Imports System.Web.UI.WebControls
 Partial Class Reports_Payslips
     Inherits System.Web.UI.Page
 
+    Private Shared ReadOnly runLock As New Object()
+    Private runSession As System.Web.SessionState.HttpSessionState
+    Private runEmployeeText As String
+    Private runLocationId As String
+
 #Region "Initializaion"
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not IsPostBack Then
@@ -109,9 +114,16 @@ Partial Class Reports_Payslips
         Timer1.Enabled = True
         ' The worker thread gets only the run id and pay cycle id as arguments, and it reports
         ' back through the Session keys "Pointer" + id and "dt" + id, which Timer1_Tick polls.
-        Dim t As Thread = New Thread(Sub() CalculateProcess(hiddenThreadId.Text, ddlPayCycle.SelectedValue))
+        runSession = Session
+        runEmployeeText = txt_EmployeeCode.Text
+        runLocationId = drpLocation.SelectedValue
+        Dim runId As String = hiddenThreadId.Text
+        Dim payCycleId As String = ddlPayCycle.SelectedValue
+        Dim t As Thread = New Thread(Sub() CalculateProcess(runId, payCycleId))
+        SyncLock runLock
+            Session(hiddenThreadId.Text) = t
+        End SyncLock
         t.Start()
-        Session(hiddenThreadId.Text) = t
         ' This is re-enabled only when a tick sees the run finish.
         btnOk.Enabled = False
 
@@ -122,6 +134,7 @@ Partial Class Reports_Payslips
         Dim ErrObj As New ErrorObj()
 
         Dim dt As New DailyReportDS.PayslipReportDataTable
+        Dim failed As Boolean = False
 
         Try
 
@@ -129,7 +142,7 @@ Partial Class Reports_Payslips
             Dim dtemployees As New DataTable
             ' The type-ahead supplies "Code:Name", and only the part before the colon is kept. An
             ' empty box gives a one-element array, so EmpCode is empty.
-            Dim Emp() As String = txt_EmployeeCode.Text.Replace(" ", "").Replace("'", "").Split(":")
+            Dim Emp() As String = runEmployeeText.Replace(" ", "").Replace("'", "").Split(":")
             Dim EmpCode As String = Emp(0)
 
             '-------------- getting all the active employee --------------
@@ -139,11 +152,13 @@ Partial Class Reports_Payslips
 
             Dim locationCodes As String = ""
             PayComponentManagement.GetPayComponents(PayComponentTable, ErrObj, " asc")
-            PayCycleManagement.GetPayslips(dtemployees, drpLocation.SelectedValue, "", "", PayCycleId, ErrObj, EmpCode, " asc")
+            PayCycleManagement.GetPayslips(dtemployees, runLocationId, "", "", PayCycleId, ErrObj, EmpCode, " asc")
             For index = 0 To dtemployees.Rows.Count - 1
 
                 ' The index is zero-based, so the first message reads "0 of N".
-                Session("Pointer" + ThreadName) = "Generating Report " + index.ToString + " of " + dtemployees.Rows.Count.ToString + " Employees"
+                SyncLock runLock
+                    runSession("Pointer" + ThreadName) = "Generating Report " + index.ToString + " of " + dtemployees.Rows.Count.ToString + " Employees"
+                End SyncLock
                 Dim drow As DailyReportDS.PayslipReportRow
                 drow = dt.NewRow
 
@@ -212,15 +227,19 @@ Partial Class Reports_Payslips
 
             Next
         Catch ex As Exception
-
+            failed = True
         End Try
         ' The table is stored before Pointer is cleared, so a tick that sees the empty string
-        ' always finds the finished table.
-        Session("dt" + ThreadName) = dt
+        ' finds the finished table, or no table when the run failed.
+        SyncLock runLock
+            If Not failed Then
+                runSession("dt" + ThreadName) = dt
+            End If
 
 
-        ' An empty Pointer string is the completion signal that Timer1_Tick looks for.
-        Session("Pointer" + ThreadName) = ""
+            ' An empty Pointer string is the completion signal that Timer1_Tick looks for.
+            runSession("Pointer" + ThreadName) = ""
+        End SyncLock
     End Sub
 
     ''' <summary>
@@ -255,11 +274,20 @@ Partial Class Reports_Payslips
         Try
             ' Nothing means the worker has not written any progress yet, so this tick does
             ' nothing.
-            If Session("Pointer" + hiddenThreadId.Text) Is Nothing Then
+            Dim pointer As Object
+            Dim dt As DailyReportDS.PayslipReportDataTable
+            SyncLock runLock
+                pointer = Session("Pointer" + hiddenThreadId.Text)
+                dt = Session("dt" + hiddenThreadId.Text)
+            End SyncLock
+            If pointer Is Nothing Then
                 Return
             End If
 
-            If Session("Pointer" + hiddenThreadId.Text).ToString() = "" Then
+            If pointer.ToString() = "" Then
+                If dt Is Nothing Then
+                    Throw New InvalidOperationException("Report data is missing.")
+                End If
                 tblReport.Visible = True
                 btnOk.Enabled = True
                 Label1.Text = "Report Generated Successfully."
@@ -269,7 +297,6 @@ Partial Class Reports_Payslips
                 PayCycleManagement.GetPayCycleDetailsById(dtPayCycle, ddlPayCycle.SelectedValue, pErr)
                 Dim dtCompany As New eBioServerLibrary.Data.Master.Company
                 CompanyManagement.GetCompanyDetails(dtCompany, pErr)
-                Dim dt As DailyReportDS.PayslipReportDataTable = Session("dt" + hiddenThreadId.Text)
 
 
                 Dim rd As New Microsoft.Reporting.WebForms.ReportDataSource()
@@ -315,10 +342,13 @@ Partial Class Reports_Payslips
                 Session("Pointer" + hiddenThreadId.Text) = Nothing
                 Session("dt" + hiddenThreadId.Text) = Nothing
             Else
-                Label1.Text = Session("Pointer" + hiddenThreadId.Text)
+                Label1.Text = pointer.ToString()
             End If
         Catch ex As Exception
-
+            tblReport.Visible = False
+            btnOk.Enabled = True
+            Timer1.Enabled = False
+            Label1.Text = "Report could not be generated."
         End Try
     End Sub
 
