@@ -66,7 +66,7 @@ Public Class Visitor_VisitorDesks
                 drpLocation.DataBind()
             End If
             drpBaseLocation.SelectedValue = "0"
-            If Request.QueryString("Location") IsNot Nothing Then
+            If Request.QueryString("Location") IsNot Nothing AndAlso drpLocation.Items.FindByValue(Request.QueryString("Location")) IsNot Nothing Then
                 drpLocation.SelectedValue = Request.QueryString("Location")
             Else
                 drpLocation.SelectedValue = "0"
