@@ -80,6 +80,10 @@ Partial Class Payroll_PayComponents
     Public Sub AddOrUpdateLocationDetails(ByVal e As Obout.Grid.GridRecordEventArgs)
         Dim lPayComponent As New PayComponent
         Dim lErrObj As New ErrorObj
+        If Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("EditPayComponents") Then
+            e.Record("Error") = "No Permission."
+            Exit Sub
+        End If
         lPayComponent.Id = Hdn_Id.Value
         lPayComponent.Name = Trim(txt_Name.Text).Replace("'", "")
         lPayComponent.Type = drp_Type.SelectedValue
@@ -104,7 +108,7 @@ Partial Class Payroll_PayComponents
         Dim lErrObj As New ErrorObj
         Dim liPayComponentId As Integer = CInt(Hdn_Id.Value)
 
-        If CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location <> "" Then
+        If CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location <> "" OrElse Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("DeletePayComponents") Then
             e.Record("Error") = "No Permission."
             Exit Sub
         End If
