@@ -6,13 +6,6 @@ Partial Class Payroll_PayCycles
     Inherits System.Web.UI.Page
 
     Protected Sub Page_Load(sender As Object, e As System.EventArgs) Handles Me.Load
-        Try
-            If (Not Request.Form(hidSourceID.UniqueID) = "") Then
-                Return
-            End If
-        Catch ex As Exception
-        End Try
-
         If Session("AuthToken") IsNot Nothing _
           AndAlso Request.Cookies("AuthToken") IsNot Nothing Then
             If Not Session("AuthToken").ToString().Equals(Request.Cookies("AuthToken").Value) Then
@@ -22,6 +15,13 @@ Partial Class Payroll_PayCycles
             Response.Redirect("~/LogOut.aspx")
         End If
         CheckPermission()
+
+        Try
+            If (Not Request.Form(hidSourceID.UniqueID) = "") Then
+                Return
+            End If
+        Catch ex As Exception
+        End Try
         If Not IsPostBack Then
             Dim Month, Day As String
             Dim CurrentYear As Integer
@@ -156,6 +156,12 @@ Partial Class Payroll_PayCycles
                 ByVal e As GridRecordEventArgs)
         Dim Err As New eBioServerLibrary.Data.Common.ErrorObj
         Dim Id As Integer
+        Dim User As eBioServerLibrary.Data.Admin.User
+        User = Session("LoginUser")
+        If (User Is Nothing OrElse User.PermissionList.Contains("DeletePayCycles") = False) Then
+            e.Record("Error") = "No Permission."
+            Exit Sub
+        End If
         Id = Hdn_Id.Value
         eBioServerLibrary.Manage.PayCycleManagement.DeletePayCycle(Id, Err)
         If Err.Message <> "" Then
