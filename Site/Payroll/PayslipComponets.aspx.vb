@@ -55,7 +55,7 @@ Partial Class Payroll_PayslipComponets
                 End If
                 row("FinalValue") = "0"
 
-                Dim lstRemainingData = IIf(IsDBNull(lDtSCComponents.Rows(0)(row("Id").ToString)), "0", lDtSCComponents.Rows(0)(row("Id").ToString)).ToString.Split("|")
+                Dim lstRemainingData = If(lDtSCComponents.Rows.Count = 0 OrElse IsDBNull(lDtSCComponents.Rows(0)(row("Id").ToString)), "0", lDtSCComponents.Rows(0)(row("Id").ToString)).ToString.Split("|")
                 Try
 
                     row("FinalValue") = lstRemainingData(0)
@@ -118,6 +118,11 @@ Partial Class Payroll_PayslipComponets
     End Sub
 
     Public Sub InsertRecord(ByVal sender As Object, ByVal e As Obout.Grid.GridRecordEventArgs)
+
+        If Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("EditPayslips") Then
+            e.Record("Error") = "No Permission."
+            Exit Sub
+        End If
 
         Dim lstrId As String
         lstrId = Hdn_Id.Value
