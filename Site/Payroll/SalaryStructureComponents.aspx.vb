@@ -23,14 +23,14 @@ Partial Class Payroll_SalaryStructureComponents
 
         PayComponentManagement.GetPayComponents(Components, Err, " asc")
         SalaryStructureManagement.GetSalaryStructureDetailsbyId(SalId, SalStrcDetails, Err)
+        If Err.Message <> "" OrElse SalStrcDetails.Rows.Count = 0 Then
+            Return
+        End If
+
         Components.Columns.Add("Value", GetType(String))
         For Each row As Object In Components.Rows
             row("Value") = SalStrcDetails.Rows(0)(row("Id").ToString)
         Next
-
-        If Err.Message <> "" Then
-            Return
-        End If
 
         Dg_List.DataSource = Components
         Dg_List.DataBind()
@@ -51,6 +51,10 @@ Partial Class Payroll_SalaryStructureComponents
         End If
 
         SalaryStructureManagement.UpdateSalaryStructureComponent(SalId, Hdn_Id.Value, txt_Value.Text, Err)
+        If Err.Message <> "" Then
+            e.Record.Item("Error") = Err.Message
+            Return
+        End If
         e.Record.Item("Error") = "Updated Successfully. "
     End Sub
 
