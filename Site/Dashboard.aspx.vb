@@ -5,13 +5,6 @@ Partial Class Dashboard
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        ' Any request that posts a non-empty hidSourceID ends here, before the token check and
-        ' before the lists are filled.
-        If Not Request.Form(hidSourceID.UniqueID) = "" Then
-            Exit Sub
-        End If
-
-
         ' Both the session token and the cookie must be present and equal. Otherwise the user is
         ' sent to LogOut.aspx, and the rest of the load does not run.
         If Session("AuthToken") IsNot Nothing AndAlso Request.Cookies("AuthToken") IsNot Nothing Then
@@ -21,6 +14,14 @@ Partial Class Dashboard
         Else
             Response.Redirect("~/LogOut.aspx")
         End If
+
+        ' Any request that posts a non-empty hidSourceID ends here, after the token check and
+        ' before the lists are filled.
+        If Not Request.Form(hidSourceID.UniqueID) = "" Then
+            Exit Sub
+        End If
+
+        If IsPostBack Then Exit Sub
 
         ' Offers year Y, Y-1 and Y-2, so any date chosen or passed in must fall in those three
         ' years.
@@ -83,7 +84,8 @@ Partial Class Dashboard
 
             drpLocation.SelectedValue = Location
 
-            drpYear.Items.FindByValue(Date1.ToString("yyyy")).Selected = True
+            Dim YearItem As System.Web.UI.WebControls.ListItem = drpYear.Items.FindByValue(Date1.ToString("yyyy"))
+            If YearItem IsNot Nothing Then YearItem.Selected = True
             drpday.Items.FindByValue(Date1.ToString("dd")).Selected = True
             drpMonth.Items.FindByValue(Date1.ToString("MM")).Selected = True
 
