@@ -58,6 +58,7 @@ Partial Public Class Manage_EmployeeTimePeriods : Inherits System.Web.UI.Page
         Next
         ' When lookup reports an error, the grid stays unbound.
         If objError.Message <> "" Then
+            lblError.Text = objError.Message
         Else
             Dg_List.DataSource = dt
             Dg_List.DataBind()
