@@ -42,6 +42,9 @@ Public Class vms_Main
 
     <WebMethod()>
     Public Shared Function SearchEmployees(ByVal prefixText As String, ByVal count As Integer) As List(Of String)
+        If System.Web.HttpContext.Current.Session Is Nothing OrElse System.Web.HttpContext.Current.Session("VisitorDeskName") Is Nothing Then
+            Return New List(Of String)()
+        End If
         Dim ErrorDetails As New ErrorObj
         Dim dt As New DataTable
         Call EmployeeManagement.SearchEmployee(dt, prefixText, count, CStr(System.Web.HttpContext.Current.Session("VisitorDeskLocationId")), "", "", ErrorDetails)
