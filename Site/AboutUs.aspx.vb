@@ -62,6 +62,8 @@ Partial Class AboutUs
                 config.Save(System.Configuration.ConfigurationSaveMode.Modified)
             End If
         Catch ex As Exception
+            lbl_Message.ForeColor = Drawing.Color.Red
+            lbl_Message.Text &= " Attendance setting could not be saved."
 
         End Try
 
