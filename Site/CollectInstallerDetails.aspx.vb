@@ -10,11 +10,12 @@ Partial Class CollectInstallerDetails
 
         Try
             Dim config As System.Configuration.Configuration = System.Web.Configuration.WebConfigurationManager.OpenWebConfiguration("~")
+            config.AppSettings.Settings.Remove("IsAttendanceEnabled")
             config.AppSettings.Settings.Add("IsAttendanceEnabled", drpIsAttendanceEnabled.SelectedValue)
             config.Save(System.Configuration.ConfigurationSaveMode.Modified)
             Response.Redirect("~/LogOut.aspx")
         Catch ex As Exception
-
+            ClientScript.RegisterStartupScript(Me.GetType(), "SaveError", "alert('Attendance setting could not be saved.');", True)
         End Try
 
     End Sub
