@@ -104,7 +104,14 @@ Partial Public Class _Default
         End Try
 
         Dim EncPass = Txt_Password.Text
-        Dim base64EncodedBytes As Byte() = System.Convert.FromBase64String(EncPass)
+        Dim base64EncodedBytes As Byte() = Nothing
+        Try
+            base64EncodedBytes = System.Convert.FromBase64String(EncPass)
+        Catch ex As FormatException
+            ClearSession()
+            lbl_InValidError.Text = "Can't Login, Invalid UserName or Password."
+            Exit Sub
+        End Try
         Dim Password As String = System.Text.Encoding.UTF8.GetString(base64EncodedBytes)
 
         loginUser.Login = txt_LoginName.Text
