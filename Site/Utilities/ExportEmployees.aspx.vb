@@ -62,6 +62,10 @@ Partial Class Utilities_ExportEmployees
 
 
 		eBioServerLibrary.Manage.EmployeeManagement.GetEmployeeDetailsWithFilterExperession(dvEmployeeDetails, drpLocation.SelectedValue, CType(Session("LoginUser"), Data.Admin.User).Location, CType(Session("LoginUser"), Data.Admin.User).UserId, Err, " asc")
+		If (Err.Message <> "") Then
+			ClientScript.RegisterStartupScript(Me.GetType(), "ExportError", "alert('Employee details could not be loaded.');", True)
+			Exit Sub
+		End If
 
 		Dim strArray As String()
 		Dim FromDate As String
