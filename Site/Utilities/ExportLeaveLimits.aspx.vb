@@ -55,6 +55,7 @@ Partial Class Utilities_ExportLeaveLimits
 
 
                 If Err.Message <> "" Then
+                    ClientScript.RegisterStartupScript(Me.GetType(), "LocationError", "alert('Locations could not be loaded.');", True)
 
                 Else
                     drpLocation.DataTextField = "Code"
@@ -89,6 +90,10 @@ Partial Class Utilities_ExportLeaveLimits
         Dim dvLeaveTypes As New DataView
         LeaveTypeManagement.GetLeaveTypes(dvLeaveTypes, Err, " asc")
         EmployeeManagement.GetAttendanceEmployeeDetailsWithFilterExperession(dvEmployees, drpLocation.SelectedValue, CType(Session("LoginUser"), User).Location, CType(Session("LoginUser"), User).UserId, "", Err, " asc")
+        If Err.Message <> "" Then
+            ClientScript.RegisterStartupScript(Me.GetType(), "ExportError", "alert('Leave limits could not be exported.');", True)
+            Exit Sub
+        End If
 
         ' Header columns follow the leave-type order, and each employee row below uses the same
         ' loop so the values line up.
