@@ -44,6 +44,7 @@ Partial Class Utilities_ExportLogs
 
             If Not (err.Message = "") Then
                 'Security violation, the user is trying to modify the data of a device out of his scope
+                lblError.Text = err.Message
             Else
                 drpLocation.DataTextField = "Code"
                 drpLocation.DataValueField = "Id"
@@ -63,8 +64,8 @@ Partial Class Utilities_ExportLogs
 
         Try
             fromDate = CType(txt_FromDate.Text, DateTime)
-            ' The From text goes to the query exactly as typed, not reformatted.
-            fromDateTxt = txt_FromDate.Text
+            ' The From date goes to the query in invariant yyyy-MM-dd, like the upper bound.
+            fromDateTxt = fromDate.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
         Catch ex As Exception
             lblError.Text = "Invalid From Date"
             Exit Sub
