@@ -88,6 +88,9 @@ Partial Class Utilities_ImportAttendanceEmployees
                     End While
                     For _EmpCount As Integer = 0 To _EmployeeList.Count - 1
                         eBioServerLibrary.Manage.EmployeeManagement.AddUpdateEmployeeForAttendance(_EmployeeList(_EmpCount), False, CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location, CStr(CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).UserId), _ErrorObj, False)
+                        If _ErrorObj.Message <> "" Then
+                            Throw New Exception("Employee " & _EmployeeList(_EmpCount).EmployeeCode & " - " & _ErrorObj.Message)
+                        End If
                     Next
                     lblSuccess.Text = "Imported Successfully"
                 Catch ex As Exception
