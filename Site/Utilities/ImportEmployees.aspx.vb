@@ -119,6 +119,9 @@ Partial Class Utilities_ImportEmployees
                         Else
                             EmployeeManagement.DeleteEmployee(CompList(i).EmployeeCode, CType(Session("LoginUser"), User).Location, CType(Session("LoginUser"), User).UserId, ErrorObj, False)
                         End If
+                        If Not ErrorObj.Message = "" Then
+                            Throw New Exception("Employee " & CompList(i).EmployeeCode & " - " & ErrorObj.Message)
+                        End If
 
 
                     Next
