@@ -58,8 +58,12 @@ Partial Class Utilities_ImportEmployeesShiftSchedule
 				If (Not Request.QueryString("Year") Is Nothing) Then
 					iyears = Request.QueryString("Year")
 				End If
-				ddlYears.SelectedValue = iyears
-				ddlMonth.SelectedValue = iMonth
+				If ddlYears.Items.FindByValue(iyears) IsNot Nothing Then
+					ddlYears.SelectedValue = iyears
+				End If
+				If ddlMonth.Items.FindByValue(iMonth) IsNot Nothing Then
+					ddlMonth.SelectedValue = iMonth
+				End If
 			End If
 
 		End If
@@ -176,6 +180,9 @@ Partial Class Utilities_ImportEmployeesShiftSchedule
 
                 For t As Integer = 0 To ScheduleList.Count - 1
                     eBioServerLibrary.Manage.ShiftManagement.UpdateShiftSchedule(ScheduleList(t), Err, False)
+                    If Err.Message <> "" Then
+                        Throw New Exception(Err.Message)
+                    End If
                 Next
 
                 lblSuccess.Text = "Imported Successfully"
