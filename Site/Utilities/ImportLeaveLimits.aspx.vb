@@ -28,7 +28,7 @@ Partial Public Class Utilities_ImportLeaveLimits
                 ddlYears.Items.Add(New ListItem(currentYear, currentYear))
                 ddlYears.Items.Add(New ListItem(CStr(currentYear + 1), CStr(currentYear + 1)))
                 ddlYears.Items.Add(New ListItem(CStr(currentYear + 2), CStr(currentYear + 2)))
-                If Request.QueryString("Year") IsNot Nothing Then
+                If Request.QueryString("Year") IsNot Nothing AndAlso ddlYears.Items.FindByValue(Request.QueryString("Year")) IsNot Nothing Then
                     currentYear = Request.QueryString("Year")
                 End If
                 ' The Year query value should be one of the six years listed above, from the
@@ -102,7 +102,7 @@ Partial Public Class Utilities_ImportLeaveLimits
                             ' Only whole days or half days are accepted. For example, 2.5 passes
                             ' and 2.25 is rejected.
                             If limit_value.ToString.Contains(".") Then
-                                If limit_value.ToString.Split("."c)(1) <> "5" Then
+                                If (limit_value * 2) <> Decimal.Truncate(limit_value * 2) Then
                                     Throw New Exception("Line " & RowLine.ToString & " - Invalid Leave Limit Value")
                                 End If
                             End If
