@@ -40,9 +40,10 @@ Partial Class Utilities_Webhook
             txt_LastSyncDate.Text = eBioServerLibrary.Manage.CompanyManagement.GetLastWebhookSyncDate()
             txtWebhookAPIKey.Text = _WebhookDetails.WebhookAPIKey
             drpWebhookType.SelectedValue = _WebhookDetails.WebhookType
-            ' This runs after the fields are filled, so the batch size box ends at the type's
-            ' default (100 or 20), not the stored value.
+            ' This runs after the fields are filled to show the type's rows, then the stored
+            ' batch size is put back in the box.
             selectwebhookType()
+            txt_BatchSize.Text = _WebhookDetails.WebhookBatchsize
         End If
     End Sub
 
