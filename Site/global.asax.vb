@@ -190,9 +190,9 @@ Public Class global_asax
                 Dim SerialNumber As String = row("SerialNumber")
                 Dim Direction As String = row("Direction")
                 Dim DeviceDirection As String = row("DeviceDirection")
-                Dim WorkCode As String = row("WorkCode")
+                Dim WorkCode As String = row("WorkCode").ToString()
                 Dim VerificationType As String = row("VerificationTypeName")
-                Dim GPS As String = row("GPS")
+                Dim GPS As String = row("GPS").ToString()
                 ' Any DeviceDirection other than "DEVICE" replaces the direction read from the
                 ' device. The IN/OUT renames from settings(17) and settings(18) are then applied
                 ' to the result.
@@ -346,6 +346,7 @@ Public Class global_asax
                         cn = Nothing
                         ' Leaves the whole pass, so the failing row and every row after it stay
                         ' unmarked in this pass.
+                        writetoLogs(ex.Message)
                         Exit Sub
                     End Try
                     cn.Close()
@@ -381,6 +382,7 @@ Public Class global_asax
                         cn.Close()
                         cn.Dispose()
                         cn = Nothing
+                        writetoLogs(ex.Message)
                         Exit Sub
                     End Try
                     cn.Close()
@@ -425,9 +427,9 @@ Public Class global_asax
                     Webhook.SerialNumber = row("SerialNumber")
                     Webhook.Direction = row("Direction")
                     Webhook.DeviceDirection = row("DeviceDirection")
-                    Webhook.WorkCode = row("WorkCode")
+                    Webhook.WorkCode = row("WorkCode").ToString()
                     Webhook.VerificationType = row("VerificationTypeName")
-                    Webhook.GPS = row("GPS")
+                    Webhook.GPS = row("GPS").ToString()
                     If Webhook.DeviceDirection <> "DEVICE" Then
                         Webhook.Direction = Webhook.DeviceDirection
                     End If
@@ -768,11 +770,12 @@ Public Class global_asax
             reqObj.AllowWriteStreamBuffering = True
 
             Dim sPostStream As System.IO.Stream = Nothing
+            Dim fStream As System.IO.FileStream = Nothing
 
             Try
                 sPostStream = reqObj.GetRequestStream
 
-                Dim fStream As New System.IO.FileStream(Upload_Path, IO.FileMode.Open, IO.FileAccess.Read)
+                fStream = New System.IO.FileStream(Upload_Path, IO.FileMode.Open, IO.FileAccess.Read)
 
                 Dim iBytesRead As Integer
                 Dim iBytesSize As Integer = 1024
@@ -815,6 +818,12 @@ Public Class global_asax
 
             Catch ex As Exception
 
+                If fStream IsNot Nothing Then
+                    fStream.Dispose()
+                End If
+                If sPostStream IsNot Nothing Then
+                    sPostStream.Dispose()
+                End If
                 Return False
             End Try
 
