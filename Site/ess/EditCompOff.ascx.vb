@@ -20,10 +20,14 @@ Partial Class ess_EditCompOff
             Dim LeaveDetailsDataTable As New DataTable
             Dim ErrorObj As New ErrorObj
             CompOffManagement.GetCompOffById(Id, LeaveDetailsDataTable, ErrorObj)
+            If ErrorObj.Message <> "" OrElse LeaveDetailsDataTable.Rows.Count = 0 Then
+                lblError.Text = IIf(ErrorObj.Message <> "", ErrorObj.Message, "Comp Off not found.")
+                Exit Sub
+            End If
             ltlFromDate.Text = CDate(LeaveDetailsDataTable.Rows(0).Item("Date")).ToString("dd MMM yyyy", CultureInfo.InvariantCulture)
             ltlAppliedDate.Text = CDate(LeaveDetailsDataTable.Rows(0).Item("AppliedDate")).ToString("dd MMM yyyy", CultureInfo.InvariantCulture)
             ltlStatus.Text = LeaveDetailsDataTable.Rows(0).Item("Status")
-            ltlRemarks.Text = LeaveDetailsDataTable.Rows(0).Item("Remarks")
+            ltlRemarks.Text = Server.HtmlEncode(Convert.ToString(LeaveDetailsDataTable.Rows(0).Item("Remarks")))
             ltlDuration.Text = LeaveDetailsDataTable.Rows(0).Item("Duration")
             txt_Remarks.Text = LeaveDetailsDataTable.Rows(0).Item("Remarks")
             If ltlStatus.Text = "Pending" Then
@@ -62,6 +66,10 @@ Partial Class ess_EditCompOff
         compoffdata.Id = id
         Dim CompOffDetailsById As New DataTable
         CompOffManagement.GetCompOffById(id, CompOffDetailsById, ErrorObj)
+        If ErrorObj.Message <> "" OrElse CompOffDetailsById.Rows.Count = 0 Then
+            lblError.Text = IIf(ErrorObj.Message <> "", ErrorObj.Message, "Comp Off not found.")
+            Exit Sub
+        End If
         compoffdata.EmployeeCode = CompOffDetailsById.Rows(0).Item("EmployeeCode")
         compoffdata.Duration = CompOffDetailsById.Rows(0).Item("Duration")
         compoffdata.CompOffDate = CDate(CompOffDetailsById.Rows(0).Item("Date")).ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
