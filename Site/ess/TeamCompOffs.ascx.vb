@@ -54,10 +54,10 @@ Partial Class ess_TeamCompOffs
             url = "Id=" & eBioServerLibrary.Utilities.URLEncodeDecode.Encode("id=" & row("Id") & "&sessionid=" & Session.SessionID)
             strOutput = "<tr>"
             strOutput += "<td style='text-align:left;'>" & CDate(row("Date")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture).Replace(" ", "&nbsp;") & "</td>"
-            strOutput += "<td >" & row("EmployeeCode").ToString().Replace(" ", "&nbsp;") & "</td>"
-            strOutput += "<td >" & row("EmployeeName") & "</td>"
-            strOutput += ("<td>" & row("Duration").ToString().Replace(" ", "&nbsp;") & "</td>").Replace(" ", "&nbsp;")
-            strOutput += "<td>" & row("Status").ToString().Replace("Approved", statusApproved).Replace("Rejected", statusRejected).Replace("Pending", statusPending) & "</td>"
+            strOutput += "<td >" & HttpUtility.HtmlEncode(row("EmployeeCode").ToString()).Replace(" ", "&nbsp;") & "</td>"
+            strOutput += "<td >" & HttpUtility.HtmlEncode(row("EmployeeName").ToString()) & "</td>"
+            strOutput += ("<td>" & HttpUtility.HtmlEncode(row("Duration").ToString()).Replace(" ", "&nbsp;") & "</td>").Replace(" ", "&nbsp;")
+            strOutput += "<td>" & HttpUtility.HtmlEncode(row("Status").ToString()).Replace("Approved", statusApproved).Replace("Rejected", statusRejected).Replace("Pending", statusPending) & "</td>"
             strOutput += "<td><a  class='card-link' href='?Page=EditCompOff&Status=" & ddlStatus.SelectedValue & "&Year=" & ddlYears.SelectedValue & "&" & url & "' style='display:inline-block;'>View</a></td>"
             strOutput += "</tr>"
             ltlRows.Text = ltlRows.Text & strOutput
