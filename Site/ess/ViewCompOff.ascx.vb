@@ -26,6 +26,15 @@ Partial Class ess_ViewCompOff
             Dim dt As New DataTable
             Dim objErr As New eBioServerLibrary.Data.Common.ErrorObj
             eBioServerLibrary.Manage.CompOffManagement.GetCompOffById(id, dt, objErr)
+            If objErr.Message <> "" OrElse dt.Rows.Count = 0 Then
+                If objErr.Message <> "" Then
+                    lblError.Text = objErr.Message
+                Else
+                    lblError.Text = "Comp Off not found."
+                End If
+                btnDelete.Visible = False
+                Exit Sub
+            End If
 
             ltlFromDate.Text = CDate(dt.Rows(0)("Date")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
             ltlAppliedDate.Text = CDate(dt.Rows(0)("AppliedDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
