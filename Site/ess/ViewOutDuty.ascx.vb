@@ -15,6 +15,10 @@ Partial Class ess_ViewOutDuty
             Dim dt As New DataTable
             Dim Err As New ErrorObj
             OutDutyManagement.GetOutDutyById(outDutyId, dt, Err)
+            If Err.Message <> "" OrElse dt.Rows.Count = 0 Then
+                lblError.Text = Err.Message
+                Exit Sub
+            End If
             ltlFromDate.Text = CDate(dt.Rows(0)("Date")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
             ltlAppliedDate.Text = CDate(dt.Rows(0)("AppliedDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
             ltlStatus.Text = dt.Rows(0)("Status")
