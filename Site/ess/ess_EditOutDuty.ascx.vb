@@ -45,7 +45,7 @@ Public Class ess_EditOutDuty
             ltlFromDate.Text = CDate(dt.Rows(0)("Date")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
             ltlAppliedDate.Text = CDate(dt.Rows(0)("AppliedDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
             ltlStatus.Text = dt.Rows(0)("Status")
-            ltlRemarks.Text = dt.Rows(0)("Remarks")
+            ltlRemarks.Text = Server.HtmlEncode(CStr(dt.Rows(0)("Remarks")))
             ltlDuration.Text = dt.Rows(0)("Duration")
             txt_Remarks.Text = dt.Rows(0)("Remarks")
 
