@@ -21,11 +21,11 @@ Partial Class ess_TeamOutDuties
             ddlYears.Items.Add(New Web.UI.WebControls.ListItem(currentYear + 1, currentYear + 1))
             ddlYears.SelectedValue = currentYear
 
-            If Not Request.QueryString("Status") Is Nothing Then
+            If Not Request.QueryString("Status") Is Nothing AndAlso Not ddlStatus.Items.FindByValue(Request.QueryString("Status").ToString) Is Nothing Then
                 ddlStatus.SelectedValue = Request.QueryString("Status").ToString
             End If
 
-            If Not Request.QueryString("Year") Is Nothing Then
+            If Not Request.QueryString("Year") Is Nothing AndAlso Not ddlYears.Items.FindByValue(Request.QueryString("Year").ToString) Is Nothing Then
                 ddlYears.SelectedValue = Request.QueryString("Year").ToString
             End If
 
