@@ -15,20 +15,25 @@ Partial Class ess_ViewLeave
             Dim sErrorObj As New eBioServerLibrary.Data.Common.ErrorObj
             Dim dt As New Data.DataTable
             eBioServerLibrary.Manage.LeaveManagement.GetLeaveById(varEditId, dt, sErrorObj)
+            If sErrorObj.Message <> "" OrElse dt.Rows.Count = 0 Then
+                lblError.Text = sErrorObj.Message
+                btnDelete.Visible = False
+                Exit Sub
+            End If
             ltlFromDate.Text = CDate(dt.Rows(0)("FromDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
             ltlToDate.Text = CDate(dt.Rows(0)("ToDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
             ltlAppliedDate.Text = CDate(dt.Rows(0)("AppliedDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
-            ltlStatus.Text = (dt.Rows(0)("Status"))
-            ltlLeaveType.Text = (dt.Rows(0)("LeaveType"))
-            ltlRemarks.Text = (dt.Rows(0)("Remarks"))
-            ltlDuration.Text = (dt.Rows(0)("Duration"))
+            ltlStatus.Text = Server.HtmlEncode(Convert.ToString(dt.Rows(0)("Status")))
+            ltlLeaveType.Text = Server.HtmlEncode(Convert.ToString(dt.Rows(0)("LeaveType")))
+            ltlRemarks.Text = Server.HtmlEncode(Convert.ToString(dt.Rows(0)("Remarks")))
+            ltlDuration.Text = Server.HtmlEncode(Convert.ToString(dt.Rows(0)("Duration")))
             If ltlStatus.Text = "Pending" Then
                 ltlApprovedBy.Text = ""
                 ltlApprovedDate.Text = ""
 
                 btnDelete.Visible = True
             Else
-                ltlApprovedBy.Text = IIf(IsDBNull(dt.Rows(0)("ApprovedBy")), "", dt.Rows(0)("ApprovedBy"))
+                ltlApprovedBy.Text = Server.HtmlEncode(Convert.ToString(IIf(IsDBNull(dt.Rows(0)("ApprovedBy")), "", dt.Rows(0)("ApprovedBy"))))
                 ltlApprovedDate.Text = CDate(dt.Rows(0)("ApprovedDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 btnDelete.Visible = False
             End If
