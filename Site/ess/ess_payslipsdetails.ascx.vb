@@ -46,7 +46,7 @@ Public Class ess_payslipsdetails
                 If v <> "" And v <> "0" Then
                     Dim sRemarks As String = ""
                     If v.Contains("|") Then
-                        If v.Split("|"c)(1) <> "" And v.Split("|"c)(1).Trim <> " " Then
+                        If v.Split("|"c)(1) <> "" And v.Split("|"c)(1).Trim <> "" Then
                             sRemarks = " (" & v.Split("|"c)(1) & ")"
                         End If
                     End If
