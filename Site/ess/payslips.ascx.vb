@@ -25,7 +25,7 @@ Partial Class ess_payslips
             ddlYears.Items.Add(New ListItem(CurrentYear + 1, CurrentYear + 1))
             ddlYears.SelectedValue = CurrentYear
 
-            If Request.QueryString("Year") IsNot Nothing Then
+            If Request.QueryString("Year") IsNot Nothing AndAlso ddlYears.Items.FindByValue(Request.QueryString("Year").ToString()) IsNot Nothing Then
                 ddlYears.SelectedValue = Request.QueryString("Year").ToString()
             End If
             DisplayLogs()
