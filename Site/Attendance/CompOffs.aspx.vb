@@ -57,11 +57,6 @@ Public Class Attendance_CompOff
     Protected WithEvents form1 As Global.System.Web.UI.HtmlControls.HtmlForm
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Try
-            If Not Request.Form(hidSourceID.UniqueID) = "" Then Exit Sub
-        Catch
-        End Try
-
         If (Not Session("AuthToken") Is Nothing) AndAlso ((Not Request.Cookies("AuthToken") Is Nothing)) Then
             If Not Session("AuthToken").ToString().Equals(Request.Cookies("AuthToken").Value()) Then
                 Response.Redirect("~/LogOut.aspx")
@@ -70,6 +65,11 @@ Public Class Attendance_CompOff
             Response.Redirect("~/LogOut.aspx")
         End If
         CheckPermission()
+        Try
+            If Not Request.Form(hidSourceID.UniqueID) = "" Then Exit Sub
+        Catch
+        End Try
+
         If Page.IsPostBack = False Then
             Dim Day As String, Month As String, Year As Integer
             Dim Err As New ErrorObj
@@ -80,6 +80,7 @@ Public Class Attendance_CompOff
             drSourceLocation("Code") = "-- All Locations --"
             tblLocation.Rows.Add(drSourceLocation)
             If Err.Message <> "" Then
+                lblError.Text = Err.Message
             Else
                 drpLocation.DataTextField = "Code"
                 drpLocation.DataValueField = "Id"
@@ -87,7 +88,7 @@ Public Class Attendance_CompOff
                 drpLocation.DataBind()
             End If
 
-            If Request.QueryString("Location") IsNot Nothing Then
+            If Request.QueryString("Location") IsNot Nothing AndAlso drpLocation.Items.FindByValue(Request.QueryString("Location")) IsNot Nothing Then
                 drpLocation.SelectedValue = Request.QueryString("Location")
             Else
                 drpLocation.SelectedValue = "0"
@@ -120,7 +121,7 @@ Public Class Attendance_CompOff
             drpAYear.Items.Add(New ListItem(Year + 1, Year + 1))
             drpAYear.Items.Add(New ListItem(Year + 2, Year + 2))
 
-            If Request.QueryString("Year") IsNot Nothing Then
+            If Request.QueryString("Year") IsNot Nothing AndAlso ddlYears.Items.FindByValue(Request.QueryString("Year")) IsNot Nothing Then
                 Year = Request.QueryString("Year")
             End If
             If Request.QueryString("Status") IsNot Nothing Then
@@ -185,6 +186,10 @@ Public Class Attendance_CompOff
         AddOrUpdateCompOffDetails(e)
     End Sub
     Sub AddOrUpdateCompOffDetails(ByVal e As GridRecordEventArgs)
+        If Not DirectCast(Session("LoginUser"), User).PermissionList.Contains("EditCompOffRocords") Then
+            e.Record("Error") = "No Permission."
+            Exit Sub
+        End If
         Dim CompOff As New CompOff
         Dim Err As New ErrorObj
         Dim type As String
@@ -212,6 +217,10 @@ Public Class Attendance_CompOff
 
     Public Sub DeleteRecord(ByVal sender As Object, ByVal e As GridRecordEventArgs)
 
+        If Not DirectCast(Session("LoginUser"), User).PermissionList.Contains("DeleteCompOffRocords") Then
+            e.Record("Error") = "No Permission."
+            Exit Sub
+        End If
         Dim Err As New ErrorObj
         Dim CompOffId As Integer
         CompOffId = Hdn_Id.Value
