@@ -112,6 +112,7 @@ Partial Class Attendance_Company
         objCompany.FullDayDuration = Me.txtFullDayDuration.Text.Replace("'", "")
         eBioServerLibrary.Manage.CompanyManagement.UpdateCompany(objCompany, objErr)
         If objErr.Message <> "" Then
+            Lbl_Error.ForeColor = Drawing.Color.Red
             Lbl_Error.Visible = True
             Lbl_Error.Text = "Error:-" & objErr.Message
         Else
