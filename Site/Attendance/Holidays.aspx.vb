@@ -40,6 +40,8 @@ Partial Class Attendance_Holidays
 
                 drpLocation.DataSource = lDt_Locations
                 drpLocation.DataBind()
+            Else
+                lblError.Text = Dim_Error.Message
             End If
 
             drpBaseLocation.SelectedValue = "0"
