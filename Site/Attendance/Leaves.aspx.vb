@@ -36,6 +36,7 @@ Partial Class Attendance_Leaves
             AllLocation.Item("Code") = "-- All Locations --"
             LocationTable.Rows.Add(AllLocation)
             If ErrorObj.Message <> "" Then
+                lblError.Text = ErrorObj.Message
             Else
                 drpLocation.DataTextField = "Code"
                 drpLocation.DataValueField = "Id"
@@ -43,7 +44,7 @@ Partial Class Attendance_Leaves
                 drpLocation.DataBind()
             End If
 
-            If Not Request.QueryString("Location") Is Nothing Then
+            If Not Request.QueryString("Location") Is Nothing AndAlso drpLocation.Items.FindByValue(Request.QueryString("Location")) IsNot Nothing Then
                 drpLocation.SelectedValue = Request.QueryString("Location")
             Else
                 drpLocation.SelectedValue = "0"
@@ -90,7 +91,7 @@ Partial Class Attendance_Leaves
             drpAYear.Items.Add(New ListItem(CurrentYear + 1, CurrentYear + 1))
             drpAYear.Items.Add(New ListItem(CurrentYear + 2, CurrentYear + 2))
 
-            If Not Request.QueryString("Year") Is Nothing Then
+            If Not Request.QueryString("Year") Is Nothing AndAlso ddlYears.Items.FindByValue(Request.QueryString("Year")) IsNot Nothing Then
                 CurrentYear = CType(Request.QueryString("Year"), Integer)
             End If
             If Not Request.QueryString("Status") Is Nothing Then
@@ -181,6 +182,10 @@ Partial Class Attendance_Leaves
         AddOrUpdateLeaveDetails(e)
     End Sub
     Public Sub AddOrUpdateLeaveDetails(ByVal e As GridRecordEventArgs)
+        If (DirectCast(Session("LoginUser"), eBioServerLibrary.Data.Admin.User)).PermissionList.Contains("EditLeaveRocords") = False Then
+            e.Record.Item("Error") = "You do not have permission to edit leaves."
+            Exit Sub
+        End If
 
         Dim Leave As New eBioServerLibrary.Data.Master.Leave
         Dim ErrorObj As New eBioServerLibrary.Data.Common.ErrorObj
