@@ -12,15 +12,6 @@ Partial Class Attendance_ODs
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        Try
-            If Not Request.Form(hidSourceID.UniqueID) = "" Then
-                Exit Sub
-            End If
-        Catch ex As Exception
-
-        End Try
-
-
         If Not ((Not Session("AuthToken") Is Nothing) AndAlso (Not Request.Cookies("AuthToken") Is Nothing)) Then
             Response.Redirect("~/LogOut.aspx")
         Else
@@ -29,6 +20,14 @@ Partial Class Attendance_ODs
             End If
         End If
         CheckPermission()
+
+        Try
+            If Not Request.Form(hidSourceID.UniqueID) = "" Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+
+        End Try
 
         If Not IsPostBack Then
             Dim Err As New eBioServerLibrary.Data.Common.ErrorObj
@@ -51,7 +50,7 @@ Partial Class Attendance_ODs
                 drpLocation.DataBind()
             End If
 
-            If Request.QueryString("Location") Is Nothing Then
+            If Request.QueryString("Location") Is Nothing OrElse drpLocation.Items.FindByValue(Request.QueryString("Location")) Is Nothing Then
                 drpLocation.SelectedValue = "0"
 
             Else
@@ -87,7 +86,7 @@ Partial Class Attendance_ODs
             drpAYear.Items.Add(New ListItem(intCurYear + 1, intCurYear + 1))
             drpAYear.Items.Add(New ListItem(intCurYear + 2, intCurYear + 2))
 
-            If Not Request.QueryString("Year") Is Nothing Then
+            If Not Request.QueryString("Year") Is Nothing AndAlso ddlYears.Items.FindByValue(Request.QueryString("Year")) IsNot Nothing Then
                 intCurYear = Request.QueryString("Year")
             End If
             If Not Request.QueryString("Status") Is Nothing Then
@@ -187,7 +186,7 @@ Partial Class Attendance_ODs
         If objOutDuty.Id = 0 Then
             strStatus = "Added"
         End If
-        If strStatus = "Updated" AndAlso Not (CType(Session("LoginUser"), Data.Admin.User).PermissionList.Contains("EditOutDutyRocords")) Then
+        If Not (CType(Session("LoginUser"), Data.Admin.User).PermissionList.Contains("EditOutDutyRocords")) Then
             e.Record("Error") = "You do not have permission to edit out duty records."
             Exit Sub
         End If
