@@ -36,6 +36,8 @@ Partial Class Attendance_SelectLocation
                 drpLocation.DataValueField = "Id"
                 drpLocation.DataSource = dt
                 drpLocation.DataBind()
+            Else
+                lblError.Text = ErrObj.Message
             End If
             drpLocation.SelectedValue = "0"
 
