@@ -40,6 +40,7 @@ Partial Class Attendance_ShiftSchedule
             objLocationDt.Rows.Add(objLocDr)
 
             If objErr.Message <> "" Then
+                lblError.Text = objErr.Message
             Else
                 drpLocation.DataTextField = "Code"
                 drpLocation.DataValueField = "Id"
@@ -48,7 +49,7 @@ Partial Class Attendance_ShiftSchedule
 
             End If
 
-            If Request.QueryString("Location") IsNot Nothing Then
+            If Request.QueryString("Location") IsNot Nothing AndAlso drpLocation.Items.FindByValue(Request.QueryString("Location")) IsNot Nothing Then
                 drpLocation.SelectedValue = Request.QueryString("Location")
             Else
                 drpLocation.SelectedValue = "0"
