@@ -42,6 +42,8 @@ Partial Class Attendance_Shifts
                 drpBaseLocation.DataValueField = "Id"
                 drpBaseLocation.DataSource = dt
                 drpBaseLocation.DataBind()
+            Else
+                lblError.Text = ErrObj.Message
             End If
             drpBaseLocation.SelectedValue = "0"
         End If
