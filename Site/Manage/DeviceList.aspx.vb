@@ -268,6 +268,10 @@ Public Class Manage_DeviceList
 
         If CDbl(objDevice.DeviceId) <> 0 Then
             strOperation = "Updated"
+            If Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("EditDevices") Then
+                e.Record.Item("Error") = "No Permission."
+                Exit Sub
+            End If
         Else
             strOperation = "Added"
         End If
@@ -298,6 +302,10 @@ Public Class Manage_DeviceList
 
     Public Sub DeleteRecord(ByVal sender As Object, ByVal e As GridRecordEventArgs)
 
+        If Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("DeleteDevices") Then
+            e.Record.Item("Error") = "No Permission."
+            Exit Sub
+        End If
         'Obtain the record ID 
         Dim pointId As Integer = CInt(Hdn_DeviceId.Value)
 
