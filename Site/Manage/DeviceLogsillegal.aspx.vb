@@ -86,11 +86,11 @@ Partial Class Manage_DeviceLogsillegal
     End Sub
     Private Function GetDates(ByRef FromDate As String, ByRef ToDate As String) As String
         Try
-            FromDate = CDate(txtYear.Text & "-" & ddlMonth.SelectedValue & "-" & ddlFromDate.SelectedValue).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InstalledUICulture)
+            FromDate = CDate(txtYear.Text & "-" & ddlMonth.SelectedValue & "-" & ddlFromDate.SelectedValue).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
             ' One day is added to the to-date, so the chosen last day is included in the range.
             ' For example, day 15 becomes day 16, and day 31 rolls over to the 1st of the next
             ' month.
-            ToDate = CDate(txtYear.Text & "-" & ddlMonth.SelectedValue & "-" & ddlToDate.SelectedValue).AddDays(1).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InstalledUICulture)
+            ToDate = CDate(txtYear.Text & "-" & ddlMonth.SelectedValue & "-" & ddlToDate.SelectedValue).AddDays(1).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
         Catch ex As Exception
             Return "Invalid Dates"
         End Try
