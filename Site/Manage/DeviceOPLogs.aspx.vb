@@ -88,8 +88,8 @@ Partial Class Manage_DeviceOPLogs
 
     Private Function GetDates(ByRef FromDate As String, ByRef ToDate As String) As String
         Try
-            FromDate = (CDate(txtYear.Text & "-" & ddlMonth.SelectedValue & "-" & ddlFromDate.SelectedValue).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InstalledUICulture))
-            ToDate = (CDate(txtYear.Text & "-" & ddlMonth.SelectedValue & "-" & ddlToDate.SelectedValue)).AddDays(1).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InstalledUICulture)
+            FromDate = (CDate(txtYear.Text & "-" & ddlMonth.SelectedValue & "-" & ddlFromDate.SelectedValue).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture))
+            ToDate = (CDate(txtYear.Text & "-" & ddlMonth.SelectedValue & "-" & ddlToDate.SelectedValue)).AddDays(1).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
         Catch ex As Exception
             Return "Invalid Dates"
         End Try
