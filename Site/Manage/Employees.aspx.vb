@@ -105,7 +105,7 @@ Public Class Manage_Employees
             End If
             drpBaseLocation.SelectedValue = "0"
 
-            If Not Request.QueryString("Location") Is Nothing Then
+            If Not Request.QueryString("Location") Is Nothing AndAlso Not drpLocation.Items.FindByValue(Request.QueryString("Location")) Is Nothing Then
                 drpLocation.SelectedValue = Request.QueryString("Location")
             Else
                 drpLocation.SelectedValue = "0"
@@ -247,6 +247,9 @@ Public Class Manage_Employees
         Dim cMessage As String = "Updated"
         If empobj.EmployeeId = 0 Then
             cMessage = "Added"
+        ElseIf Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("EditEmployeesAC") Then
+            e.Record.Item("Error") = "No Permission."
+            Exit Sub
         End If
 
         EmployeeManagement.AddUpdateEmployee(empobj, False, CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location, CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).UserId, err, False)
@@ -282,8 +285,16 @@ Public Class Manage_Employees
     Public Sub DeleteRecord(ByVal sender As Object, ByVal e As Obout.Grid.GridRecordEventArgs)
 
         Dim err As New eBioServerLibrary.Data.Common.ErrorObj
+        If Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("DeleteEmployeesAC") Then
+            e.Record.Item("Error") = "No Permission."
+            Exit Sub
+        End If
         Dim iEmployeeId As Integer = CInt(Hdn_EmployeeId.Value)
         Dim cEmployeeCode As String = EmployeeManagement.GetEmployeeCodeById(CStr(iEmployeeId), err)
+        If Not err.Message = "" Then
+            e.Record.Item("Error") = err.Message
+            Exit Sub
+        End If
 
         EmployeeManagement.DeleteEmployee(cEmployeeCode, CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location, CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).UserId, err, False)
         If Not err.Message = "" Then
