@@ -92,6 +92,9 @@ Partial Class Manage_Locations
 
         If _Location.Id = 0 Then
             s = "Added"
+        ElseIf Not CType((CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User)).PermissionList, List(Of String)).Contains("EditLocations") Then
+            e.Record("Error") = "No Permission."
+            Return
         End If
 
         If (CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User)).Location <> "" Then
