@@ -117,6 +117,11 @@ Partial Public Class Manage_Members
         Mem = New Member
         Err = New ErrorObj
 
+        If Not DirectCast(Session("LoginUser"), User).PermissionList.Contains("EditMembersAC") Then
+            e.Record("Error") = "Permission denied"
+            Exit Sub
+        End If
+
         Mem.MemberId = Hdn_MemberId.Value
 
 
@@ -175,6 +180,10 @@ Partial Public Class Manage_Members
             Exit Sub
 
         End If
+        If Mem.MemberId <> 0 AndAlso Not IsMemberInUserLocation(CInt(Mem.MemberId)) Then
+            e.Record("Error") = "Invalid Location"
+            Exit Sub
+        End If
 
         Call MemberManagement.AddUpdateMember(Mem, Err, False)
 
@@ -192,8 +201,20 @@ Partial Public Class Manage_Members
         Dim MemberCode As String
 
         Err = New ErrorObj
+        If Not DirectCast(Session("LoginUser"), User).PermissionList.Contains("DeleteMembersAC") Then
+            e.Record("Error") = "Permission denied"
+            Exit Sub
+        End If
         id = Hdn_MemberId.Value
+        If Not IsMemberInUserLocation(id) Then
+            e.Record("Error") = "Invalid Location"
+            Exit Sub
+        End If
         MemberCode = MemberManagement.GetMemberCodeById(CStr(id), Err)
+        If Err.Message <> "" Then
+            e.Record("Error") = Err.Message
+            Exit Sub
+        End If
         MemberManagement.DeleteMember(MemberCode, Err)
         If Err.Message <> "" Then
             e.Record("Error") = Err.Message
@@ -201,5 +222,16 @@ Partial Public Class Manage_Members
             e.Record("Error") = "Member Deleted Successfully. "
         End If
     End Sub
+
+    Private Function IsMemberInUserLocation(ByVal id As Integer) As Boolean
+        Dim Err As New ErrorObj
+        Dim ids As New DataView()
+        If DirectCast(Session("LoginUser"), User).Location = "" Then Return True
+        MemberManagement.GetMemberDetailsWithFilterExperession(ids, DirectCast(Session("LoginUser"), User).Location, Err, " asc")
+        For Each row As DataRow In ids.Table.Rows
+            If CInt(row("MemberId")) = id Then Return True
+        Next
+        Return False
+    End Function
 
 End Class
