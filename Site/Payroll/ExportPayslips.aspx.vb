@@ -50,7 +50,7 @@ Partial Class Payroll_ExportPayslips
             ' an error.
             DtData.Rows.Add(newRow)
             If (ErrorObj.Message <> "") Then
-
+                lblError.Text = ErrorObj.Message
             Else
                 drpLocation.DataTextField = "Code"
                 drpLocation.DataValueField = "Id"
