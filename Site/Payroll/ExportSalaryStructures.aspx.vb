@@ -59,6 +59,8 @@ Public Class Payroll_ExportSalaryStructures
           drpLocation.DataValueField = "Id"
           drpLocation.DataSource = dtLocation
           drpLocation.DataBind()
+        Else
+          lblError.Text = ErrorObj.Message
         End If
         drpLocation.SelectedValue = "0"
 
