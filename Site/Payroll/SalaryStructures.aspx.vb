@@ -20,10 +20,6 @@ Partial Class Payroll_SalaryStructures
 
 #Region "Page events"
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Try
-            If Request.Form(hidSourceID.UniqueID) <> "" Then Exit Sub
-        Catch ex As Exception
-        End Try
         If ((Not (Session("AuthToken")) Is Nothing) AndAlso (Not (Request.Cookies("AuthToken")) Is Nothing)) Then
             If Not (Session("AuthToken").ToString.Equals(Request.Cookies("AuthToken").Value)) Then
                 Response.Redirect("~/LogOut.aspx")
@@ -32,6 +28,10 @@ Partial Class Payroll_SalaryStructures
             Response.Redirect("~/LogOut.aspx")
         End If
         CheckPermission()
+        Try
+            If Request.Form(hidSourceID.UniqueID) <> "" Then Exit Sub
+        Catch ex As Exception
+        End Try
         If Not IsPostBack Then
             Dim objEmpErrObj As ErrorObj = New ErrorObj
             Dim objLoc As DataTable = New DataTable
@@ -43,13 +43,14 @@ Partial Class Payroll_SalaryStructures
             rw("Code") = "-- All Locations --"
             objLoc.Rows.Add(rw)
             If objEmpErrObj.Message <> "" Then
+                lblError.Text = objEmpErrObj.Message
             Else
                 drpLocation.DataTextField = "Code"
                 drpLocation.DataValueField = "Id"
                 drpLocation.DataSource = objLoc
                 drpLocation.DataBind()
             End If
-            If (Not (Request.QueryString("Location")) Is Nothing) Then
+            If (Not (Request.QueryString("Location")) Is Nothing) AndAlso drpLocation.Items.FindByValue(Request.QueryString("Location")) IsNot Nothing Then
                 drpLocation.SelectedValue = Request.QueryString("Location")
             Else
                 drpLocation.SelectedValue = "0"
@@ -148,6 +149,10 @@ Partial Class Payroll_SalaryStructures
         Dim objSalaryStructure As New SalaryStructure
         Dim objErrorObj As New ErrorObj
         Dim msg As String
+        If Not CType(Session("LoginUser"), User).PermissionList.Contains("EditSalaryStructures") Then
+            e.Record("Error") = "No Permission."
+            Exit Sub
+        End If
         objSalaryStructure.Id = Hdn_Id.Value
         objSalaryStructure.EffectiveDate = drpEYear.SelectedValue & "-" & drpEMonth.SelectedValue & "-" & drpEDay.SelectedValue
         objSalaryStructure.EmployeeCode = txt_EmployeeCode.Text.Replace("'", "").Split(":")(0)
@@ -166,6 +171,10 @@ Partial Class Payroll_SalaryStructures
     Public Sub DeleteRecord(ByVal sender As Object, ByVal e As Obout.Grid.GridRecordEventArgs)
         Dim objErrorObj As New ErrorObj
         Dim Id As Integer
+        If Not CType(Session("LoginUser"), User).PermissionList.Contains("DeleteSalaryStructures") Then
+            e.Record("Error") = "No Permission."
+            Exit Sub
+        End If
         Id = Hdn_Id.Value
         SalaryStructureManagement.DeleteSalaryStructure(Id, objErrorObj)
         If objErrorObj.Message <> "" Then
