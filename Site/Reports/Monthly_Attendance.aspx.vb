@@ -435,7 +435,10 @@ Partial Public Class Reports_MonthlyAttendance
                 Label1.Text = Session("Pointer" & hiddenThreadId.Text)
             End If
         Catch ex As Exception
-
+            Timer1.Enabled = False
+            btnOk.Enabled = True
+            tblReport.Visible = False
+            Label1.Text = "Report could not be generated."
         End Try
     End Sub
 End Class
