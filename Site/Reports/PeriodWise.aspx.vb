@@ -58,7 +58,7 @@ Partial Class Reports_PeriodWise
                 dtLocations.Rows.Add(dRow)
 
                 If Not Errobj.Message = "" Then
-
+                    Lbl_InvalidError.Text = Errobj.Message
                 Else
                     drpLocation.DataTextField = "Code"
                     drpLocation.DataValueField = "Id"
@@ -78,8 +78,11 @@ Partial Class Reports_PeriodWise
                 ' The default start is this month's AttendanceDay. With AttendanceDay 26 and today
                 ' the 10th, the 26th of this month is later than now, so the range starts on the
                 ' 26th of the previous month.
-                Dim fromdate As DateTime = CStr(CurrYear) + "-" + CurrMonth + "-" + objCompany.AttendanceDay
-                If fromdate > Now Then fromdate = fromdate.AddMonths(-1)
+                Dim fromdate As DateTime = New Date(CurrYear, CInt(CurrMonth), Math.Min(CInt(objCompany.AttendanceDay), Date.DaysInMonth(CurrYear, CInt(CurrMonth))))
+                If fromdate > Now Then
+                    fromdate = New Date(CurrYear, CInt(CurrMonth), 1).AddMonths(-1)
+                    fromdate = fromdate.AddDays(Math.Min(CInt(objCompany.AttendanceDay), Date.DaysInMonth(fromdate.Year, fromdate.Month)) - 1)
+                End If
 
                 Dim FromYear As Integer = fromdate.Year
                 Dim FromMonth As String = fromdate.Month
@@ -136,6 +139,7 @@ Partial Class Reports_PeriodWise
         Dim ToDateObj As Date
 
         Label1.Text = ""
+        Lbl_InvalidError.Text = ""
         Try
             FromDateObj = CDate(ddlFromYears.SelectedValue + "-" + ddlFromMonths.SelectedValue + "-" + ddlFromDays.SelectedValue)
         Catch ex As Exception
@@ -164,6 +168,7 @@ Partial Class Reports_PeriodWise
             hiddenThreadId.Text = New Random().Next(1000000)
             Timer1.Interval = 200
             Timer1.Enabled = True
+            Session("Range" + hiddenThreadId.Text) = FromDateObj.ToString("dd-MMM-yyyy") + " - " + ToDateObj.ToString("dd-MMM-yyyy")
 
             'Thread starting
 
@@ -368,7 +373,7 @@ Partial Class Reports_PeriodWise
 
 
         Catch ex As Exception
-
+            Session("Error" & ThreadName) = ex.Message
         End Try
 
         ' The tables are stored before Pointer is set to "" because Timer1_Tick treats "" as the
@@ -376,8 +381,8 @@ Partial Class Reports_PeriodWise
         Session("dt" & ThreadName) = dtPerReport
         Session("dtDays" & ThreadName) = dtDays
         ' This runs after the catch, so Pointer always ends as "" and the timer always stops, even
-        ' when the calculation failed. In that case the tables published above may be empty or
-        ' only partly filled.
+        ' when the calculation failed. In that case the tick reports the recorded error instead
+        ' of the tables.
         Session("Pointer" & ThreadName) = ""
 
     End Sub
@@ -426,7 +431,7 @@ Partial Class Reports_PeriodWise
             End If
 
             If Session("Pointer" + hiddenThreadId.Text).ToString = "" Then
-
+                If Session("Error" + hiddenThreadId.Text) IsNot Nothing Then Throw New Exception()
                 tblReport.Visible = True
                 btnOk.Enabled = True
                 Label1.Text = "Report Generated Successfully."
@@ -485,7 +490,7 @@ Partial Class Reports_PeriodWise
                 Dim p2 As New ReportParameter("CompanyName", CompanyObj.Name + " - " + drpLocation.SelectedItem.Text)
                 ReportParameterCollection.Add(p2)
 
-                Dim p22 As New ReportParameter("AttendanceDate", CDate(ddlFromYears.SelectedValue + "-" + ddlFromMonths.SelectedValue + "-" + ddlFromDays.SelectedValue).ToString("dd-MMM-yyyy") + " - " + CDate(ddlToYears.SelectedValue + "-" + ddlToMonths.SelectedValue + "-" + ddlToDays.SelectedValue).ToString("dd-MMM-yyyy"))
+                Dim p22 As New ReportParameter("AttendanceDate", CStr(Session("Range" + hiddenThreadId.Text)))
                 ReportParameterCollection.Add(p22)
 
 
@@ -533,6 +538,7 @@ Partial Class Reports_PeriodWise
 
                 Session("dt" + hiddenThreadId.Text) = Nothing
                 Session("dtDays" + hiddenThreadId.Text) = Nothing
+                Session("Range" + hiddenThreadId.Text) = Nothing
 
 
             Else
@@ -540,7 +546,10 @@ Partial Class Reports_PeriodWise
                 Label1.Text = Session("Pointer" + hiddenThreadId.Text)
             End If
         Catch ex As Exception
-
+            Timer1.Enabled = False
+            btnOk.Enabled = True
+            tblReport.Visible = False
+            Label1.Text = "Report could not be generated."
         End Try
 
     End Sub
