@@ -51,6 +51,8 @@ Public Class Reports_PunchRecord
                 drpLocation.DataValueField = "Id"
                 drpLocation.DataSource = dt
                 drpLocation.DataBind()
+            Else
+                Lbl_InvalidError.Text = eObj.Message
             End If
 
             drpLocation.SelectedValue = "0"
@@ -109,6 +111,7 @@ Public Class Reports_PunchRecord
     Protected Sub btnOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOk.Click
 
         Label1.Text = ""
+        Lbl_InvalidError.Text = ""
 
         Dim newDateFrom As DateTime
         Try
@@ -141,6 +144,7 @@ Public Class Reports_PunchRecord
             ' Poll every 200 ms until the thread sets Pointer.
             Timer1.Interval = 200
             Timer1.Enabled = True
+            Session("Range" & hiddenThreadId.Text) = newDateFrom.ToString("dd-MMM-yyyy") & " - " & newDateTo.ToString("dd-MMM-yyyy")
 
             Dim FromDate As String = ddlFromYears.SelectedValue & "-" & ddlFromMonths.SelectedValue & "-" & ddlFromDays.SelectedValue
             Dim ToDate As String = ddlToYears.SelectedValue & "-" & ddlToMonths.SelectedValue & "-" & ddlToDays.SelectedValue
@@ -209,11 +213,12 @@ Public Class Reports_PunchRecord
             Next
 
         Catch ex As Exception
+            Session("Error" & ThreadName) = ex.Message
         End Try
         ' The results are stored before Pointer is set to "". Timer1_Tick treats an empty Pointer
         ' as finished, so this order means data is always present when it is read. These lines
-        ' also run when the gathering step throws, so the poll still ends, showing whatever rows
-        ' were built.
+        ' also run when the gathering step throws, so the poll still ends and reports the recorded
+        ' error.
         Session("Company" & ThreadName) = Company
         Session("dt" & ThreadName) = dt
         Session("Pointer" & ThreadName) = ""
@@ -226,6 +231,7 @@ Public Class Reports_PunchRecord
                 Return
             End If
             If Session("Pointer" & hiddenThreadId.Text).ToString = "" Then
+                If Session("Error" & hiddenThreadId.Text) IsNot Nothing Then Throw New Exception()
                 tblReport.Visible = True
 
                 btnOk.Enabled = True
@@ -267,7 +273,7 @@ Public Class Reports_PunchRecord
                 list.Add(paramTitle)
                 Dim paramName As New ReportParameter("CompanyName", Company.Name + " - " + drpLocation.SelectedItem.Text)
                 list.Add(paramName)
-                Dim paramDateRange As New ReportParameter("AttendanceDate", CDate(ddlFromYears.SelectedValue & "-" & ddlFromMonths.SelectedValue & "-" & ddlFromDays.SelectedValue).ToString("dd-MMM-yyyy") & " - " + CDate(ddlToYears.SelectedValue & "-" & ddlToMonths.SelectedValue & "-" & ddlToDays.SelectedValue).ToString("dd-MMM-yyyy"))
+                Dim paramDateRange As New ReportParameter("AttendanceDate", CStr(Session("Range" & hiddenThreadId.Text)))
                 list.Add(paramDateRange)
 
                 Dim paramReportTaken As New ReportParameter("Footer", "Report taken by " + CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Login + " on " + Now.ToString("dd-MMM-yyyy HH:mm"))
@@ -288,12 +294,17 @@ Public Class Reports_PunchRecord
                 Session("Pointer" & hiddenThreadId.Text) = Nothing
                 Session("dt" & hiddenThreadId.Text) = Nothing
                 Session("Company" & hiddenThreadId.Text) = Nothing
+                Session("Range" & hiddenThreadId.Text) = Nothing
             Else
 
                 ' A non-empty Pointer is shown as progress text.
                 Label1.Text = Session("Pointer" & hiddenThreadId.Text)
             End If
         Catch ex As Exception
+            Timer1.Enabled = False
+            btnOk.Enabled = True
+            tblReport.Visible = False
+            Label1.Text = "Report could not be generated."
         End Try
     End Sub
 
