@@ -37,6 +37,7 @@ Partial Class Utilities_ExportAttendanceEmployees
                 drTemp("Code") = "-- All Locations --"
                 dtTemp.Rows.Add(drTemp)
                 If Not ErrorObj.Message = "" Then
+                    ClientScript.RegisterStartupScript(Me.GetType(), "LocationError", "alert('Locations could not be loaded.');", True)
                 Else
                     drpLocation.DataTextField = "Code"
                     drpLocation.DataValueField = "Id"
@@ -54,6 +55,10 @@ Partial Class Utilities_ExportAttendanceEmployees
         Dim ErrorObj As New ErrorObj
         Dim ViewEmployees As New DataView
         EmployeeManagement.GetAttendanceEmployeeDetailsWithFilterExperession(ViewEmployees, drpLocation.SelectedValue, CType(Session("LoginUser"), User).Location, CType(Session("LoginUser"), User).UserId, "", ErrorObj, " asc")
+        If Not ErrorObj.Message = "" Then
+            ClientScript.RegisterStartupScript(Me.GetType(), "ExportError", "alert('Employee details could not be loaded.');", True)
+            Exit Sub
+        End If
         Dim ResString As String = "EmployeeCode,EmployeeName,Location,Department,Designation,Default Shift Code,Weekly Off 1,Weekly Off 2,Weekly Off 2 Weeks,All Attendance Punch,Reporting To,Work Status,Is Overtime Applicable,Password" & vbCrLf
         Dim Row As Object
         Dim WeeklyOffDays As String
