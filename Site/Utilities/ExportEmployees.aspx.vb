@@ -42,6 +42,7 @@ Partial Class Utilities_ExportEmployees
 
                 ' The list is bound only when the location lookup reports no error.
                 If (Err.Message <> "") Then
+                    ClientScript.RegisterStartupScript(Me.GetType(), "LocationError", "alert('Locations could not be loaded.');", True)
                 Else
                     drpLocation.DataTextField = "Code"
                     drpLocation.DataValueField = "Id"
