@@ -73,7 +73,7 @@ Partial Class Utilities_ExportLeaveLimits
                 ddlYears.Items.Add(New ListItem(Year, Year))
                 ddlYears.Items.Add(New ListItem(CDbl(Year) + 1, CDbl(Year) + 1))
                 ddlYears.Items.Add(New ListItem(CDbl(Year) + 2, CDbl(Year) + 2))
-                If Not Request.QueryString("Year") Is Nothing Then
+                If Not Request.QueryString("Year") Is Nothing AndAlso Not ddlYears.Items.FindByValue(Request.QueryString("Year")) Is Nothing Then
                     Year = Request.QueryString("Year")
                 End If
                 ddlYears.SelectedValue = Year
