@@ -89,6 +89,9 @@ Public Class Utilities_ImportDevices
                     End While
                     For i As Integer = 0 To DeviceList.Count - 1
                         eBioServerLibrary.Manage.DeviceManagement.AddUpdateDevice(DeviceList(i), DirectCast(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location, DirectCast(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).UserId, ErrObj, False)
+                        If ErrObj.Message <> "" Then
+                            Throw New Exception("Device " + DeviceList(i).SerialNumber + " - " + ErrObj.Message)
+                        End If
                     Next
                     lblSuccess.Text = "Imported Successfully"
                 Catch ex As Exception
