@@ -122,6 +122,9 @@ Partial Public Class Utilities_ImportLeaveLimits
                 ' leaves all limits unchanged.
                 For i = 0 To EmployeeLeaveLimitList.Count - 1
                     eBioServerLibrary.Manage.EmployeeManagement.UpdateEmployeeLeaveLimit(EmployeeLeaveLimitList(i), Err)
+                    If Err.Message <> "" Then
+                        Throw New Exception(Err.Message)
+                    End If
                 Next
                 lblSuccess.Text = "Imported Successfully"
 
