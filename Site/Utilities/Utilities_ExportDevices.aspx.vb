@@ -33,6 +33,7 @@ Partial Class Utilities_ExportDevices
             dt.Rows.Add(dr)
 
             If objErr.Message <> "" Then
+                ClientScript.RegisterStartupScript(Me.GetType(), "LocationError", "alert('Locations could not be loaded.');", True)
             Else
                 drpLocation.DataTextField = "Code"
                 drpLocation.DataValueField = "Id"
@@ -47,6 +48,10 @@ Partial Class Utilities_ExportDevices
         Dim ObjErr As New ErrorObj
         Dim UserView As New DataView
         DeviceManagement.GetDevices(UserView, drpLocation.SelectedValue, CType(Session("LoginUser"), User).Location, CStr(CType(Session("LoginUser"), User).UserId), ObjErr)
+        If ObjErr.Message <> "" Then
+            ClientScript.RegisterStartupScript(Me.GetType(), "ExportError", "alert('Devices could not be loaded.');", True)
+            Exit Sub
+        End If
         Dim strCSV As String = "Device Name,Serial Number,Direction,Timezone,Location,Activation Code,Is Attendance Device" & vbNewLine
         For Each row As Object In UserView.Table.Rows
             ' Direction is wrapped in quotes so a comma inside it stays in one column; the other
