@@ -47,7 +47,7 @@ Partial Class Visitor_VisitorCards
                 drpLocation.DataBind()
             End If
             drpBaseLocation.SelectedValue = "0"
-            If Not Request.QueryString("Location") Is Nothing Then
+            If Not Request.QueryString("Location") Is Nothing AndAlso Not drpLocation.Items.FindByValue(Request.QueryString("Location")) Is Nothing Then
                 drpLocation.SelectedValue = Request.QueryString("Location")
             Else
                 drpLocation.SelectedValue = "0"
@@ -159,6 +159,9 @@ Partial Class Visitor_VisitorCards
         strMode = "Updated"
         If VisitorCard.Id = 0 Then
             strMode = "Added"
+        ElseIf Not CType(Session("LoginUser"), User).PermissionList.Contains("EditVisitorCards") Then
+            e.Record("Error") = "No Permission."
+            Exit Sub
         End If
 
         VisitorCardManagement.AddUpdateVisitorCard(VisitorCard, False, CType(Session("LoginUser"), User).Location, CType(Session("LoginUser"), User).UserId, _ErrorObj)
@@ -186,6 +189,10 @@ Partial Class Visitor_VisitorCards
 
     Public Sub DeleteRecord(ByVal sender As Object, ByVal e As Obout.Grid.GridRecordEventArgs)
         Dim _ErrorObj As New ErrorObj
+        If Not CType(Session("LoginUser"), User).PermissionList.Contains("DeleteVisitorCards") Then
+            e.Record("Error") = "No Permission."
+            Exit Sub
+        End If
         Dim intID As Integer = Hdn_Id.Value
         VisitorCardManagement.DeleteVisitorCard(intID, CType(Session("LoginUser"), User).Location, CType(Session("LoginUser"), User).UserId, _ErrorObj, False)
         If _ErrorObj.Message <> "" Then
