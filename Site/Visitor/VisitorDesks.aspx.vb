@@ -139,6 +139,9 @@ Public Class Visitor_VisitorDesks
         Action = "Updated"
         If VisitorDesk.Id = 0 Then
             Action = "Added"
+        ElseIf CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("EditVisitorDesks") = False Then
+            e.Record("Error") = "No Permission."
+            Exit Sub
         End If
         eBioServerLibrary.Manage.VisitorDeskManagement.AddUpdateVisitorDesk(VisitorDesk, Error_Desc)
 
@@ -152,6 +155,10 @@ Public Class Visitor_VisitorDesks
     Sub DeleteRecord(ByVal sender As Object, ByVal e As Obout.Grid.GridRecordEventArgs)
         Dim Error_Desc As New eBioServerLibrary.Data.Common.ErrorObj
         Dim DeskId As Integer
+        If CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("DeleteVisitorDesks") = False Then
+            e.Record("Error") = "No Permission."
+            Exit Sub
+        End If
         DeskId = Hdn_Id.Value
         eBioServerLibrary.Manage.VisitorDeskManagement.DeleteVisitorDesk(DeskId, CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).Location, Error_Desc)
         If Error_Desc.Message <> "" Then
