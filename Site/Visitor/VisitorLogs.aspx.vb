@@ -60,7 +60,7 @@ Partial Class Visitor_VisitorLogs
             If Not (Request.QueryString("Year") Is Nothing) Then
                 txtYear.Text = Request.QueryString("Year")
             End If
-            If Not (Request.QueryString("Location") Is Nothing) Then
+            If Not (Request.QueryString("Location") Is Nothing) AndAlso Not (drpLocation.Items.FindByValue(Request.QueryString("Location")) Is Nothing) Then
                 drpLocation.SelectedValue = Request.QueryString("Location")
             Else
                 drpLocation.SelectedValue = "0"
