@@ -125,8 +125,8 @@ Partial Class ess_Attendance
 
                 Dim strRow As String
                 strRow = "<tr>"
-                strRow += "<td  style='text-align:left;'>" & dr("EmployeeCode").Replace(" ", "&nbsp;") & "</td>"
-                strRow += ("<td>" & e.EmployeeName & "</td>").Replace(" ", "&nbsp;")
+                strRow += "<td  style='text-align:left;'>" & Server.HtmlEncode(dr("EmployeeCode").ToString()).Replace(" ", "&nbsp;") & "</td>"
+                strRow += ("<td>" & Server.HtmlEncode(e.EmployeeName) & "</td>").Replace(" ", "&nbsp;")
 
                 strRow += "<td>" & drAtn("Shift").ToString.Replace(" ", "").Replace("-", "&minus;") & "</td>"
                 strRow += "<td>" & drAtn("InTime").ToString & "&minus;" & drAtn("OutTime").ToString & "</td>"
