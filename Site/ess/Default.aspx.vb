@@ -40,7 +40,7 @@ Public Class ess_Default
         ' Quote characters are removed before the check and the lookup, so a code made only of
         ' quotes counts as empty.
         If txtEmployeeCode.Text.Replace("'", "") = "" Or txtEmployeeCode.Text.Replace("'", "").Trim() = " " Then ErrorFlag = True
-        If txtPassword.Text = "" Or txtEmployeeCode.Text.Trim() = " " Then ErrorFlag = True
+        If txtPassword.Text = "" Or txtPassword.Text.Trim() = "" Then ErrorFlag = True
         If Not ErrorFlag Then
             Dim EmployeeName As String = ""
             Dim EmployeeId As String = ""
