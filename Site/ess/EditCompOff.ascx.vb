@@ -38,7 +38,7 @@ Partial Class ess_EditCompOff
                 txt_Remarks.Visible = True
                 ltlRemarks.Visible = False
             Else
-                ltlApprovedBy.Text = IIf(IsDBNull(LeaveDetailsDataTable.Rows(0).Item("ApprovedBy")), "", LeaveDetailsDataTable.Rows(0).Item("ApprovedBy"))
+                ltlApprovedBy.Text = Server.HtmlEncode(Convert.ToString(LeaveDetailsDataTable.Rows(0).Item("ApprovedBy")))
                 ltlApprovedDate.Text = CDate(LeaveDetailsDataTable.Rows(0).Item("ApprovedDate")).ToString("dd MMM yyyy", CultureInfo.InvariantCulture)
                 btnApprove.Visible = False
                 btnReject.Visible = False
