@@ -14,7 +14,7 @@ Partial Class ess_Header
     End Property
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        ltlName.Text = Session("EmployeeName")
+        ltlName.Text = Server.HtmlEncode(Convert.ToString(Session("EmployeeName")))
         Dim empId As String = Session("EmployeeId")
         Dim objErr As New eBioServerLibrary.Data.Common.ErrorObj
         Dim totalLeaves, totalCompOffs, totalOutDuties As Integer
