@@ -37,11 +37,11 @@ Public Class ess_OutDuties
             ddlYears.SelectedValue = currentYear
 
             ' Status and Year come back from the View and Apply links so the earlier filters are
-            ' restored; each value must match an item in its list, or the assignment throws.
-            If Request.QueryString("Status") IsNot Nothing Then
+            ' restored; a value that matches no item in its list is ignored.
+            If Request.QueryString("Status") IsNot Nothing AndAlso ddlStatus.Items.FindByValue(Request.QueryString("Status").ToString()) IsNot Nothing Then
                 ddlStatus.SelectedValue = Request.QueryString("Status").ToString()
             End If
-            If Request.QueryString("Year") IsNot Nothing Then
+            If Request.QueryString("Year") IsNot Nothing AndAlso ddlYears.Items.FindByValue(Request.QueryString("Year").ToString()) IsNot Nothing Then
                 ddlYears.SelectedValue = Request.QueryString("Year").ToString()
             End If
             DisplayLogs()
