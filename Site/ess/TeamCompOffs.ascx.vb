@@ -32,8 +32,8 @@ Partial Class ess_TeamCompOffs
 
             ddlYears.SelectedValue = year
 
-            If Not Request.QueryString("Status") Is Nothing Then ddlStatus.SelectedValue = Request.QueryString("Status").ToString
-            If Not Request.QueryString("Year") Is Nothing Then ddlYears.SelectedValue = Request.QueryString("Year").ToString
+            If Not Request.QueryString("Status") Is Nothing AndAlso Not ddlStatus.Items.FindByValue(Request.QueryString("Status").ToString) Is Nothing Then ddlStatus.SelectedValue = Request.QueryString("Status").ToString
+            If Not Request.QueryString("Year") Is Nothing AndAlso Not ddlYears.Items.FindByValue(Request.QueryString("Year").ToString) Is Nothing Then ddlYears.SelectedValue = Request.QueryString("Year").ToString
             DisplayLogs()
         End If
        
