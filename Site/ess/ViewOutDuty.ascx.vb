@@ -22,14 +22,14 @@ Partial Class ess_ViewOutDuty
             ltlFromDate.Text = CDate(dt.Rows(0)("Date")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
             ltlAppliedDate.Text = CDate(dt.Rows(0)("AppliedDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
             ltlStatus.Text = dt.Rows(0)("Status")
-            ltlRemarks.Text = dt.Rows(0)("Remarks")
-            ltlDuration.Text = dt.Rows(0)("Duration")
+            ltlRemarks.Text = Server.HtmlEncode(dt.Rows(0)("Remarks").ToString())
+            ltlDuration.Text = Server.HtmlEncode(dt.Rows(0)("Duration").ToString())
             If ltlStatus.Text = "Pending" Then
                 ltlApprovedBy.Text = ""
                 ltlApprovedDate.Text = ""
                 btnDelete.Visible = True
             Else
-                ltlApprovedBy.Text = IIf(IsDBNull(dt.Rows(0)("ApprovedBy")), "", dt.Rows(0)("ApprovedBy"))
+                ltlApprovedBy.Text = Server.HtmlEncode(dt.Rows(0)("ApprovedBy").ToString())
                 ltlApprovedDate.Text = CDate(dt.Rows(0)("ApprovedDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 btnDelete.Visible = False
             End If
