@@ -27,10 +27,10 @@ Partial Class ess_CompOffs
             ddlYears.Items.Add(New ListItem(CurrentYear, CurrentYear))
             ddlYears.Items.Add(New ListItem(CurrentYear + 1, CurrentYear + 1))
             ddlYears.SelectedValue = CurrentYear
-            If Request.QueryString("Status") IsNot Nothing Then
+            If Request.QueryString("Status") IsNot Nothing AndAlso ddlStatus.Items.FindByValue(Request.QueryString("Status").ToString()) IsNot Nothing Then
                 ddlStatus.SelectedValue = Request.QueryString("Status").ToString()
             End If
-            If Request.QueryString("Year") IsNot Nothing Then
+            If Request.QueryString("Year") IsNot Nothing AndAlso ddlYears.Items.FindByValue(Request.QueryString("Year").ToString()) IsNot Nothing Then
                 ddlYears.SelectedValue = Request.QueryString("Year").ToString()
             End If
 
