@@ -47,13 +47,17 @@ Public Class ess_EditLeave
             Dim _ErrorObj As New ErrorObj
             Dim _Table As New DataTable
             LeaveManagement.GetLeaveById(_Id, _Table, _ErrorObj)
+            If _ErrorObj.Message <> "" OrElse _Table.Rows.Count = 0 Then
+                lblError.Text = _ErrorObj.Message
+                Exit Sub
+            End If
             ltlFromDate.Text = CDate(_Table.Rows(0)("FromDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
             ltlToDate.Text = CDate(_Table.Rows(0)("ToDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
             ltlAppliedDate.Text = CDate(_Table.Rows(0)("AppliedDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
             ltlStatus.Text = _Table.Rows(0)("Status")
             ltlLeaveType.Text = _Table.Rows(0)("LeaveType")
             txt_Remarks.Text = _Table.Rows(0)("Remarks")
-            ltlRemarks.Text = _Table.Rows(0)("Remarks")
+            ltlRemarks.Text = Server.HtmlEncode(_Table.Rows(0)("Remarks").ToString())
             ltlDuration.Text = _Table.Rows(0)("Duration")
             If ltlStatus.Text = "Pending" Then
                 ltlApprovedBy.Text = ""
@@ -63,7 +67,7 @@ Public Class ess_EditLeave
                 txt_Remarks.Visible = True
                 ltlRemarks.Visible = False
             Else
-                ltlApprovedBy.Text = IIf(IsDBNull(_Table.Rows(0)("ApprovedBy")), "", (_Table.Rows(0)("ApprovedBy")))
+                ltlApprovedBy.Text = Server.HtmlEncode(_Table.Rows(0)("ApprovedBy").ToString())
                 ltlApprovedDate.Text = CDate(_Table.Rows(0)("ApprovedDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 btnApprove.Visible = False
                 btnReject.Visible = False
@@ -96,6 +100,10 @@ Public Class ess_EditLeave
         _Leave.Id = _Id
         _Table = New DataTable
         LeaveManagement.GetLeaveById(_Id, _Table, _ErrorObj)
+        If _ErrorObj.Message <> "" OrElse _Table.Rows.Count = 0 Then
+            lblError.Text = _ErrorObj.Message
+            Exit Sub
+        End If
         _Leave.EmployeeCode = _Table.Rows(0)("EmployeeCode")
         _Leave.Duration = _Table.Rows(0)("Duration")
         _Leave.FromDate = CDate(_Table.Rows(0)("FromDate")).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
