@@ -42,11 +42,15 @@ Public Class ess_EditOutDuty
             Dim Err As New Data.Common.ErrorObj
 
             OutDutyManagement.GetOutDutyById(Id, dt, Err)
+            If Err.Message <> "" OrElse dt.Rows.Count = 0 Then
+                lblError.Text = Err.Message
+                Exit Sub
+            End If
             ltlFromDate.Text = CDate(dt.Rows(0)("Date")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
             ltlAppliedDate.Text = CDate(dt.Rows(0)("AppliedDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
             ltlStatus.Text = dt.Rows(0)("Status")
             ltlRemarks.Text = Server.HtmlEncode(CStr(dt.Rows(0)("Remarks")))
-            ltlDuration.Text = dt.Rows(0)("Duration")
+            ltlDuration.Text = Server.HtmlEncode(CStr(dt.Rows(0)("Duration")))
             txt_Remarks.Text = dt.Rows(0)("Remarks")
 
             If ltlStatus.Text = "Pending" Then
@@ -57,7 +61,7 @@ Public Class ess_EditOutDuty
                 txt_Remarks.Visible = True
                 ltlRemarks.Visible = False
             Else
-                ltlApprovedBy.Text = IIf(IsDBNull(dt.Rows(0)("ApprovedBy")), "", dt.Rows(0)("ApprovedBy"))
+                ltlApprovedBy.Text = Server.HtmlEncode(dt.Rows(0)("ApprovedBy").ToString())
                 ltlApprovedDate.Text = CDate(dt.Rows(0)("ApprovedDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 btnApprove.Visible = False
                 btnReject.Visible = False
@@ -87,6 +91,10 @@ Public Class ess_EditOutDuty
 
         Dim dt As New DataTable
         OutDutyManagement.GetOutDutyById(Id, dt, Err)
+        If Err.Message <> "" OrElse dt.Rows.Count = 0 Then
+            lblError.Text = Err.Message
+            Exit Sub
+        End If
         entity.EmployeeCode = dt.Rows(0)("EmployeeCode")
         entity.Duration = dt.Rows(0)("Duration")
         entity.OutDutyDate = CDate(dt.Rows(0)("Date")).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
