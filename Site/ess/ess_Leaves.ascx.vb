@@ -25,10 +25,10 @@ Partial Public Class ess_Leaves
             ddlYears.SelectedValue = intYear
             ' Status and Year in the query string restore the filters carried by the View and
             ' Apply links; the year list must already be filled for Year to match.
-            If Request.QueryString("Status") IsNot Nothing Then
+            If Request.QueryString("Status") IsNot Nothing AndAlso ddlStatus.Items.FindByValue(Request.QueryString("Status").ToString) IsNot Nothing Then
                 ddlStatus.SelectedValue = Request.QueryString("Status").ToString
             End If
-            If Request.QueryString("Year") IsNot Nothing Then
+            If Request.QueryString("Year") IsNot Nothing AndAlso ddlYears.Items.FindByValue(Request.QueryString("Year").ToString) IsNot Nothing Then
                 ddlYears.SelectedValue = Request.QueryString("Year").ToString
             End If
             DisplayLogs()
