@@ -21,11 +21,11 @@ Partial Class ess_TeamLeaves
             ddlYears.Items.Add(New Web.UI.WebControls.ListItem(currentYear + 1, currentYear + 1))
             ddlYears.SelectedValue = currentYear
 
-            If Not Request.QueryString("Status") Is Nothing Then
+            If Not Request.QueryString("Status") Is Nothing AndAlso Not ddlStatus.Items.FindByValue(Request.QueryString("Status").ToString) Is Nothing Then
                 ddlStatus.SelectedValue = Request.QueryString("Status").ToString
             End If
 
-            If Not Request.QueryString("Year") Is Nothing Then
+            If Not Request.QueryString("Year") Is Nothing AndAlso Not ddlYears.Items.FindByValue(Request.QueryString("Year").ToString) Is Nothing Then
                 ddlYears.SelectedValue = Request.QueryString("Year").ToString
             End If
 
@@ -52,8 +52,8 @@ Partial Class ess_TeamLeaves
             Dim sRow As String = "<tr>"
             sRow &= "<td style='text-align:left;'>" & CDate(drEmp("FromDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture).Replace(" ", "&nbsp;") & "</td>"
 
-            sRow &= "<td >" & drEmp("EmployeeCode").ToString.Replace(" ", "&nbsp;") & "</td>"
-            sRow &= "<td >" & drEmp("EmployeeName") & "</td>"
+            sRow &= "<td >" & Server.HtmlEncode(drEmp("EmployeeCode").ToString).Replace(" ", "&nbsp;") & "</td>"
+            sRow &= "<td >" & Server.HtmlEncode(drEmp("EmployeeName").ToString) & "</td>"
 
             sRow &= ("<td>" & (CDate(drEmp("ToDate")) - CDate(drEmp("FromDate"))).Days + 1 & "</td>").Replace(" ", "&nbsp;")
             sRow &= "<td>" & (sHalfOrFull & drEmp("LeaveType").ToString.Replace(" ", "&nbsp;") & "</td>").Replace(" ", "&nbsp;")
