@@ -51,10 +51,10 @@ Partial Class ess_TeamOutDuties
 
             Dim sRow As String = "<tr>"
             sRow &= "<td style='text-align:left;'>" & CDate(drEmp("Date")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture).Replace(" ", "&nbsp;") & "</td>"
-            sRow &= "<td >" & drEmp("EmployeeCode").ToString.Replace(" ", "&nbsp;") & "</td>"
-            sRow &= "<td >" & drEmp("EmployeeName") & "</td>"
+            sRow &= "<td >" & Server.HtmlEncode(drEmp("EmployeeCode").ToString).Replace(" ", "&nbsp;") & "</td>"
+            sRow &= "<td >" & Server.HtmlEncode(drEmp("EmployeeName").ToString) & "</td>"
 
-            sRow &= "<td>" & (sHalfOrFull & drEmp("Duration").ToString.Replace(" ", "&nbsp;") & "</td>").Replace(" ", "&nbsp;")
+            sRow &= "<td>" & (sHalfOrFull & Server.HtmlEncode(drEmp("Duration").ToString).Replace(" ", "&nbsp;") & "</td>").Replace(" ", "&nbsp;")
             sRow &= "<td>" & drEmp("Status").ToString.Replace("Approved", sApprovedIcon).Replace("Rejected", sRejectedIcon).Replace("Pending", sPendingIcon) & "</td>"
             sRow &= "<td><a  class='card-link' href='?Page=EditOutDuty&Status=" & ddlStatus.SelectedValue & "&Year=" & ddlYears.SelectedValue & "&" & urlparams & "' style='display:inline-block;'>View</a></td>"
 
