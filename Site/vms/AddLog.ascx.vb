@@ -101,8 +101,11 @@ Partial Class vms_AddLog
         VisitorLogId = eBioServerLibrary.Utilities.URLEncodeDecode.GetQueryString(eBioServerLibrary.Utilities.URLEncodeDecode.Decode(Request.QueryString("Id")), "id")
         Dim tb As New DataTable
         eBioServerLibrary.Manage.VisitorLogsManagement.GetVisitorLogDetails(VisitorLogId, tb)
+        If tb.Rows.Count = 0 Then
+            lblError.Text = "Visitor Log not found."
+            Exit Sub
+        End If
 
-        ' Assumes the lookup returned at least one row; an empty table throws here.
         txtCompany.Text = tb.Rows(0)("Company")
         txtContactNumber.Text = tb.Rows(0)("ContactNumber")
         txtDesignation.Text = tb.Rows(0)("Designation")
