@@ -105,6 +105,7 @@ Public Class frmDevices
         objfrmDevice.drpDeviceType.Text = "Non AI"
         LoadLocations(objfrmDevice)
         objfrmDevice.ShowDialog()
+        objfrmDevice.Dispose()
         PopulateDataGrid()
     End Sub
 
@@ -190,6 +191,7 @@ Public Class frmDevices
 
 
         objfrmDevice.ShowDialog()
+        objfrmDevice.Dispose()
         PopulateDataGrid()
 
         ' After refreshing, the device with the same Id is reselected.
