@@ -22,6 +22,10 @@ Public Class frmEmployees
         Dim errObj As ErrorObj = New ErrorObj
         Locations = ""
         EmployeeManagement.GetEmployeeDetailsWithFilterExperession(dt, "0", "", "", errObj, " asc")
+        If errObj.Message <> "" Then
+            MessageBox.Show(errObj.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         Dg_Employees.AutoGenerateColumns = False
 
         ' Single quotes are stripped because they would end the string literal in the filter
@@ -80,6 +84,7 @@ Public Class frmEmployees
         objfrmEmployee.txtExpiryFrom.Text = "2000-01-01"
         objfrmEmployee.txtExpiryTo.Text = "3000-01-01"
         objfrmEmployee.ShowDialog()
+        objfrmEmployee.Dispose()
         PopulateDataGrid()
     End Sub
 
@@ -202,6 +207,7 @@ Public Class frmEmployees
             i = i + 1
         End While
         objfrmEmployee.ShowDialog()
+        objfrmEmployee.Dispose()
         PopulateDataGrid()
         Dim nTempRowIndex As Int32
         Dim row As DataGridViewRow
