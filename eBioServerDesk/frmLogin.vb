@@ -27,6 +27,7 @@ Public Class frmLogin
     Private Sub lnk_DatabaseSettings_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnk_DatabaseSettings.LinkClicked
         Dim dlg As New frmDatabaseSettings
         dlg.ShowDialog()
+        dlg.Dispose()
     End Sub
 
     Private Sub frmLogin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
