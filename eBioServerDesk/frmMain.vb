@@ -63,6 +63,7 @@ Public Class frmMain
         Dim Child As New frmPassword
         Child.Owner = Me
         Child.ShowDialog()
+        Child.Dispose()
     End Sub
 
     Private Sub LocationsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocationsToolStripMenuItem.Click
@@ -70,6 +71,7 @@ Public Class frmMain
         ' Modal and owned, so it blocks the main window until it closes.
         Child.Owner = Me
         Child.ShowDialog()
+        Child.Dispose()
     End Sub
 
     Private Sub EmployeesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmployeesToolStripMenuItem.Click
