@@ -28,9 +28,10 @@ Public Class frmPunchLogs
         End If
 
         ' CopyToDataTable throws on an empty row set, so the match count is checked first. Quotes
-        ' are stripped because they would end the Select string literal.
-        If Tb.Select("EmployeeCode like '%" + txtCode.Text.Replace("'", "") + "%' and DeviceName like '%" + txtDeviceName.Text.Replace("'", "") + "%' and Location like '%" + txtLocation.Text.Replace("'", "") + "%'", "LogDate Desc").Length > 0 Then
-            Dim dtFiltered As DataTable = Tb.Select("EmployeeCode like '%" + txtCode.Text.Replace("'", "") + "%' and DeviceName like '%" + txtDeviceName.Text.Replace("'", "") + "%' and Location like '%" + txtLocation.Text.Replace("'", "") + "%'", "LogDate Desc").CopyToDataTable()
+        ' are stripped because they would end the Select string literal, and wildcard and
+        ' bracket characters are enclosed in brackets.
+        If Tb.Select("EmployeeCode like '%" + EscapeLikeValue(txtCode.Text.Replace("'", "")) + "%' and DeviceName like '%" + EscapeLikeValue(txtDeviceName.Text.Replace("'", "")) + "%' and Location like '%" + EscapeLikeValue(txtLocation.Text.Replace("'", "")) + "%'", "LogDate Desc").Length > 0 Then
+            Dim dtFiltered As DataTable = Tb.Select("EmployeeCode like '%" + EscapeLikeValue(txtCode.Text.Replace("'", "")) + "%' and DeviceName like '%" + EscapeLikeValue(txtDeviceName.Text.Replace("'", "")) + "%' and Location like '%" + EscapeLikeValue(txtLocation.Text.Replace("'", "")) + "%'", "LogDate Desc").CopyToDataTable()
 
             ' Populate Direction column with Device Direction
             For Each row As DataRow In dtFiltered.Rows
@@ -48,6 +49,10 @@ Public Class frmPunchLogs
         End If
 
     End Sub
+
+    Private Function EscapeLikeValue(value As String) As String
+        Return System.Text.RegularExpressions.Regex.Replace(value, "[\[\]*%]", "[$0]")
+    End Function
 
     Private Sub frmPunchLogs_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         drpFromDate.Text = Now.Day
