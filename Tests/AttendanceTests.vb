@@ -157,6 +157,7 @@ Public Class AttendanceTests
         Assert.Equal("Invalid Date " & year & "-02-31.", add("AT Bad", "0", "02", "31"))
         Dim list = Rows(b.Get("Attendance/Holidays.aspx?Location=" & north & "&Year=" & year), "Dg_Holidays")
         Assert.Equal({"AT New Year", "AT North Fair"}, list.Select(Function(r) r(1)).Where(Function(n) n.StartsWith("AT ")).ToArray())
+        Assert.Contains("AT New Year", Rows(b.Get("Attendance/Holidays.aspx?Location=999999&Year=abc"), "Dg_Holidays").Select(Function(r) r(1)))
         Dim id As String = CStr(DatabaseConnection.Scalar("SELECT Id FROM holidays WHERE Name = 'AT North Fair'"))
         Assert.Equal("Holiday Updated Successfully.", b.GridCommand("Dg_Holidays", "update", New Dictionary(Of String, String) From {
             {"Hdn_Id", id}, {"txt_Name", "AT North Festival"}, {"drpBaseLocation", north}, {"drpYear", year}, {"drpMonth", "03"}, {"drpDay", "16"}}))

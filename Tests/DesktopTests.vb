@@ -254,6 +254,9 @@ Public Class DesktopTests
         Ctl(employees, "txtName").Text = "Nobody"
         Handle(employees, "Button1_Click")
         Assert.Equal(0, grid.Rows.Count)
+        Ctl(employees, "txtName").Text = "Tester [Two]*"
+        Handle(employees, "Button1_Click")
+        Assert.Equal(0, grid.Rows.Count)
 
         Ctl(employees, "txtName").Text = ""
         Handle(employees, "Button1_Click")
@@ -286,6 +289,10 @@ Public Class DesktopTests
             Assert.Equal(today, grid.Rows(0).Cells("LogDate").Value)
             Assert.Equal("Log Tester", grid.Rows(0).Cells("EmployeeName").Value)
             Assert.Equal("INOUT", grid.Rows(0).Cells("Direction").Value)
+            Ctl(logs, "txtCode").Text = "DT*E9"
+            Handle(logs, "Button1_Click")
+            Assert.Equal(0, grid.Rows.Count)
+            Ctl(logs, "txtCode").Text = "DT-E9"
 
             Ctl(logs, "drpFromDate").Text = lastYear.Day.ToString()
             Ctl(logs, "drpToDate").Text = lastYear.Day.ToString()

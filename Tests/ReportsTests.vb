@@ -66,7 +66,7 @@ Public Class ReportsTests
         If values IsNot Nothing Then values("drpLocation") = If(values.ContainsKey("drpLocation"), values("drpLocation"), Location)
         Dim result As WebPage = b.Post("btnOk", values)
         For i As Integer = 1 To 150
-            If result.Text("Lbl_InvalidError") <> "" OrElse result.Text("Label1") = "Report Generated Successfully." Then Exit For
+            If result.Text("Lbl_InvalidError") <> "" OrElse result.Text("Label1").StartsWith("Report ") Then Exit For
             Threading.Thread.Sleep(200)
             result = b.Post("", New Dictionary(Of String, String) From {{"__EVENTTARGET", "Timer1"}, {"__EVENTARGUMENT", ""}})
         Next
@@ -227,6 +227,14 @@ Public Class ReportsTests
         Dim slip = ReportRows(report, "PayslipDataSet").Single()
         Assert.Equal({"Employee Code: RPT1", "Net Salary: 4400", "5000", "600", "RPT PF"}, {slip("EmployeeCode"), slip("NetSalary"), slip("TotalAdditions"), slip("TotalDeductions"), slip("DeductionsText").Trim()})
         Assert.Contains("Payslip of RPT Mar 2025", report.Html)
+
+        ' A cycle deleted after the page listed it ends the run with a message instead of polling on.
+        DatabaseConnection.Execute("INSERT INTO paycycles (Name, FromDate, ToDate, PayDate) VALUES ('RPT Gone', '2025-04-01', '2025-04-30', '2025-04-30')")
+        Dim gone As String = CStr(DatabaseConnection.Scalar("SELECT MAX(Id) FROM paycycles WHERE Name = 'RPT Gone'"))
+        b.Get("Reports/Payslips.aspx")
+        b.Post("", New Dictionary(Of String, String) From {{"__EVENTTARGET", "ddlFromYears"}, {"ddlFromYears", "2025"}})
+        DatabaseConnection.Execute("DELETE FROM paycycles WHERE Id = @p0", gone)
+        Assert.Equal("Report could not be generated.", Run("Payslips.aspx", New Dictionary(Of String, String) From {{"ddlFromYears", "2025"}, {"ddlPayCycle", gone}}, b, False).Text("Label1"))
     End Sub
 
     <Fact>

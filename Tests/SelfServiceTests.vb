@@ -156,6 +156,8 @@ Public Class SelfServiceTests
         Click(b, "btnDelete")
         Assert.Equal("Leave Deleted Successfully.", Inner(b, "lblSuccess"))
         Assert.Equal(0, CInt(DatabaseConnection.Scalar("SELECT COUNT(*) FROM leaves WHERE EmployeeCode = 'SSFE'")))
+        b.Get("ess/Main.aspx" & b.Current.Url.Query)
+        Assert.Equal("Leave not found.", Inner(b, "lblError"))
     End Sub
 
     <Fact>

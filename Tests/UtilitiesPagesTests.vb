@@ -211,6 +211,9 @@ Public Class UtilitiesPagesTests
         Assert.Equal("Line 2 - Invalid Leave Limit Value", Result(Upload(b, "EmployeeCode,EmployeeName," & types(0) & vbCrLf & "UPL1,Lee Up,2.25" & vbCrLf)))
         b.Get("Utilities/ImportLeaveLimits.aspx?Year=" & y)
         Assert.Equal("Imported Successfully", Result(Upload(b, "EmployeeCode,EmployeeName," & types(0) & vbCrLf & "UPL1,Lee Up,2.5" & vbCrLf)))
+        ' An old bookmark's year is ignored, and a half day written 2.50 is a half day.
+        b.Get("Utilities/ImportLeaveLimits.aspx?Year=1990")
+        Assert.Equal("Imported Successfully", Result(Upload(b, "EmployeeCode,EmployeeName," & types(0) & vbCrLf & "UPL1,Lee Up,2.50" & vbCrLf)))
 
         b.Get("Utilities/ExportLeaveLimits.aspx?Year=" & y)
         Dim csv As String = b.Post("btn_OK", V("drpLocation", CStr(DatabaseConnection.Scalar("SELECT Id FROM locations WHERE Code = 'UPL-HQ'")))).Html

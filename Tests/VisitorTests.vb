@@ -244,6 +244,12 @@ Public Class VisitorTests
         page = d.Browser.Post(Field(page, "BtnGo"), New Dictionary(Of String, String) From {{Field(page, "ddlDays"), "31"}, {Field(page, "ddlMonths"), "02"}})
         Assert.Equal("Invalid Date", Inner(page, "lblError"))
         Assert.Equal("0", page.Text("vmsIN"))
+
+        AddLog(d, "Old " & d.Login, "IN", day.AddYears(-3))
+        page = d.Browser.Get("vms/Main.aspx?Page=Dashboard&Day=05&Month=01&Year=" & (ThisYear - 3))
+        Assert.Contains("Old " & d.Login, page.Text("vmsLogs"))
+        page = d.Browser.Get("vms/Main.aspx" & WebUtility.HtmlDecode(Regex.Match(page.Html, "href='(\?Page=AddEditLog[^']*)'").Groups(1).Value))
+        Assert.Matches("<option selected=""selected"" value=""" & (ThisYear - 3) & """", Regex.Match(page.Html, "_ddlFromYears"".*?</select>", RegexOptions.Singleline).Value)
     End Sub
 
     <Fact>

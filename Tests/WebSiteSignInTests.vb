@@ -19,6 +19,9 @@ Public Class WebSiteSignInTests
         Assert.Equal("Error:-Please Enter Login Name.", browser.SignIn("", "admin").Text("lbl_InValidError"))
         Assert.Equal("Can't Login, Invalid UserName or Password.", browser.SignIn("admin", "wrong").Text("lbl_InValidError"))
         Assert.Equal("InValid code", browser.SignIn("admin", "admin", "nope").Text("lbl_InValidError"))
+        browser.Get("Default.aspx")
+        Assert.Equal("Can't Login, Invalid UserName or Password.", browser.Post("Btn_Ok", New Dictionary(Of String, String) From {
+            {"txt_LoginName", "admin"}, {"Txt_Password", "admin"}, {"txtCaptcha", browser.Current.Text("Captcha1")}}).Text("lbl_InValidError"))
         Assert.Null(browser.Cookie("AuthToken"))
     End Sub
 
