@@ -19,7 +19,7 @@ Partial Class Manage_DeviceVisitors
         If (Session("LoginUser") Is Nothing) Then
             Return
         End If
-        If Not CType((CType(Session("LoginUser"), Data.Admin.User)).PermissionList, List(Of String)).Contains("DeviceVisitors") Then
+        If Not CType(Session("LoginUser"), Data.Admin.User).PermissionList.Contains("DeviceVisitors") Then
             Response.Redirect("~/UserPermissions.aspx")
             Return
         End If

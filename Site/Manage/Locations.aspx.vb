@@ -24,10 +24,10 @@ Partial Class Manage_Locations
 
     End Sub
     Public Sub CheckPermission()
-        If Not CType((CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User)).PermissionList, List(Of String)).Contains("ViewLocations") Then
+        If Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("ViewLocations") Then
             Response.Redirect("~/UserPermissions.aspx")
         Else
-            If Not CType((CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User)).PermissionList, List(Of String)).Contains("EditLocations") Then
+            If Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("EditLocations") Then
                 For icount = 0 To Dg_List.Columns.Count - 1 Step 1
 
                     If Dg_List.Columns(icount).HeaderText = "Edit" Then
@@ -39,7 +39,7 @@ Partial Class Manage_Locations
                 Next
 
             End If
-            If Not CType((CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User)).PermissionList, List(Of String)).Contains("DeleteLocations") Then
+            If Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("DeleteLocations") Then
                 For icount = 0 To Dg_List.Columns.Count - 1 Step 1
 
                     If Dg_List.Columns(icount).HeaderText = "Delete" Then
@@ -92,7 +92,7 @@ Partial Class Manage_Locations
 
         If _Location.Id = 0 Then
             s = "Added"
-        ElseIf Not CType((CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User)).PermissionList, List(Of String)).Contains("EditLocations") Then
+        ElseIf Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("EditLocations") Then
             e.Record("Error") = "No Permission."
             Return
         End If
@@ -119,7 +119,7 @@ Partial Class Manage_Locations
 
         _Id = Hdn_Id.Value
 
-        If Not CType((CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User)).PermissionList, List(Of String)).Contains("DeleteLocations") Then
+        If Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("DeleteLocations") Then
             e.Record("Error") = "No Permission."
             Return
         End If

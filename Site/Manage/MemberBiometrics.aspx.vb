@@ -179,7 +179,7 @@ Partial Class Manage_MemberBiometrics
     End Sub
 
     Public Sub CheckPermission()
-        If Not CType((CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User)).PermissionList, List(Of String)).Contains("EmployeeBiometrics") Then
+        If Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("EmployeeBiometrics") Then
             Response.Redirect("~/UserPermissions.aspx")
         End If
 

@@ -2,7 +2,7 @@ Namespace Data.Admin
     ''' <summary>
     ''' The permission names of a user. The pages use User.PermissionList both as the stored text
     ''' ("Name1,Name2,...": assigned from and written back as a String) and as a List(Of String)
-    ''' (CType(..., List(Of String)).Contains(name)); this list converts from and to that text.
+    ''' (PermissionList.Contains(name)); this list converts from and to that text.
     ''' </summary>
     Public Class PermissionNames
         Inherits List(Of String)
