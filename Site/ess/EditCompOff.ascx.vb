@@ -21,7 +21,7 @@ Partial Class ess_EditCompOff
             Dim ErrorObj As New ErrorObj
             CompOffManagement.GetCompOffById(Id, LeaveDetailsDataTable, ErrorObj)
             If ErrorObj.Message <> "" OrElse LeaveDetailsDataTable.Rows.Count = 0 Then
-                lblError.Text = IIf(ErrorObj.Message <> "", ErrorObj.Message, "Comp Off not found.")
+                lblError.Text = ErrorObj.Message
                 Exit Sub
             End If
             ltlFromDate.Text = CDate(LeaveDetailsDataTable.Rows(0).Item("Date")).ToString("dd MMM yyyy", CultureInfo.InvariantCulture)
@@ -67,7 +67,7 @@ Partial Class ess_EditCompOff
         Dim CompOffDetailsById As New DataTable
         CompOffManagement.GetCompOffById(id, CompOffDetailsById, ErrorObj)
         If ErrorObj.Message <> "" OrElse CompOffDetailsById.Rows.Count = 0 Then
-            lblError.Text = IIf(ErrorObj.Message <> "", ErrorObj.Message, "Comp Off not found.")
+            lblError.Text = ErrorObj.Message
             Exit Sub
         End If
         compoffdata.EmployeeCode = CompOffDetailsById.Rows(0).Item("EmployeeCode")

@@ -27,11 +27,7 @@ Partial Class ess_ViewCompOff
             Dim objErr As New eBioServerLibrary.Data.Common.ErrorObj
             eBioServerLibrary.Manage.CompOffManagement.GetCompOffById(id, dt, objErr)
             If objErr.Message <> "" OrElse dt.Rows.Count = 0 Then
-                If objErr.Message <> "" Then
-                    lblError.Text = objErr.Message
-                Else
-                    lblError.Text = "Comp Off not found."
-                End If
+                lblError.Text = objErr.Message
                 btnDelete.Visible = False
                 Exit Sub
             End If

@@ -33,7 +33,7 @@ Partial Class ess_ViewLeave
 
                 btnDelete.Visible = True
             Else
-                ltlApprovedBy.Text = Server.HtmlEncode(Convert.ToString(IIf(IsDBNull(dt.Rows(0)("ApprovedBy")), "", dt.Rows(0)("ApprovedBy"))))
+                ltlApprovedBy.Text = Server.HtmlEncode(Convert.ToString(dt.Rows(0)("ApprovedBy")))
                 ltlApprovedDate.Text = CDate(dt.Rows(0)("ApprovedDate")).ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 btnDelete.Visible = False
             End If
