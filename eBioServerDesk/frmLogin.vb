@@ -14,6 +14,7 @@ Public Class frmLogin
         End If
         Dim lines As String() = System.IO.File.ReadAllLines(Fileurl)
         If lines(0) = txt_LoginName.Text And Utilities.Encryption64.Decrypt(lines(1), "torrania1234") = txt_password.Text Then
+            Me.DialogResult = DialogResult.OK
             Me.Close()
         Else
             MessageBox.Show("Invalid login details.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

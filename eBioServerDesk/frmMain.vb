@@ -3,8 +3,9 @@ Public Class frmMain
         Dim frmBase As New frmLogin
         frmBase.Owner = Me
         ' ShowDialog blocks Load until the login dialog closes, so the devices window opens only
-        ' afterwards.
-        frmBase.ShowDialog()
+        ' after a successful login. A login dialog closed any other way ends the program, as its
+        ' Close button does.
+        If frmBase.ShowDialog() <> DialogResult.OK Then End
 
         Dim Child As New frmDevices
         Child.MdiParent = Me
