@@ -162,6 +162,8 @@ Public Class ManagePeopleTests
             Assert.Equal({"Face", "Present"}, rows(10))
             Assert.Contains("src='data:image/png;base64, " & Convert.ToBase64String(Encoding.ASCII.GetBytes(shown.Item2)) & "'", page.Html)
             Assert.Equal(10, rows.Where(Function(r) r(1) = "Absent").Count())
+            ' With no one signed in, the page sends the browser through LogOut to the sign-in page.
+            Assert.EndsWith("/Default.aspx", New Browser(Site).Get("Manage/" & shown.Item1 & ".aspx").Url.AbsolutePath)
         Next
     End Sub
 

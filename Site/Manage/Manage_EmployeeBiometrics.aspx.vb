@@ -162,6 +162,7 @@ Public Class Manage_EmployeeBiometrics
 
     Sub CheckPermission()
         Dim CurrentUser As User = Session("LoginUser")
+        If CurrentUser Is Nothing Then Response.Redirect("~/LogOut.aspx")
         If Not CurrentUser.PermissionList.Contains("EmployeeBiometrics") Then
             Response.Redirect("~/UserPermissions.aspx")
         End If

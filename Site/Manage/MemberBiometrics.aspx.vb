@@ -179,6 +179,7 @@ Partial Class Manage_MemberBiometrics
     End Sub
 
     Public Sub CheckPermission()
+        If Session("LoginUser") Is Nothing Then Response.Redirect("~/LogOut.aspx")
         If Not CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User).PermissionList.Contains("EmployeeBiometrics") Then
             Response.Redirect("~/UserPermissions.aspx")
         End If
