@@ -66,14 +66,14 @@ Public Class Manage_Employees
         Else
             Response.Redirect("~/LogOut.aspx")
         End If
+        CheckPermission()
+
         Try
             If Not Request.Form(hidSourceID.UniqueID) = ("") Then
                 Exit Sub
             End If
         Catch ex As Exception
         End Try
-
-        CheckPermission()
 
         If Not IsPostBack Then
             Dim err As New eBioServerLibrary.Data.Common.ErrorObj

@@ -15,14 +15,14 @@ Partial Class Visitor_VisitorCards
             Response.Redirect("~/LogOut.aspx")
         End If
 
+        CheckPermission()
+
         Try
             If Not Request.Form(hidSourceID.UniqueID) = "" Then
                 Exit Sub
             End If
         Catch ex As Exception
         End Try
-
-        CheckPermission()
 
         If Not IsPostBack Then
             Dim _ErrorObj As New ErrorObj
