@@ -153,6 +153,11 @@ Public Class SelfServiceTests
         Open(b, "ViewLeave")
         Assert.Equal("22 Mar " & Y, b.Current.Text("essToDate"))
         Assert.Equal("trip", b.Current.Text("essRemarks"))
+        ' Approved by the manager while the page was open, it is no longer deleted.
+        DatabaseConnection.Execute("UPDATE leaves SET Status = 'Approved' WHERE EmployeeCode = 'SSFE'")
+        Click(b, "btnDelete")
+        Assert.Equal("Only a pending leave can be deleted.", Inner(b, "lblError"))
+        DatabaseConnection.Execute("UPDATE leaves SET Status = 'Pending' WHERE EmployeeCode = 'SSFE'")
         Click(b, "btnDelete")
         Assert.Equal("Leave Deleted Successfully.", Inner(b, "lblSuccess"))
         Assert.Equal(0, CInt(DatabaseConnection.Scalar("SELECT COUNT(*) FROM leaves WHERE EmployeeCode = 'SSFE'")))

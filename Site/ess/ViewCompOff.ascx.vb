@@ -60,7 +60,12 @@ Partial Class ess_ViewCompOff
         lblError.Text = ""
         lblSuccess.Text = ""
 
-        eBioServerLibrary.Manage.CompOffManagement.DeleteCompOff(id, objError)
+        ' Only the signed-in employee's own comp off is deleted, and only while it is still pending.
+        Dim dt As New Data.DataTable
+        eBioServerLibrary.Manage.CompOffManagement.GetCompOffById(id, dt, objError)
+        If objError.Message = "" AndAlso StrComp(Trim(Session("EmployeeCode")), dt.Rows(0)("EmployeeCode"), CompareMethod.Text) <> 0 Then objError.Message = "Comp Off not found."
+        If objError.Message = "" AndAlso dt.Rows(0)("Status") <> "Pending" Then objError.Message = "Only a pending comp off can be deleted."
+        If objError.Message = "" Then eBioServerLibrary.Manage.CompOffManagement.DeleteCompOff(id, objError)
 
         If objError.Message <> "" Then
             lblError.Text = objError.Message

@@ -48,7 +48,12 @@ Partial Class ess_ViewOutDuty
         id = URLEncodeDecode.GetQueryString(URLEncodeDecode.Decode(Request.QueryString("Id")), "id")
         lblError.Text = ""
         lblSuccess.Text = ""
-        OutDutyManagement.DeleteOutDuty(id, ErrObj)
+        ' Only the signed-in employee's own out duty is deleted, and only while it is still pending.
+        Dim dt As New DataTable
+        OutDutyManagement.GetOutDutyById(id, dt, ErrObj)
+        If ErrObj.Message = "" AndAlso StrComp(Trim(Session("EmployeeCode")), dt.Rows(0)("EmployeeCode"), CompareMethod.Text) <> 0 Then ErrObj.Message = "Out Duty not found."
+        If ErrObj.Message = "" AndAlso dt.Rows(0)("Status") <> "Pending" Then ErrObj.Message = "Only a pending out duty can be deleted."
+        If ErrObj.Message = "" Then OutDutyManagement.DeleteOutDuty(id, ErrObj)
         If ErrObj.Message <> "" Then
             lblError.Text = ErrObj.Message
         Else

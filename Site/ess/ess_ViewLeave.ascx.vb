@@ -42,12 +42,20 @@ Partial Class ess_ViewLeave
     Protected Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDelete.Click
         Dim sErrorObj As New eBioServerLibrary.Data.Common.ErrorObj
         Dim varRowId As Integer
+        If eBioServerLibrary.Utilities.URLEncodeDecode.GetQueryString(eBioServerLibrary.Utilities.URLEncodeDecode.Decode(Request.QueryString("Id")), "sessionid") <> Session.SessionID() Then
+            Response.Redirect("Default.aspx")
+        End If
         varRowId = eBioServerLibrary.Utilities.URLEncodeDecode.GetQueryString(eBioServerLibrary.Utilities.URLEncodeDecode.Decode(Request.QueryString("Id")), "id")
 
         lblError.Text = ""
         lblSuccess.Text = ""
 
-        eBioServerLibrary.Manage.LeaveManagement.DeleteLeave(varRowId, sErrorObj)
+        ' Only the signed-in employee's own leave is deleted, and only while it is still pending.
+        Dim dt As New Data.DataTable
+        eBioServerLibrary.Manage.LeaveManagement.GetLeaveById(varRowId, dt, sErrorObj)
+        If sErrorObj.Message = "" AndAlso StrComp(Trim(Session("EmployeeCode")), dt.Rows(0)("EmployeeCode"), CompareMethod.Text) <> 0 Then sErrorObj.Message = "Leave not found."
+        If sErrorObj.Message = "" AndAlso dt.Rows(0)("Status") <> "Pending" Then sErrorObj.Message = "Only a pending leave can be deleted."
+        If sErrorObj.Message = "" Then eBioServerLibrary.Manage.LeaveManagement.DeleteLeave(varRowId, sErrorObj)
 
         If sErrorObj.Message <> "" Then
             lblError.Text = sErrorObj.Message
