@@ -78,6 +78,13 @@ Public Class AdminTests
         Assert.Equal("NORTH", dt.Rows(0)("Locations"))
         Assert.Equal(north, dt.Rows(0)("LocationIds"))
         Assert.StartsWith("Login Name clerk already exists.", add("Cl3rk#pass", "1", False, True))
+        ' Clerk grants no permission it lacks itself.
+        Dim c As Browser = SignInAs("clerk", "Cl3rk#pass")
+        Dim clerkRnumb As String = c.Get("Admin/Users2.aspx").Value("rnumb")
+        Assert.StartsWith("No Permission.", c.Post("", GridPost(c.Current, "insert", New Dictionary(Of String, String) From {{"Hdn_UserId", "0"}, {"txt_Login", "clerk2"},
+            {"Hdn_Password", Encoded(clerkRnumb, "Cl3rk#pass")}, {"drpAllLocations", "0"}, {"Hdn_LocationsId", north}, {"Hdn_LocationsName", "NORTH,"},
+            {"Hdn_PermissionsId", "1,ViewUsers,DatabaseSettings"}})).Text("grid_SystemUsers"))
+        Assert.Equal("", UserId("clerk2"))
     End Sub
 
     <Fact>
