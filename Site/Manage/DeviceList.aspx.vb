@@ -666,7 +666,7 @@ Public Class Manage_DeviceList
                 Next h
             End If
         Else
-            For i As Integer = 0 To grid_Devices.Rows.Count - 1
+            For i As Integer = 0 To dtTempDevices.Rows.Count - 1
                 Dim cmd As New eBioServerLibrary.Data.Master.DeviceCommand
                 Dim dtNow As String = System.DateTime.Now.ToString("yyyy-MM-dd HH:mm")
                 Dim dtUpdate As String = "2000-01-01"
@@ -730,7 +730,7 @@ Public Class Manage_DeviceList
                 Next h
             End If
         Else
-            For i As Integer = 0 To grid_Devices.Rows.Count - 1
+            For i As Integer = 0 To dtTempDevices.Rows.Count - 1
                 Dim cmd As New eBioServerLibrary.Data.Master.DeviceCommand
                 Dim dtNow As String = System.DateTime.Now.ToString("yyyy-MM-dd HH:mm")
                 Dim dtUpdate As String = "2000-01-01"
@@ -808,7 +808,7 @@ Public Class Manage_DeviceList
                 Next h
             End If
         Else
-            For i As Integer = 0 To grid_Devices.Rows.Count - 1
+            For i As Integer = 0 To dtTempDevices.Rows.Count - 1
                 Dim cmd As New eBioServerLibrary.Data.Master.DeviceCommand
                 Dim dtNow As String = System.DateTime.Now.ToString("yyyy-MM-dd HH:mm")
                 Dim dtUpdate As String = "2000-01-01"
@@ -881,7 +881,7 @@ Public Class Manage_DeviceList
                 Next h
             End If
         Else
-            For i As Integer = 0 To grid_Devices.Rows.Count - 1
+            For i As Integer = 0 To dtTempDevices.Rows.Count - 1
                 Dim cmd As New eBioServerLibrary.Data.Master.DeviceCommand
                 Dim dtNow As String = System.DateTime.Now.ToString("yyyy-MM-dd HH:mm")
                 Dim dtUpdate As String = "2000-01-01"
@@ -964,7 +964,7 @@ Public Class Manage_DeviceList
                 Next h
             End If
         Else
-            For i As Integer = 0 To grid_Devices.Rows.Count - 1
+            For i As Integer = 0 To dtTempDevices.Rows.Count - 1
                 Dim cmd As New eBioServerLibrary.Data.Master.DeviceCommand
                 Dim dtNow As String = System.DateTime.Now.ToString("yyyy-MM-dd HH:mm")
                 Dim dtUpdate As String = "2000-01-01"
@@ -1037,7 +1037,7 @@ Public Class Manage_DeviceList
                 Next h
             End If
         Else
-            For i As Integer = 0 To grid_Devices.Rows.Count - 1
+            For i As Integer = 0 To dtTempDevices.Rows.Count - 1
                 Dim cmd As New eBioServerLibrary.Data.Master.DeviceCommand
                 Dim dtNow As String = System.DateTime.Now.ToString("yyyy-MM-dd HH:mm")
                 Dim dtUpdate As String = "2000-01-01"
@@ -1090,7 +1090,7 @@ Public Class Manage_DeviceList
                 Next h
             End If
         Else
-            For i As Integer = 0 To grid_Devices.Rows.Count - 1
+            For i As Integer = 0 To dtTempDevices.Rows.Count - 1
                 Dim cmd As New eBioServerLibrary.Data.Master.DeviceCommand
                 Dim dtNow As String = System.DateTime.Now.ToString("yyyy-MM-dd HH:mm")
                 Dim dtUpdate As String = "2000-01-01"
@@ -1160,7 +1160,7 @@ Public Class Manage_DeviceList
                 Next h
             End If
         Else
-            For i As Integer = 0 To grid_Devices.Rows.Count - 1
+            For i As Integer = 0 To dtTempDevices.Rows.Count - 1
                 Dim cmd As New eBioServerLibrary.Data.Master.DeviceCommand
                 Dim dtNow As String = System.DateTime.Now.ToString("yyyy-MM-dd HH:mm")
                 Dim dtUpdate As String = "2000-01-01"
@@ -1223,7 +1223,7 @@ Public Class Manage_DeviceList
                 Next h
             End If
         Else
-            For i As Integer = 0 To grid_Devices.Rows.Count - 1
+            For i As Integer = 0 To dtTempDevices.Rows.Count - 1
                 Dim cmd As New eBioServerLibrary.Data.Master.DeviceCommand
                 Dim dtNow As String = System.DateTime.Now.ToString("yyyy-MM-dd HH:mm")
                 Dim dtUpdate As String = "2000-01-01"
@@ -1293,7 +1293,7 @@ Public Class Manage_DeviceList
                 Next h
             End If
         Else
-            For i As Integer = 0 To grid_Devices.Rows.Count - 1
+            For i As Integer = 0 To dtTempDevices.Rows.Count - 1
                 Dim cmd As New eBioServerLibrary.Data.Master.DeviceCommand
                 Dim dtNow As String = System.DateTime.Now.ToString("yyyy-MM-dd HH:mm")
                 Dim dtUpdate As String = "2000-01-01"
@@ -1345,7 +1345,7 @@ Public Class Manage_DeviceList
                 Next h
             End If
         Else
-            For i As Integer = 0 To grid_Devices.Rows.Count - 1
+            For i As Integer = 0 To dtTempDevices.Rows.Count - 1
                 Dim cmd As New eBioServerLibrary.Data.Master.DeviceCommand
                 Dim dtNow As String = System.DateTime.Now.ToString("yyyy-MM-dd HH:mm")
                 Dim dtUpdate As String = "2000-01-01"
@@ -1397,7 +1397,7 @@ Public Class Manage_DeviceList
                 Next h
             End If
         Else
-            For i As Integer = 0 To grid_Devices.Rows.Count - 1
+            For i As Integer = 0 To dtTempDevices.Rows.Count - 1
                 Dim cmd As New eBioServerLibrary.Data.Master.DeviceCommand
                 Dim dtNow As String = System.DateTime.Now.ToString("yyyy-MM-dd HH:mm")
                 Dim dtUpdate As String = "2000-01-01"
