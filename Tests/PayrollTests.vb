@@ -165,6 +165,8 @@ Public Class PayrollTests
         b.Get("Payroll/" & RowLink(page, "PS01", "Components"))
         Assert.Contains("<td>PST Basic</td><td>Addition</td><td>1000</td><td>1000</td>", b.Current.Html)
         Assert.Equal("Invalid Final Value.", b.GridCommand("Dg_List", "insert", V("Hdn_Id", basic, "txt_FinalValue", "12a", "txt_remarks", "")))
+        Assert.Equal("Updated Successfully.", b.GridCommand("Dg_List", "insert", V("Hdn_Id", basic, "txt_FinalValue", "1200.50", "txt_remarks", "")))
+        Assert.Contains("<td>PST Basic</td><td>Addition</td><td>1000</td><td>1200.50</td>", b.Get(b.Current.Url.PathAndQuery.TrimStart("/"c)).Html)
         Assert.Equal("Updated Successfully.", b.GridCommand("Dg_List", "insert", V("Hdn_Id", basic, "txt_FinalValue", "1200", "txt_remarks", "raise")))
         page = b.Get(b.Current.Url.PathAndQuery.TrimStart("/"c))
         Assert.Contains("<td>PST Basic</td><td>Addition</td><td>1000</td><td>1200</td><td>raise</td>", page.Html)

@@ -127,7 +127,7 @@ Partial Class Payroll_PayslipComponets
         Dim lstrId As String
         lstrId = Hdn_Id.Value
 
-        Dim lintFinalVale As Integer
+        Dim lintFinalVale As Decimal
 
         Dim lstrRemarksValue As String
 

@@ -200,7 +200,7 @@ Namespace Manage
         End Sub
 
         ''' <summary>Sets the payslip's final value and remarks of the component; "" on success, else the error.</summary>
-        Public Shared Function UpdatePayslipComponent(PayslipId As String, PayComponentId As String, FinalValue As Integer, Remarks As String) As String
+        Public Shared Function UpdatePayslipComponent(PayslipId As String, PayComponentId As String, FinalValue As Decimal, Remarks As String) As String
             Try
                 Dim payslip, component As Integer
                 Integer.TryParse(If(PayslipId, "").Trim(), payslip)
@@ -210,7 +210,7 @@ Namespace Manage
                 If status.ToString() = "Freezed" Then Return "The Pay Cycle is freezed."
                 If CInt(DatabaseConnection.Scalar("SELECT COUNT(*) FROM paycomponents WHERE Id = @p0", component)) = 0 Then Return "Pay Component not found."
                 DatabaseConnection.Execute("INSERT INTO payslipcomponents (PayslipId, PayComponentId, FinalValue, Remarks) VALUES (@p0, @p1, @p2, @p3) " &
-                    "ON DUPLICATE KEY UPDATE FinalValue = VALUES(FinalValue), Remarks = VALUES(Remarks)", payslip, component, FinalValue.ToString(), If(Remarks, "").Replace("|", "/"))
+                    "ON DUPLICATE KEY UPDATE FinalValue = VALUES(FinalValue), Remarks = VALUES(Remarks)", payslip, component, FinalValue.ToString(Globalization.CultureInfo.InvariantCulture), If(Remarks, "").Replace("|", "/"))
                 Return ""
             Catch ex As Exception
                 Return ex.Message
