@@ -93,7 +93,14 @@ Public Class PayrollTests
 
     ''' <summary>The CSV lines as rows of fields, the header first.</summary>
     Private Shared Function Csv(text As String) As List(Of String())
-        Return text.Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Split(","c)).ToList()
+        Dim rows As New List(Of String())
+        Using parser As New FileIO.TextFieldParser(New IO.StringReader(text)) With {.TrimWhiteSpace = False}
+            parser.SetDelimiters(",")
+            While Not parser.EndOfData
+                rows.Add(parser.ReadFields())
+            End While
+        End Using
+        Return rows
     End Function
 
     <Fact>
@@ -292,5 +299,10 @@ Public Class PayrollTests
         Assert.Equal("700", one(header.IndexOf("EXT Basic")))
         Assert.Equal({"700", "630", ""}, one.Skip(header.Count - 3))
         Assert.Equal({"EX02", "Export None", "EX-LOC", ""}, rows.Single(Function(r) r(0) = "EX02"))
+        ' A comma in a remark stays inside its column.
+        DatabaseConnection.Execute("UPDATE salarystructures s JOIN employees e ON e.EmployeeId = s.EmployeeId SET s.Remarks = 'raised, twice' WHERE e.EmployeeCode = 'EX01'")
+        b.Get("Payroll/ExportSalaryStructures.aspx")
+        one = Csv(b.Post("btn_OK", onDate("15")).Html).Single(Function(r) r(0) = "EX01")
+        Assert.Equal({"700", "630", "raised, twice"}, one.Skip(header.Count - 3))
     End Sub
 End Class
