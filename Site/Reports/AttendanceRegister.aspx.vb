@@ -1,5 +1,6 @@
 Partial Public Class Reports_AttendanceRegister
     Inherits System.Web.UI.Page
+    Private Shared ReadOnly ReportSessionLock As New Object
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not IsPostBack Then
             ' The page only loads when the session token matches the AuthToken cookie; a missing
@@ -110,7 +111,9 @@ Partial Public Class Reports_AttendanceRegister
         ' from the request that started it.
         Dim thread As Threading.Thread = New Threading.Thread(Sub() CalculateProcess(hiddenThreadId.Text, FrmDate, TDate))
         thread.Start()
-        Session(hiddenThreadId.Text) = thread
+        SyncLock ReportSessionLock
+            Session(hiddenThreadId.Text) = thread
+        End SyncLock
         ' The button stays disabled until Timer1_Tick sees the run has finished.
         btnOk.Enabled = False
     End Sub
@@ -135,7 +138,9 @@ Partial Public Class Reports_AttendanceRegister
             Dim i As Integer = 0
             While i < dtEmployees.Rows.Count
                 ' The counter starts at 0, so with 50 employees the first message reads "0 of 50".
-                Session("Pointer" & ThreadName) = "Calculating Attendance " & i & " of " & dtEmployees.Rows.Count() & " Employees"
+                SyncLock ReportSessionLock
+                    Session("Pointer" & ThreadName) = "Calculating Attendance " & i & " of " & dtEmployees.Rows.Count() & " Employees"
+                End SyncLock
                 objEmployee.EmployeeId = dtEmployees.Rows(i)("EmployeeId")
                 objEmployee.EmployeeCode = dtEmployees.Rows(i)("EmployeeCode")
                 objEmployee.EmployeeName = dtEmployees.Rows(i)("EmployeeName")
@@ -177,13 +182,17 @@ Partial Public Class Reports_AttendanceRegister
                 b = b + 1
             End While
         Catch ex As Exception
-            Session("Error" & ThreadName) = ex.Message
+            SyncLock ReportSessionLock
+                Session("Error" & ThreadName) = ex.Message
+            End SyncLock
         End Try
         ' These lines run even if the calculation threw; the error is recorded first, so an
         ' empty pointer signals completion and the tick checks for a recorded error.
-        Session("Company" & ThreadName) = objCompany
-        Session("dt" & ThreadName) = ds
-        Session("Pointer" & ThreadName) = ""
+        SyncLock ReportSessionLock
+            Session("Company" & ThreadName) = objCompany
+            Session("dt" & ThreadName) = ds
+            Session("Pointer" & ThreadName) = ""
+        End SyncLock
     End Sub
     ''' <summary>
     ''' The input must be numeric text, unless it is empty and DisplayZero is True. For example,
@@ -210,6 +219,7 @@ Partial Public Class Reports_AttendanceRegister
     End Function
     Protected Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
+            SyncLock ReportSessionLock
             ' Nothing means the worker has not written its first progress message yet, so the tick
             ' just waits.
             If Session("Pointer" & hiddenThreadId.Text) Is Nothing Then
@@ -274,6 +284,7 @@ Partial Public Class Reports_AttendanceRegister
 
             End If
 
+            End SyncLock
         Catch ex As Exception
             Timer1.Enabled = False
             btnOk.Enabled = True

@@ -11,6 +11,7 @@ Imports System.Threading
 
 Partial Class Reports_CompOffRecord
     Inherits System.Web.UI.Page
+    Private Shared ReadOnly ReportSessionLock As New Object
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
@@ -146,7 +147,9 @@ Partial Class Reports_CompOffRecord
         Session("Range" & hiddenThreadId.Text) = FromDate.ToString("dd-MMM-yyyy") & " - " & ToDate.ToString("dd-MMM-yyyy")
         Dim oThread As New Thread(Sub() CalculateProcess(hiddenThreadId.Text, ddlFromYears.SelectedValue & "-" & ddlFromMonths.SelectedValue & "-" & ddlFromDays.SelectedValue, ddlToYears.SelectedValue & "-" & ddlToMonths.SelectedValue & "-" & ddlToDays.SelectedValue))
         oThread.Start()
-        Session(hiddenThreadId.Text) = oThread
+        SyncLock ReportSessionLock
+            Session(hiddenThreadId.Text) = oThread
+        End SyncLock
         ' Re-enabled by Timer1_Tick once the report is ready, so a second run cannot start
         ' meanwhile.
         btnOk.Enabled = False
@@ -187,12 +190,14 @@ Partial Class Reports_CompOffRecord
         Catch ex As Exception
             ErrMsg = ex.Message
         End Try
-        Session("Error" & ThreadName) = ErrMsg
-        ' "Pointer" is written last; its empty value tells Timer1_Tick that the company and table
-        ' are already stored.
-        Session("Company" & ThreadName) = oCompany
-        Session("dt" & ThreadName) = dt
-        Session("Pointer" & ThreadName) = ""
+        SyncLock ReportSessionLock
+            Session("Error" & ThreadName) = ErrMsg
+            ' "Pointer" is written last; its empty value tells Timer1_Tick that the company and table
+            ' are already stored.
+            Session("Company" & ThreadName) = oCompany
+            Session("dt" & ThreadName) = dt
+            Session("Pointer" & ThreadName) = ""
+        End SyncLock
     End Sub
 
     ''' <summary>
@@ -219,6 +224,7 @@ Partial Class Reports_CompOffRecord
     End Function
     Protected Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Try
+            SyncLock ReportSessionLock
 
             ' Nothing means the background work has not stored its result yet, so polling
             ' continues.
@@ -291,6 +297,7 @@ Partial Class Reports_CompOffRecord
                 ' Any non-empty Pointer value is shown as progress text.
                 Label1.Text = Session("Pointer" & hiddenThreadId.Text)
             End If
+            End SyncLock
         Catch ex As Exception
             Timer1.Enabled = False
             tblReport.Visible = False

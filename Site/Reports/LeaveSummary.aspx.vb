@@ -5,6 +5,7 @@ Imports System.Drawing
 
 Partial Public Class Reports_LeaveSummary
     Inherits System.Web.UI.Page
+    Private Shared ReadOnly ReportSessionLock As New Object
 
     ''' <summary>
     ''' Page setup runs only on the first request; later postbacks keep the dropdown values from
@@ -82,7 +83,9 @@ Partial Public Class Reports_LeaveSummary
 
         thread.Start()
         ' The thread is kept in Session under the bare id and is cleared when the report is shown.
-        Session(hiddenThreadId.Text) = thread
+        SyncLock ReportSessionLock
+            Session(hiddenThreadId.Text) = thread
+        End SyncLock
         btnOk.Enabled = False
     End Sub
 
@@ -108,7 +111,9 @@ Partial Public Class Reports_LeaveSummary
             For Each row As DataRow In dtEmp.Rows
                 ' The count is zero-based, so with 5 employees the first message is "Calculating
                 ' Leaves 0 of 5 Employees".
-                Session("Pointer" & ThreadName) = "Calculating Leaves " & count & " of " & dtEmp.Rows.Count & " Employees"
+                SyncLock ReportSessionLock
+                    Session("Pointer" & ThreadName) = "Calculating Leaves " & count & " of " & dtEmp.Rows.Count & " Employees"
+                End SyncLock
                 EmployeeClass.EmployeeId = row("EmployeeId")
                 EmployeeClass.EmployeeCode = row("EmployeeCode")
                 EmployeeClass.EmployeeName = row("EmployeeName")
@@ -135,14 +140,18 @@ Partial Public Class Reports_LeaveSummary
 
 
         Catch ex As Exception
-            Session("Error" & ThreadName) = True
+            SyncLock ReportSessionLock
+                Session("Error" & ThreadName) = True
+            End SyncLock
         End Try
         ' These run even after a failure inside the Try, so the timer always sees an end state.
-        Session("Company" & ThreadName) = Cls_Company
-        Session("dt" & ThreadName) = dt
-        ' An empty Pointer tells Timer1_Tick the run is done, so it is set after dt and Company
-        ' are stored.
-        Session("Pointer" & ThreadName) = ""
+        SyncLock ReportSessionLock
+            Session("Company" & ThreadName) = Cls_Company
+            Session("dt" & ThreadName) = dt
+            ' An empty Pointer tells Timer1_Tick the run is done, so it is set after dt and Company
+            ' are stored.
+            Session("Pointer" & ThreadName) = ""
+        End SyncLock
 
     End Sub
 
@@ -169,6 +178,7 @@ Partial Public Class Reports_LeaveSummary
 
     Protected Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Try
+            SyncLock ReportSessionLock
             ' Nothing means no run has started or the last result was already shown.
             If Session("Pointer" & hiddenThreadId.Text) Is Nothing Then Exit Sub
             If Session("Pointer" & hiddenThreadId.Text).ToString = "" Then
@@ -227,6 +237,7 @@ Partial Public Class Reports_LeaveSummary
             Else
                 Label1.Text = Session("Pointer" & hiddenThreadId.Text)
             End If
+            End SyncLock
         Catch ex As Exception
             Timer1.Enabled = False
             btnOk.Enabled = True

@@ -8,6 +8,7 @@ Imports eBioServerLibrary
 
 Partial Public Class Reports_MonthlyAttendance
     Inherits System.Web.UI.Page
+    Private Shared ReadOnly ReportSessionLock As New Object
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not IsPostBack Then
@@ -143,7 +144,9 @@ Partial Public Class Reports_MonthlyAttendance
         ' results come back only through the session keys above, and Timer1 polls for them.
         Dim th As New Thread(Sub() CalculateProcess(hiddenThreadId.Text, strFromDate, strToDate))
         th.Start()
-        Session(hiddenThreadId.Text) = th
+        SyncLock ReportSessionLock
+            Session(hiddenThreadId.Text) = th
+        End SyncLock
         ' The button stays disabled until the report is bound. Timer1_Tick enables it again.
         btnOk.Enabled = False
     End Sub
@@ -169,7 +172,9 @@ Partial Public Class Reports_MonthlyAttendance
             Dim objEmployee As New Data.Master.Employee
             For i As Integer = 0 To dtEmployees.Rows.Count - 1 Step 1
                 ' The counter is zero-based, so the first employee shows as "0 of N".
-                Session("Pointer" & ThreadName) = "Calculating Attendance " & i & " of " & dtEmployees.Rows.Count & " Employees"
+                SyncLock ReportSessionLock
+                    Session("Pointer" & ThreadName) = "Calculating Attendance " & i & " of " & dtEmployees.Rows.Count & " Employees"
+                End SyncLock
 
                 objEmployee.EmployeeId = dtEmployees.Rows(i).Item("EmployeeId")
                 objEmployee.EmployeeCode = dtEmployees.Rows(i).Item("EmployeeCode")
@@ -217,7 +222,9 @@ Partial Public Class Reports_MonthlyAttendance
             Dim TotalHolidayPresents As Decimal = 0
             Dim strSummary As String = ""
             For i As Integer = 0 To dtEmployees.Rows.Count - 1 Step 1
-                Session("Pointer" & ThreadName) = "Generating Report " & i & " of " & dtEmployees.Rows.Count & " Employees"
+                SyncLock ReportSessionLock
+                    Session("Pointer" & ThreadName) = "Generating Report " & i & " of " & dtEmployees.Rows.Count & " Employees"
+                End SyncLock
 
 
                 objEmployee.EmployeeId = dtEmployees.Rows(i).Item("EmployeeId")
@@ -317,17 +324,21 @@ Partial Public Class Reports_MonthlyAttendance
             End While
             dtDays.Rows.Add(Days)
         Catch Ex As Exception
-            Session("Error" & ThreadName) = True
+            SyncLock ReportSessionLock
+                Session("Error" & ThreadName) = True
+            End SyncLock
 
         End Try
-        Session("Company" & ThreadName) = ObjCmp
-        Session("dt" & ThreadName) = dt
-        Session("dtDays" & ThreadName) = dtDays
-        ' An empty Pointer is the signal that Timer1_Tick waits for. It is written after the
-        ' result tables are stored, so they are already present when the tick sees it. It is also
-        ' reached when the Try above fails, and then the stored tables may be partly filled or
-        ' empty.
-        Session("Pointer" & ThreadName) = ""
+        SyncLock ReportSessionLock
+            Session("Company" & ThreadName) = ObjCmp
+            Session("dt" & ThreadName) = dt
+            Session("dtDays" & ThreadName) = dtDays
+            ' An empty Pointer is the signal that Timer1_Tick waits for. It is written after the
+            ' result tables are stored, so they are already present when the tick sees it. It is also
+            ' reached when the Try above fails, and then the stored tables may be partly filled or
+            ' empty.
+            Session("Pointer" & ThreadName) = ""
+        End SyncLock
     End Sub
     ''' <summary>
     ''' Minutes arrive as a string and are converted implicitly. Zero returns "" unless DisplayZero
@@ -355,6 +366,7 @@ Partial Public Class Reports_MonthlyAttendance
 
     Protected Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Try
+            SyncLock ReportSessionLock
 
             ' Nothing means the thread has not posted progress yet, or this run's entries were
             ' already cleared. The tick then does nothing and polling goes on.
@@ -434,6 +446,7 @@ Partial Public Class Reports_MonthlyAttendance
                 ' text.
                 Label1.Text = Session("Pointer" & hiddenThreadId.Text)
             End If
+            End SyncLock
         Catch ex As Exception
             Timer1.Enabled = False
             btnOk.Enabled = True

@@ -26,6 +26,7 @@ Imports System.Drawing
 
 Partial Class Reports_PeriodWise
     Inherits System.Web.UI.Page
+    Private Shared ReadOnly ReportSessionLock As New Object
 
 
 
@@ -179,7 +180,9 @@ Partial Class Reports_PeriodWise
             ' text, then "" when done, and "dt" and "dtDays" hold the results.
             Dim th As New System.Threading.Thread(Sub() CalculateProcess(hiddenThreadId.Text, Fromdate, ToDate))
             th.Start()
-            Session.Add(hiddenThreadId.Text, th)
+            SyncLock ReportSessionLock
+                Session.Add(hiddenThreadId.Text, th)
+            End SyncLock
 
             ' The button stays disabled until the tick that finds Pointer equal to "" enables it
             ' again.
@@ -206,6 +209,7 @@ Partial Class Reports_PeriodWise
 
             Dim dsAttendance As New DataSet
             AttendanceManagement.GetPeriodAttendanceDataSet(dsAttendance, drpLocation.SelectedValue, EmpCodes, FromDate, ToDate, Errobj, " asc")
+            If Errobj.Message <> "" Then Throw New Exception(Errobj.Message)
 
             Dim dtEmployees As DataTable = dsAttendance.Tables("dtEmployees")
             Dim dtAttendance As DataTable = dsAttendance.Tables("dtAttendance")
@@ -215,7 +219,9 @@ Partial Class Reports_PeriodWise
             ' dtAttendance. The second pass reads those rows back.
             For I = 0 To dtEmployees.Rows.Count - 1
 
-                Session("Pointer" & ThreadName) = "Calculating Attendance " + I.ToString + " of " + dtEmployees.Rows.Count.ToString + " Employees"
+                SyncLock ReportSessionLock
+                    Session("Pointer" & ThreadName) = "Calculating Attendance " + I.ToString + " of " + dtEmployees.Rows.Count.ToString + " Employees"
+                End SyncLock
 
                 Dim EmployeeObj As New Employee
 
@@ -259,7 +265,9 @@ Partial Class Reports_PeriodWise
 
             For I = 0 To dtEmployees.Rows.Count - 1
 
-                Session("Pointer" & ThreadName) = "Generating Report " + I.ToString + " of " + dtEmployees.Rows.Count.ToString + " Employees"
+                SyncLock ReportSessionLock
+                    Session("Pointer" & ThreadName) = "Generating Report " + I.ToString + " of " + dtEmployees.Rows.Count.ToString + " Employees"
+                End SyncLock
 
 
                 Dim EmployeeObj As New Employee
@@ -373,17 +381,21 @@ Partial Class Reports_PeriodWise
 
 
         Catch ex As Exception
-            Session("Error" & ThreadName) = ex.Message
+            SyncLock ReportSessionLock
+                Session("Error" & ThreadName) = ex.Message
+            End SyncLock
         End Try
 
         ' The tables are stored before Pointer is set to "" because Timer1_Tick treats "" as the
         ' signal that "dt" and "dtDays" for this id are ready to read.
-        Session("dt" & ThreadName) = dtPerReport
-        Session("dtDays" & ThreadName) = dtDays
-        ' This runs after the catch, so Pointer always ends as "" and the timer always stops, even
-        ' when the calculation failed. In that case the tick reports the recorded error instead
-        ' of the tables.
-        Session("Pointer" & ThreadName) = ""
+        SyncLock ReportSessionLock
+            Session("dt" & ThreadName) = dtPerReport
+            Session("dtDays" & ThreadName) = dtDays
+            ' This runs after the catch, so Pointer always ends as "" and the timer always stops, even
+            ' when the calculation failed. In that case the tick reports the recorded error instead
+            ' of the tables.
+            Session("Pointer" & ThreadName) = ""
+        End SyncLock
 
     End Sub
 
@@ -423,6 +435,7 @@ Partial Class Reports_PeriodWise
     Protected Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
         Try
+            SyncLock ReportSessionLock
 
             ' Nothing means the thread has not posted any progress yet, so this tick does nothing
             ' and the timer fires again.
@@ -545,6 +558,7 @@ Partial Class Reports_PeriodWise
                 ' While the thread is still running, each tick shows its latest progress text.
                 Label1.Text = Session("Pointer" + hiddenThreadId.Text)
             End If
+            End SyncLock
         Catch ex As Exception
             Timer1.Enabled = False
             btnOk.Enabled = True

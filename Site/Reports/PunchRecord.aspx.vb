@@ -24,6 +24,7 @@ Imports System.Web.UI.WebControls
 ''' </summary>
 Public Class Reports_PunchRecord
     Inherits System.Web.UI.Page
+    Private Shared ReadOnly ReportSessionLock As New Object
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not IsPostBack Then
@@ -153,7 +154,9 @@ Public Class Reports_PunchRecord
             ' report type, staff code and device text straight from the page controls.
             Dim thread As New Threading.Thread(Sub() CalculateProcess(hiddenThreadId.Text, FromDate, ToDate))
             thread.Start()
-            Session(hiddenThreadId.Text) = thread
+            SyncLock ReportSessionLock
+                Session(hiddenThreadId.Text) = thread
+            End SyncLock
             ' Timer1_Tick enables this again once the report is shown.
             btnOk.Enabled = False
 
@@ -180,6 +183,7 @@ Public Class Reports_PunchRecord
             End If
 
             eBioServerLibrary.Manage.DeviceManagement.GetLDevicePunchesDataSet(Company, ds, drpLocation.SelectedValue, DeviceName, EmpCode, FromDate, ToDate, IsEmployeeReport, eObj, " asc")
+            If eObj.Message <> "" Then Throw New Exception(eObj.Message)
             Dim dt2 As DataTable = ds.Tables("dtPunches")
 
             For i As Integer = 0 To dt2.Rows.Count - 1
@@ -213,19 +217,24 @@ Public Class Reports_PunchRecord
             Next
 
         Catch ex As Exception
-            Session("Error" & ThreadName) = ex.Message
+            SyncLock ReportSessionLock
+                Session("Error" & ThreadName) = ex.Message
+            End SyncLock
         End Try
         ' The results are stored before Pointer is set to "". Timer1_Tick treats an empty Pointer
         ' as finished, so this order means data is always present when it is read. These lines
         ' also run when the gathering step throws, so the poll still ends and reports the recorded
         ' error.
-        Session("Company" & ThreadName) = Company
-        Session("dt" & ThreadName) = dt
-        Session("Pointer" & ThreadName) = ""
+        SyncLock ReportSessionLock
+            Session("Company" & ThreadName) = Company
+            Session("dt" & ThreadName) = dt
+            Session("Pointer" & ThreadName) = ""
+        End SyncLock
     End Sub
 
     Protected Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
+            SyncLock ReportSessionLock
             ' Nothing means the thread has not finished yet, so wait for the next tick.
             If Session("Pointer" & hiddenThreadId.Text) Is Nothing Then
                 Return
@@ -300,6 +309,7 @@ Public Class Reports_PunchRecord
                 ' A non-empty Pointer is shown as progress text.
                 Label1.Text = Session("Pointer" & hiddenThreadId.Text)
             End If
+            End SyncLock
         Catch ex As Exception
             Timer1.Enabled = False
             btnOk.Enabled = True
