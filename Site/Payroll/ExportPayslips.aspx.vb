@@ -1,6 +1,7 @@
 Imports System.Data
 Imports System.Text
 Imports eBioServerLibrary
+Imports eBioServerLibrary.Utilities
 Imports eBioServerLibrary.Data.Common
 Imports eBioServerLibrary.Manage
 Imports eBioServerLibrary.Data.Admin
@@ -131,7 +132,7 @@ Partial Class Payroll_ExportPayslips
         Dim DtPayComponent As New DataTable
         Manage.PayComponentManagement.GetPayComponents(DtPayComponent, ErrorObj, " asc")
         For Each Row In DtPayComponent.Rows
-            header = header + CsvField(Row("Name")) + ","
+            header = header + CommonFunctions.CsvField(Row("Name")) + ","
         Next
         header += "Gross Salary, Net Salary, Remarks"
         sb.AppendLine(header)
@@ -144,9 +145,9 @@ Partial Class Payroll_ExportPayslips
             ' the server culture.
             Manage.PayCycleManagement.GetPayslipsByEmployeeId(DtPayslips, FromDate.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture), ToDate.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture), RowEmployee("EmployeeId"), ErrorObj, True)
             For Each Row In DtPayslips.Rows
-                temp = RowEmployee("EmployeeCode") + "," + CsvField(RowEmployee("EmployeeName")) + "," + CsvField(RowEmployee("Department")) + "," + CsvField(RowEmployee("Designation")) + "," + CsvField(RowEmployee("AttendanceLocation")) + ","
+                temp = RowEmployee("EmployeeCode") + "," + CommonFunctions.CsvField(RowEmployee("EmployeeName")) + "," + CommonFunctions.CsvField(RowEmployee("Department")) + "," + CommonFunctions.CsvField(RowEmployee("Designation")) + "," + CommonFunctions.CsvField(RowEmployee("AttendanceLocation")) + ","
                 If (DtPayslips.Rows.Count > 0) Then
-                    temp = temp + CsvField(Row("PayCycle")) + "," + CType(Row("PayDate"), Date).ToString("dd MMM yyyy", CultureInfo.InvariantCulture) + ","
+                    temp = temp + CommonFunctions.CsvField(Row("PayCycle")) + "," + CType(Row("PayDate"), Date).ToString("dd MMM yyyy", CultureInfo.InvariantCulture) + ","
                     For Each PayComponent In DtPayComponent.Rows
                         ' Pay-component cells are looked up by using each component's Id as the
                         ' payslip column name, in the same order as the header, so headers and
@@ -154,7 +155,7 @@ Partial Class Payroll_ExportPayslips
                         ' text before the first "|" is written.
                         temp += IIf(IsDBNull(Row(PayComponent("Id").ToString)), "", Row(PayComponent("Id").ToString)).ToString.Split("|")(0) + ","
                     Next
-                    temp = temp + Row("GrossSalary") + "," + Row("NetSalary") + "," + CsvField(Row("Remarks"))
+                    temp = temp + Row("GrossSalary") + "," + Row("NetSalary") + "," + CommonFunctions.CsvField(Row("Remarks"))
                 End If
                 sb.AppendLine(temp)
             Next
@@ -170,9 +171,4 @@ Partial Class Payroll_ExportPayslips
         ' Ending the response keeps page markup from following the CSV text.
         Response.End()
     End Sub
-
-    ''' <summary>The text in quotes, its own quotes doubled, so a comma or line break in it stays in its column.</summary>
-    Private Shared Function CsvField(value As Object) As String
-        Return """" + Convert.ToString(value).Replace("""", """""") + """"
-    End Function
 End Class

@@ -1,4 +1,5 @@
 Imports eBioServerLibrary
+Imports eBioServerLibrary.Utilities
 Imports obout
 Imports System.Web.Services.WebService
 Imports System.Web.Services
@@ -131,7 +132,7 @@ Public Shared Function SearchEmployees(ByVal prefixText As String, ByVal count A
     ' The header columns follow the order of the pay-component rows. The component loop below walks the
     ' same table, so each value lands under its header.
     For Each item As Object In dtPayComponent.Rows
-      header = header + CsvField(item("Name")) + ","
+      header = header + CommonFunctions.CsvField(item("Name")) + ","
     Next
     header = header + "Gross Salary, Net Salary, Remarks"
     strCsv.AppendLine(header)
@@ -139,7 +140,7 @@ Public Shared Function SearchEmployees(ByVal prefixText As String, ByVal count A
     For Each item As Object In dtEmployeeTemp.Rows
       dtSalaryStructure = New DataTable
       eBioServerLibrary.Manage.SalaryStructureManagement.GetSalaryStructureByEmployeeId(dtSalaryStructure, AttendanceDate.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture), item("EmployeeId"), ErrorObj)
-      csvRow = item("EmployeeCode") + "," + CsvField(item("EmployeeName")) + "," + CsvField(item("AttendanceLocation")) + ","
+      csvRow = item("EmployeeCode") + "," + CommonFunctions.CsvField(item("EmployeeName")) + "," + CommonFunctions.CsvField(item("AttendanceLocation")) + ","
       ' An employee with no structure for the date still gets a row, with only code, name and
       ' location filled in.
       If dtSalaryStructure.Rows.Count > 0 Then
@@ -149,7 +150,7 @@ Public Shared Function SearchEmployees(ByVal prefixText As String, ByVal count A
           ' Id.
           csvRow = csvRow + dtSalaryStructure.Rows(0)(itemComponent("Id").ToString()) + ","
         Next
-        csvRow = csvRow + dtSalaryStructure.Rows(0)("GrossSalary") + "," + dtSalaryStructure.Rows(0)("NetSalary") + "," + CsvField(dtSalaryStructure.Rows(0)("Remarks"))
+        csvRow = csvRow + dtSalaryStructure.Rows(0)("GrossSalary") + "," + dtSalaryStructure.Rows(0)("NetSalary") + "," + CommonFunctions.CsvField(dtSalaryStructure.Rows(0)("Remarks"))
       End If
         strCsv.AppendLine(csvRow)
     Next
@@ -164,10 +165,5 @@ Public Shared Function SearchEmployees(ByVal prefixText As String, ByVal count A
     ' Ending the response sends only the CSV text, not the rendered page.
     Response.End()
   End Sub
-
-  ''' <summary>The text in quotes, its own quotes doubled, so a comma or line break in it stays in its column.</summary>
-  Private Shared Function CsvField(value As Object) As String
-    Return """" + Convert.ToString(value).Replace("""", """""") + """"
-  End Function
 
 End Class
