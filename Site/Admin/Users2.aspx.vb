@@ -511,11 +511,8 @@ Public Class Admin_Users2
 
         User.RoleName = Trim(txt_RoleName.Text)
         User.PermissionList = Hdn_PermissionsId.Value
-        ' The new user gets no permission or location that the signed-in user lacks. The tree's
-        ' numbered group boxes are no permissions.
-        Dim LoginUser As eBioServerLibrary.Data.Admin.User = CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User)
-        If User.PermissionList.Except(LoginUser.PermissionList).Any(Function(name) Not IsNumeric(name)) OrElse
-            (LoginUser.Location <> "" AndAlso User.LocationIds.Split(","c).Except(LoginUser.LocationIds.Split(","c)).Any()) Then
+        ' The new user gets no permission or location that the signed-in user lacks.
+        If eBioServerLibrary.Manage.UserManagement.GrantsBeyond(User, CType(Session("LoginUser"), eBioServerLibrary.Data.Admin.User)) Then
             e.Record("Error") = "No Permission."
             Exit Sub
         End If

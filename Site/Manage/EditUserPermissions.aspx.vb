@@ -590,11 +590,8 @@ Public Class Manage_EditUserPermissions
 
         cmp_Edit.RoleName = Trim(Me.txt_EditRoleName.Text)
         cmp_Edit.PermissionList = Me.Hdn_EditPermissionsId.Value
-        ' The user gets no permission or location that the signed-in user lacks. The tree's
-        ' numbered group boxes are no permissions.
-        Dim LoginUser As User = CType(Session("LoginUser"), User)
-        If cmp_Edit.PermissionList.Except(LoginUser.PermissionList).Any(Function(name) Not IsNumeric(name)) OrElse
-            (LoginUser.Location <> "" AndAlso cmp_Edit.LocationIds.Split(","c).Except(LoginUser.LocationIds.Split(","c)).Any()) Then
+        ' The user gets no permission or location that the signed-in user lacks.
+        If UserManagement.GrantsBeyond(cmp_Edit, CType(Session("LoginUser"), User)) Then
             Me.Label1.Text = "No Permission."
             Exit Sub
         End If

@@ -89,6 +89,16 @@ Namespace Manage
             End Try
         End Sub
 
+        ''' <summary>
+        ''' True when user holds a permission, or for a LoginUser limited to locations a location id,
+        ''' that LoginUser lacks. The numbered group boxes of the users pages' permission tree are no
+        ''' permissions.
+        ''' </summary>
+        Public Shared Function GrantsBeyond(user As User, LoginUser As User) As Boolean
+            Return user.PermissionList.Except(LoginUser.PermissionList).Any(Function(name) Not IsNumeric(name)) OrElse
+                (LoginUser.Location <> "" AndAlso user.LocationIds.Split(","c).Except(LoginUser.LocationIds.Split(","c)).Any())
+        End Function
+
         ''' <summary>True when EncryptedPassword is the user's stored password.</summary>
         Public Shared Function IsCorrectPassword(UserId As Integer, EncryptedPassword As String, err As ErrorObj) As Boolean
             Try
